@@ -1,0 +1,51 @@
+Public Class Form6
+    Inherits System.Windows.Forms.Form
+
+    Public Opener As System.Windows.Forms.Form
+    ''' <summary>
+    ''' Satellite index when the dialog opened, restored if the orbit calculation fails.
+    ''' </summary>
+    Dim intSTBid As Integer
+
+    Private Sub Form6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        intSTBid = intSTid
+        Dim i As Integer
+
+        For i = 0 To intSTmax - 1
+            ListBox1.Items.Insert(i, strStName(i))
+        Next i
+        ListBox1.SelectedIndex = intSTid
+        intSTid = ListBox1.SelectedIndex
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        intSTid = ListBox1.SelectedIndex
+
+        Dim ini1 As IniFile
+        ini1 = New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        ini1.SetIniString("SELECT", "SATID", CStr(intSTid))
+
+        ' 現在時刻
+        Dim cal1 As TimeZoneClock
+        cal1 = New TimeZoneClock(intDiff, 0.0#)
+        Dim gmt1 As SiderealTime2
+        gmt1 = New SiderealTime2(cal1.Year(), cal1.Month(), cal1.Day(), cal1.Hour(), cal1.Minute(), cal1.Second())
+        dblNowmjd = gmt1.GetCivilMjd()
+        ORBCalcu()
+
+        ' A negative STALT counts as an orbit calculation failure; the previous satellite is
+        ' restored and SATID rewritten to match.
+        If STALT < 0.0# Then
+            MessageBox.Show("衛星 " & strStName(intSTid) & " は軌道計算エラーが発生しました。")
+            intSTid = intSTBid
+            MessageBox.Show("衛星を " & strStName(intSTid) & " に戻しました。")
+            ini1.SetIniString("SELECT", "SATID", CStr(intSTid))
+        End If
+
+        ' Runs after any restore, so pass times use the satellite actually kept.
+        AosLos1()
+        booDop = False
+        Me.Close()
+
+    End Sub
+End Class
