@@ -19,7 +19,7 @@ Partial Public Class Form13
 		' Val yields 0 for text without a leading number, so a missing or malformed key becomes 0.
 		intBAURATE_1 = Val(cINI.GetIniString("CATSET", "CATBAU", Nothing))
 		intDATA_1 = Val(cINI.GetIniString("CATSET", "CATDAT", Nothing))
-		strPARITY_1 = cINI.GetIniString("CATSET", "CATARITY", Nothing)
+		strPARITY_1 = cINI.GetIniString("CATSET", "CATPARITY", Nothing)
 		intSTOP_1 = Val(cINI.GetIniString("CATSET", "CATSTP", Nothing))
 		
 		' These are exact string matches on lowercase values. An unmatched parity or a stop-bit

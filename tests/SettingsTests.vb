@@ -1,0 +1,67 @@
+''' <summary>
+''' 設定ダイアログ(FORM36, Form20, Form23)が実行ファイルのフォルダーの GARTAFEN.INI に保存すること。
+''' </summary>
+Public Class SettingsTests
+
+    Private Function Ini() As IniFile
+        Return New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+    End Function
+
+    <Fact>
+    Public Sub Form36SavesRotatorType()
+        Dim f As New Form36
+        f.Show()
+        f.RadioButton2.Checked = True
+        f.Button1.PerformClick()
+        Assert.Equal("1", Ini.GetIniString("FUN232RT", "RTYPE", Nothing))
+        Assert.Equal("1", strRtype)
+        f = New Form36
+        f.Show()
+        Assert.True(f.RadioButton2.Checked)
+        f.RadioButton1.Checked = True
+        f.Button1.PerformClick()
+        Assert.Equal("0", Ini.GetIniString("FUN232RT", "RTYPE", Nothing))
+    End Sub
+
+    <Fact>
+    Public Sub Form20SavesFiveSitesAndLoadsThemAgain()
+        Dim f As New Form20
+        f.Show()
+        f.TextBox1.Text = "京都"
+        f.TextBox2.Text = "135.75"
+        f.TextBox17.Text = "Honolulu"
+        f.TextBox18.Text = "157.86"
+        f.ComboBox9.SelectedIndex = 1
+        f.Button1.PerformClick()
+        Assert.Equal("京都", Ini.GetIniString("QTHDATA", "CityName01", Nothing))
+        Assert.Equal("157.86", Ini.GetIniString("QTHDATA", "LOGdeg05", Nothing))
+        Assert.Equal("1", Ini.GetIniString("QTHDATA", "LOGew05", Nothing))
+        Assert.True(booMULTI)
+        Assert.Equal("Honolulu", CityName05)
+        f = New Form20
+        f.Show()
+        Assert.Equal("京都", f.TextBox1.Text)
+        Assert.Equal(1, f.ComboBox9.SelectedIndex)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Form23SavesCatTimingAndDopplerRange()
+        Dim f As New Form23
+        f.Show()
+        f.RadioButton3.Checked = True
+        f.TextBox1.Text = "12"
+        f.TextBox2.Text = "7"
+        f.Button1.PerformClick()
+        Assert.Equal("-25000", Ini.GetIniString("DOPPLER", "SCROL_MIN", Nothing))
+        Assert.Equal("12", Ini.GetIniString("FT736CAT", "INTVAL1", Nothing))
+        Assert.Equal("7", Ini.GetIniString("FT736CAT", "INTVAL2", Nothing))
+        f = New Form23
+        f.Show()
+        Assert.True(f.RadioButton3.Checked)
+        f.RadioButton1.Checked = True
+        f.Button1.PerformClick()
+        Assert.Equal("-10000", Ini.GetIniString("DOPPLER", "SCROL_MIN", Nothing))
+    End Sub
+
+End Class
