@@ -70,8 +70,36 @@ Module Module1
     Public intTB2_trx0, intTB2_trx1, intTB2_trx2, intTB2_trx3 As Integer
     Public intTB2_rx0, intTB2_rx1, intTB2_rx2, intTB2_rx3 As Integer
 
+    ' 次のパス(AosLos1 の結果、UTC)
+    Public booSTrise_1 As Boolean
+    Public strAOS_1, strLOS_1 As String
+
     ' 地図
     Public strMap, strMark As String
     Public dblDia As Double
+
+    ' 軌道要素ファイル(nasabare.txt)を読み込む
+    Public Sub LoadElements()
+    End Sub
+
+    ' 衛星 intSTid と自局の算出値
+    Public Sub ORBCalcu()
+    End Sub
+
+    ' 衛星 id と観測点(ew, ns: 1 = 西経、南緯)の算出値
+    Public Sub ORBCalcu1(ByVal id As Integer, ByVal lonDeg As Double, ByVal latDeg As Double, ByVal altM As Double, ByVal ew As Integer, ByVal ns As Integer)
+    End Sub
+
+    ' 衛星 intSTid の現在または次のパス
+    Public Sub AosLos1()
+    End Sub
+
+    ' 衛星 id の現在または次のパス
+    Public Sub AosLosM1(ByVal id As Integer, ByVal lonDeg As Double, ByVal latDeg As Double, ByVal altM As Double, ByVal ew As Integer, ByVal ns As Integer)
+    End Sub
+
+    ' 太陽と月の方位・高度(UTC の年月日時分秒)
+    Public Sub SunMoon(ByVal nen As String, ByVal gatu As String, ByVal niti As String, ByVal ji As String, ByVal fun As String, ByVal byou As String)
+    End Sub
 
 End Module
