@@ -69,8 +69,9 @@ Public Class GeodeticConverter
 
         '楕円面上の高度(km)の計算
         dblB = (1 + Math.Tan(dblIdo) ^ 2) ^ 0.5
-        ' On the equator W and the tangent are both zero, so Height is NaN.
-        dblC = dblW / Math.Tan(dblIdo)
+        ' W / tan(latitude), written from the iteration's fixed point so it stays finite on the
+        ' equator, where W and the tangent are both zero.
+        dblC = dblE - dblG * dblE / (1 + (1 - dblE2) * Math.Tan(dblIdo) ^ 2) ^ 0.5
         dblD = dblEa * (1 - dblE2) / (1 + (1 - dblE2) * Math.Tan(dblIdo) ^ 2) ^ 0.5
         dblHeight = dblB * (dblC - dblD)
 
