@@ -3,6 +3,12 @@ Option Explicit On
 Partial Public Class Form13
 	Inherits System.Windows.Forms.Form
 	''' <summary>
+	''' Mode index picked in ComboBox4 (TRX/RX) or ComboBox3 (TX): 0 to 5 are LSB, USB, CW, CW-N, FM, FM-N.
+	''' </summary>
+	Dim _shiftTrx As Integer
+	Dim _shiftRx As Integer
+	Dim _shiftTx As Integer
+	''' <summary>
 	''' Runs on each user move of TrackBar2. Which frequencies change depends on which mode buttons
 	''' are checked.
 	''' </summary>

@@ -36,10 +36,10 @@ Partial Public Class Form13
     Friend WithEvents Button13 As System.Windows.Forms.Button
     Friend WithEvents Button15 As System.Windows.Forms.Button
 
-    Dim Base50MHz As Integer
-    Dim Base144MHz As Integer
-    Dim Base430MHz As Integer
-    Dim Base1200MHz As Integer
+    Const Base50MHz As Integer = 5000000
+    Const Base144MHz As Integer = 14400000
+    Const Base430MHz As Integer = 43000000
+    Const Base1200MHz As Integer = 126000000
     Dim intTrack1 As Integer
     Dim intTrack2 As Integer
 

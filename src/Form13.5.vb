@@ -7,7 +7,7 @@ Partial Public Class Form13
     ''' <summary>
     ''' Serial link used by every command method below. Each byte goes out through Send or Send_I.
     ''' </summary>
-    Dim obj As SerialPortComm
+    Dim obj As New SerialPortComm
     Dim intInterval1 As Integer
     Dim intInterval2 As Integer
 
@@ -575,6 +575,89 @@ Partial Public Class Form13
         obj.Send(Chr(0))
         Nop1()
         obj.Send(Chr(39))
+        Nop1()
+    End Sub
+
+    ''' <summary>
+    ''' Sends the mode stored for the current TRX band with the SAT OFF mode command (M 00 00 00 07).
+    ''' </summary>
+    Private Sub SAT_OFF_MODE_CMD()
+        Dim intMode As Integer = -1
+        If intBAND_trx = 0 Then intMode = intMODE_trx0
+        If intBAND_trx = 1 Then intMode = intMODE_trx1
+        If intBAND_trx = 2 Then intMode = intMODE_trx2
+        If intBAND_trx = 3 Then intMode = intMODE_trx3
+        If intMode = 0 Then SAT_OFF_LSB_SETcmd()
+        If intMode = 1 Then SAT_OFF_USB_SETcmd()
+        If intMode = 2 Then SAT_OFF_CW_SETcmd()
+        If intMode = 3 Then SAT_OFF_CW_N_SETcmd()
+        If intMode = 4 Then SAT_OFF_FM_SETcmd()
+        If intMode = 5 Then SAT_OFF_FM_N_SETcmd()
+    End Sub
+
+    ''' <summary>
+    ''' Sends the mode stored for the current RX band with the SAT RX mode command (M 00 00 00 17).
+    ''' </summary>
+    Private Sub SAT_RX_MODE_CMD()
+        Dim intMode As Integer = -1
+        If intBAND_rx = 0 Then intMode = intMODE_rx0
+        If intBAND_rx = 1 Then intMode = intMODE_rx1
+        If intBAND_rx = 2 Then intMode = intMODE_rx2
+        If intBAND_rx = 3 Then intMode = intMODE_rx3
+        If intMode = 0 Then SendSatRxLsbCommand()
+        If intMode = 1 Then SAT_RX_USB_SETcmd()
+        If intMode = 2 Then SendSatRxCwCommand()
+        If intMode = 3 Then SendSatRxCwNCommand()
+        If intMode = 4 Then SendSatRxFmCommand()
+        If intMode = 5 Then SendSatRxFmNCommand()
+    End Sub
+
+    ''' <summary>
+    ''' Sends the mode stored for the current TX band with the SAT TX mode command (M 00 00 00 27).
+    ''' </summary>
+    Private Sub SAT_TX_MODE_CMD()
+        Dim intMode As Integer = -1
+        If intBAND_tx = 0 Then intMode = intMODE_tx0
+        If intBAND_tx = 1 Then intMode = intMODE_tx1
+        If intBAND_tx = 2 Then intMode = intMODE_tx2
+        If intBAND_tx = 3 Then intMode = intMODE_tx3
+        If intMode = 0 Then SendSatTxLsbCommand()
+        If intMode = 1 Then SAT_TX_USB_SETcmd()
+        If intMode = 2 Then SendSatTxCwCommand()
+        If intMode = 3 Then SendSatTxCwNCommand()
+        If intMode = 4 Then SendSatTxFmCommand()
+        If intMode = 5 Then SendSatTxFmNCommand()
+    End Sub
+
+    ''' <summary>
+    ''' PTT on: 00 00 00 00 08.
+    ''' </summary>
+    Private Sub PTT_ON()
+        obj.Send(Chr(0))
+        Nop1()
+        obj.Send(Chr(0))
+        Nop1()
+        obj.Send(Chr(0))
+        Nop1()
+        obj.Send(Chr(0))
+        Nop1()
+        obj.Send(Chr(8))
+        Nop1()
+    End Sub
+
+    ''' <summary>
+    ''' PTT off: 00 00 00 00 88.
+    ''' </summary>
+    Private Sub PTT_OFF()
+        obj.Send(Chr(0))
+        Nop1()
+        obj.Send(Chr(0))
+        Nop1()
+        obj.Send(Chr(0))
+        Nop1()
+        obj.Send(Chr(0))
+        Nop1()
+        obj.Send_I(136)
         Nop1()
     End Sub
 End Class

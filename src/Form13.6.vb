@@ -382,4 +382,46 @@ Partial Public Class Form13
             If intMODE_rx3 = 5 Then ComboBox4.Text = "FM-N"
         End If
     End Sub
+    ''' <summary>
+    ''' Same mapping for TX, into intTXband and ComboBox3.
+    ''' </summary>
+    Private Sub SAT_TX_MODE_DISP()
+
+        If intBAND_tx = 0 Then
+            intTXband = Base50MHz
+            If intMODE_tx0 = 0 Then ComboBox3.Text = "LSB"
+            If intMODE_tx0 = 1 Then ComboBox3.Text = "USB"
+            If intMODE_tx0 = 2 Then ComboBox3.Text = "CW"
+            If intMODE_tx0 = 3 Then ComboBox3.Text = "CW-N"
+            If intMODE_tx0 = 4 Then ComboBox3.Text = "FM"
+            If intMODE_tx0 = 5 Then ComboBox3.Text = "FM-N"
+        End If
+        If intBAND_tx = 1 Then
+            intTXband = Base144MHz
+            If intMODE_tx1 = 0 Then ComboBox3.Text = "LSB"
+            If intMODE_tx1 = 1 Then ComboBox3.Text = "USB"
+            If intMODE_tx1 = 2 Then ComboBox3.Text = "CW"
+            If intMODE_tx1 = 3 Then ComboBox3.Text = "CW-N"
+            If intMODE_tx1 = 4 Then ComboBox3.Text = "FM"
+            If intMODE_tx1 = 5 Then ComboBox3.Text = "FM-N"
+        End If
+        If intBAND_tx = 2 Then
+            intTXband = Base430MHz
+            If intMODE_tx2 = 0 Then ComboBox3.Text = "LSB"
+            If intMODE_tx2 = 1 Then ComboBox3.Text = "USB"
+            If intMODE_tx2 = 2 Then ComboBox3.Text = "CW"
+            If intMODE_tx2 = 3 Then ComboBox3.Text = "CW-N"
+            If intMODE_tx2 = 4 Then ComboBox3.Text = "FM"
+            If intMODE_tx2 = 5 Then ComboBox3.Text = "FM-N"
+        End If
+        If intBAND_tx = 3 Then
+            intTXband = Base1200MHz
+            If intMODE_tx3 = 0 Then ComboBox3.Text = "LSB"
+            If intMODE_tx3 = 1 Then ComboBox3.Text = "USB"
+            If intMODE_tx3 = 2 Then ComboBox3.Text = "CW"
+            If intMODE_tx3 = 3 Then ComboBox3.Text = "CW-N"
+            If intMODE_tx3 = 4 Then ComboBox3.Text = "FM"
+            If intMODE_tx3 = 5 Then ComboBox3.Text = "FM-N"
+        End If
+    End Sub
 End Class

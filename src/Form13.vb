@@ -4,6 +4,8 @@ Option Explicit On
 Partial Public Class Form13
 	Inherits System.Windows.Forms.Form
 	
+	Public Opener As System.Windows.Forms.Form
+	Dim frmForm1 As Form1
 	
 	Private Sub Form13_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
