@@ -107,18 +107,18 @@
         'Label10
         '
         Me.Label10.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label10.Location = New System.Drawing.Point(84, 44)
+        Me.Label10.Location = New System.Drawing.Point(94, 44)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(28, 10)
+        Me.Label10.Size = New System.Drawing.Size(30, 12)
         Me.Label10.TabIndex = 2
         Me.Label10.Text = "MHz"
         '
         'Label16
         '
         Me.Label16.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label16.Location = New System.Drawing.Point(124, 44)
+        Me.Label16.Location = New System.Drawing.Point(132, 44)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(28, 10)
+        Me.Label16.Size = New System.Drawing.Size(30, 12)
         Me.Label16.TabIndex = 3
         Me.Label16.Text = "kHz"
         '
@@ -144,18 +144,18 @@
         'Label12
         '
         Me.Label12.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label12.Location = New System.Drawing.Point(84, 162)
+        Me.Label12.Location = New System.Drawing.Point(94, 162)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(28, 10)
+        Me.Label12.Size = New System.Drawing.Size(30, 12)
         Me.Label12.TabIndex = 6
         Me.Label12.Text = "MHz"
         '
         'Label22
         '
         Me.Label22.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label22.Location = New System.Drawing.Point(124, 162)
+        Me.Label22.Location = New System.Drawing.Point(132, 162)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(28, 10)
+        Me.Label22.Size = New System.Drawing.Size(30, 12)
         Me.Label22.TabIndex = 7
         Me.Label22.Text = "kHz"
         '
