@@ -137,7 +137,7 @@ Public Class Form18
 
         ' The count starts at 10 and goes back to 10 after a good read. At the 500 ms interval,
         ' the error shows after 11 misses in a row, about 5.5 seconds.
-        If str1 = "" Or Val(str1) = 0 Then
+        If Mid(str1, 1, 2) <> "AZ" Then
             intERRcount = intERRcount - 1
             If intERRcount < 0 Then
                 Label7.Text = "RS-232C Err18"

@@ -1,0 +1,148 @@
+''' <summary>
+''' ローテーターのダイアログを、COM4(GARTAFEN.INI の CS232PRT)の pty につないだ機器の代わり
+''' (socat + devices.exe)に対して動かし、機器が受け取ったコマンドとダイアログの表示を確かめる。
+''' </summary>
+Public Class RotatorTests
+    Implements IDisposable
+
+    Private proc As Process
+    Private lstLog As New List(Of String)
+
+    Private Sub Attach(ByVal strDev As String)
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        ini.SetIniString("CS232SET", "CS232PRT", "COM4")
+        ini.SetIniString("FUN232RT", "RTYPE", "0")
+        IO.File.Delete("COM4")
+        proc = New Process
+        proc.StartInfo = New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM4 EXEC:""mono devices.exe " & strDev & """")
+        proc.StartInfo.UseShellExecute = False
+        proc.StartInfo.RedirectStandardError = True
+        AddHandler proc.ErrorDataReceived, Sub(s, e)
+                                               SyncLock lstLog
+                                                   If e.Data IsNot Nothing Then lstLog.Add(e.Data)
+                                               End SyncLock
+                                           End Sub
+        proc.Start()
+        proc.BeginErrorReadLine()
+        Pump(3000, Function() IO.File.Exists("COM4"))
+    End Sub
+
+    ' 機器が受け取ったコマンド(devices.exe の表示 "機器 < コマンド")
+    Private Function Got(ByVal str As String) As Boolean
+        SyncLock lstLog
+            Return lstLog.Exists(Function(l) l.EndsWith(" < " & str))
+        End SyncLock
+    End Function
+
+    ' フォームのタイマーを動かしながら、cond が成り立つか ms が過ぎるまで待つ
+    Private Sub Pump(ByVal ms As Integer, Optional ByVal cond As Func(Of Boolean) = Nothing)
+        Dim datEnd As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do While DateTime.Now < datEnd AndAlso (cond Is Nothing OrElse Not cond())
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ' SIGTERM なら socat は機器の代わりも止め、リンクを消す
+        If proc IsNot Nothing Then Process.Start("kill", CStr(proc.Id)).WaitForExit()
+    End Sub
+
+    <Fact>
+    Public Sub Form37ShowsPolledPosition()
+        Attach("gs232b")
+        Dim f As New Form37
+        f.Opener = New Form1
+        f.Show()
+        Pump(2000, Function() f.Label3.Text = "180°")
+        Assert.Equal("180°", f.Label3.Text)
+        Assert.Equal("  0°", f.Label4.Text)
+        Assert.Equal("", f.Label5.Text)
+        Assert.True(Got("P36") And Got("VA0") And Got("VE0") And Got("C2"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Form25ShowsPolledPosition()
+        Attach("fun232")
+        Dim f As New Form25
+        f.Opener = New Form1
+        f.Show()
+        Pump(2000, Function() f.Label3.Text = "180°")
+        Assert.Equal("180°", f.Label3.Text)
+        Assert.Equal("  0°", f.Label4.Text)
+        Assert.True(Got("P36") And Got("ZN") And Got("C2"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Form34TracksSatelliteThenSunAzimuthOnly()
+        Attach("gs232b")
+        Dim frm1 As New Form1
+        frm1.dblStaAZdeg_0 = 150
+        frm1.dblStaELdeg_0 = 30
+        intADJaz = 5
+        intADJel = 0
+        strStName = New String() {"AO-7"}
+        intSTid = 0
+        Dim f As New Form34
+        f.Opener = frm1
+        f.Show()
+        f.Button1.PerformClick()
+        Pump(3000, Function() Val(f.Label3.Text) < 180 And Val(f.Label4.Text) > 0)
+        Assert.InRange(Val(f.Label3.Text), 155, 179)
+        Assert.InRange(Val(f.Label4.Text), 1, 30)
+        Assert.Equal("AO-7", f.Label6.Text)
+        Assert.True(Got("W155 030"))
+        f.Button2.PerformClick()
+        dblSunAZrad = 200 * dblRad
+        f.RadioButton3.Checked = True
+        f.RadioButton5.Checked = True
+        f.Button1.PerformClick()
+        Pump(1000, Function() Got("M205"))
+        Assert.True(Got("S") And Got("M205"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Form18ShowsOffsetReadingsWithoutError()
+        Attach("cs232")
+        Dim f As New Form18
+        f.Opener = New Form1
+        f.Show()
+        f.Button1.PerformClick()
+        Pump(6500)
+        Assert.Equal("AZ=+0180+0180 EL=+0000+0000", f.Label1.Text)
+        Assert.Equal("", f.Label7.Text)
+        Assert.True(Got("O2"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Form26ShowsOffsetReadings()
+        Attach("fun232")
+        Dim f As New Form26
+        f.Opener = New Form1
+        f.Show()
+        Pump(2000, Function() f.Label1.Text <> "")
+        Assert.Equal("AZ180 180 EL000 000", f.Label1.Text)
+        Assert.True(Got("VA0") And Got("O2"))
+        f.Close()
+        Pump(500, Function() Got("S"))
+        Assert.True(Got("S"))
+    End Sub
+
+    <Fact>
+    Public Sub Form19ShowsFullScaleReadings()
+        Attach("cs232")
+        Dim f As New Form19
+        f.Opener = New Form1
+        f.Show()
+        f.Button1.PerformClick()
+        Pump(2000, Function() f.Label1.Text.StartsWith("+"))
+        Assert.Equal("+0180+0000", f.Label1.Text)
+        Assert.True(Got("F2"))
+        f.Close()
+    End Sub
+
+End Class
