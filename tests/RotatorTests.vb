@@ -145,4 +145,32 @@ Public Class RotatorTests
         f.Close()
     End Sub
 
+    ' 北緯 78 度では AO-07(傾斜 102 度、周期約 115 分)のパスが 2 時間以内にある
+    <Fact>
+    Public Sub Form8FindsNextPassTransfersProgramAndShowsProgress()
+        Attach("cs232")
+        MYLOGdeg = 15.6 : MYLATdeg = 78.2 : MYALT = 10 : intMYLOG = 0 : intMYLAT = 0
+        LoadElements()
+        intSTid = 1
+        intADJaz = 0
+        intADJel = 0
+        Dim f As New Form8
+        f.Opener = New Form1
+        f.Show()
+        f.ComboBox1.SelectedIndex = 8
+        f.ComboBox2.SelectedIndex = 1
+        f.Button1.PerformClick()
+        Assert.True(f.Button3.Enabled)
+        Assert.Equal("30 秒", f.Label10.Text)
+        f.Button3.PerformClick()
+        Pump(2000, Function() Val(f.Label28.Text) > 0)
+        Dim strW As String = lstLog.Find(Function(l) l.StartsWith("cs232 < W030 "))
+        Assert.NotNull(strW)
+        Assert.True(Got("T"))
+        Assert.Equal("+0001", f.Label28.Text)
+        Assert.Equal(Format(Val(Mid(strW, strW.IndexOf("(") + 2)), "+0000"), f.Label29.Text)
+        Assert.True(f.GroupBox3.Enabled)
+        f.Close()
+    End Sub
+
 End Class

@@ -38,7 +38,7 @@ Module Cs232
         Do
             Dim str As String = ReadLine()
             If str Is Nothing Then Exit Do
-            Log("cs232 < " & If(str.Length > 60, str.Substring(0, 60) & "…(" & str.Length & " 文字)", str))
+            Log("cs232 < " & If(str.Length > 60, str.Substring(0, 60) & " ... (" & str.Split(" "c).Length \ 2 & " 点)", str))
             SyncLock rot
                 If str.StartsWith("W") Then
                     Dim strF() As String = str.Substring(1).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
