@@ -285,7 +285,7 @@ Partial Public Class Form13
         Nop1()
         obj.Send(Chr(0))
         Nop1()
-        obj.Send(Chr(&H80))
+        obj.Send_I(128)
         Nop1()
     End Sub
 

@@ -3,50 +3,7 @@
 ''' (socat + devices.exe)に対して動かし、機器が受け取ったコマンドとダイアログの表示を確かめる。
 ''' </summary>
 Public Class RotatorTests
-    Implements IDisposable
-
-    Private proc As Process
-    Private lstLog As New List(Of String)
-
-    Private Sub Attach(ByVal strDev As String)
-        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
-        ini.SetIniString("CS232SET", "CS232PRT", "COM4")
-        ini.SetIniString("FUN232RT", "RTYPE", "0")
-        IO.File.Delete("COM4")
-        proc = New Process
-        proc.StartInfo = New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM4 EXEC:""mono devices.exe " & strDev & """")
-        proc.StartInfo.UseShellExecute = False
-        proc.StartInfo.RedirectStandardError = True
-        AddHandler proc.ErrorDataReceived, Sub(s, e)
-                                               SyncLock lstLog
-                                                   If e.Data IsNot Nothing Then lstLog.Add(e.Data)
-                                               End SyncLock
-                                           End Sub
-        proc.Start()
-        proc.BeginErrorReadLine()
-        Pump(3000, Function() IO.File.Exists("COM4"))
-    End Sub
-
-    ' 機器が受け取ったコマンド(devices.exe の表示 "機器 < コマンド")
-    Private Function Got(ByVal str As String) As Boolean
-        SyncLock lstLog
-            Return lstLog.Exists(Function(l) l.EndsWith(" < " & str))
-        End SyncLock
-    End Function
-
-    ' フォームのタイマーを動かしながら、cond が成り立つか ms が過ぎるまで待つ
-    Private Sub Pump(ByVal ms As Integer, Optional ByVal cond As Func(Of Boolean) = Nothing)
-        Dim datEnd As DateTime = DateTime.Now.AddMilliseconds(ms)
-        Do While DateTime.Now < datEnd AndAlso (cond Is Nothing OrElse Not cond())
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        ' SIGTERM なら socat は機器の代わりも止め、リンクを消す
-        If proc IsNot Nothing Then Process.Start("kill", CStr(proc.Id)).WaitForExit()
-    End Sub
+    Inherits StandInTests
 
     <Fact>
     Public Sub Form37ShowsPolledPosition()

@@ -1,8 +1,8 @@
 ' FT-736 の CAT の代わり(機器の代用品)。
 ' Form13 が CAT ポートへ書く 5 バイトのブロック(P1 P2 P3 P4 命令)を標準入力から受け、
 ' 解読して無線機の状態(CAT、SAT、周波数、モード、PTT)を持ち、受けたブロックごとに
-' その内容を標準エラーへ 1 行書く。実機と同じく何も返さない(Form13 は読まない)。
-' CAT OFF の間は CAT ON 以外の命令を無視する(行には「無視」と書く)。
+' その内容を標準エラーへ 1 行書く(「ft736 [バイト] < 内容」)。実機と同じく何も返さない(Form13 は読まない)。
+' CAT OFF の間は CAT ON 以外の命令を無視する(行の終わりにそう書く)。
 Module Ft736
 
     Dim booCAT As Boolean
@@ -16,46 +16,42 @@ Module Ft736
     Dim strTXmode As String = "-"
 
     Public Sub Run()
-        Dim stdin As System.IO.Stream = Console.OpenStandardInput()
-        Dim buf(255) As Byte
         Dim blk(4) As Byte
         Dim intN As Integer = 0
-        Dim intLen As Integer
         Do
-            intLen = stdin.Read(buf, 0, buf.Length)
-            If intLen <= 0 Then Exit Do
-            For i As Integer = 0 To intLen - 1
-                blk(intN) = buf(i)
-                intN = intN + 1
-                If intN = 5 Then
-                    Console.Error.WriteLine(Decode(blk))
-                    intN = 0
-                End If
-            Next
+            Dim intB As Integer = inp.ReadByte()
+            If intB < 0 Then Exit Do
+            blk(intN) = CByte(intB)
+            intN = intN + 1
+            If intN = 5 Then
+                Log(Decode(blk))
+                intN = 0
+            End If
         Loop
     End Sub
 
-    ' 1 ブロックを状態に反映し、ログの 1 行を返す
+    ' 1 ブロックを状態に反映し、ログの 1 行を返す。例「ft736 [14 51 23 45 01] < FREQ 145.123.45」
     Function Decode(ByVal b() As Byte) As String
-        Dim strHex As String = BitConverter.ToString(b).Replace("-", " ")
         Dim strTxt As String
-        If b(4) <> &H0 And booCAT = False Then Return strHex & " : 無視 (CAT OFF)"
+        ' CAT OFF の間は CAT ON のほかは状態を変えない
+        Dim booRun As Boolean = (b(4) = &H0 Or booCAT)
         Select Case b(4)
-            Case &H0 : booCAT = True : strTxt = "CAT ON"
-            Case &H80 : booCAT = False : strTxt = "CAT OFF"
-            Case &HE : booSAT = True : strTxt = "SAT ON"
-            Case &H8E : booSAT = False : strTxt = "SAT OFF"
-            Case &H1 : strFREQ = FreqText(b) : strTxt = "FREQ " & strFREQ
-            Case &H1E : strRXf = FreqText(b) : strTxt = "SAT RX FREQ " & strRXf
-            Case &H2E : strTXf = FreqText(b) : strTxt = "SAT TX FREQ " & strTXf
-            Case &H7 : strMODE = ModeText(b(0)) : strTxt = "MODE " & strMODE
-            Case &H17 : strRXmode = ModeText(b(0)) : strTxt = "SAT RX MODE " & strRXmode
-            Case &H27 : strTXmode = ModeText(b(0)) : strTxt = "SAT TX MODE " & strTXmode
-            Case &H8 : booPTT = True : strTxt = "PTT ON"
-            Case &H88 : booPTT = False : strTxt = "PTT OFF"
-            Case Else : strTxt = "不明な命令"
+            Case &H0 : strTxt = "CAT ON" : booCAT = True
+            Case &H80 : strTxt = "CAT OFF" : booCAT = False
+            Case &HE : strTxt = "SAT ON" : If booRun Then booSAT = True
+            Case &H8E : strTxt = "SAT OFF" : If booRun Then booSAT = False
+            Case &H1 : strTxt = "FREQ " & FreqText(b) : If booRun Then strFREQ = FreqText(b)
+            Case &H1E : strTxt = "SAT RX FREQ " & FreqText(b) : If booRun Then strRXf = FreqText(b)
+            Case &H2E : strTxt = "SAT TX FREQ " & FreqText(b) : If booRun Then strTXf = FreqText(b)
+            Case &H7 : strTxt = "MODE " & ModeText(b(0)) : If booRun Then strMODE = ModeText(b(0))
+            Case &H17 : strTxt = "SAT RX MODE " & ModeText(b(0)) : If booRun Then strRXmode = ModeText(b(0))
+            Case &H27 : strTxt = "SAT TX MODE " & ModeText(b(0)) : If booRun Then strTXmode = ModeText(b(0))
+            Case &H8 : strTxt = "PTT ON" : If booRun Then booPTT = True
+            Case &H88 : strTxt = "PTT OFF" : If booRun Then booPTT = False
+            Case Else : strTxt = "unknown"
         End Select
-        Return strHex & " : " & strTxt
+        If Not booRun Then strTxt = strTxt & " (ignored: CAT OFF)"
+        Return "ft736 [" & BitConverter.ToString(b).Replace("-", " ") & "] < " & strTxt
     End Function
 
     ' 4 バイトの BCD(10 Hz 単位、先頭バイトの上位は 0〜12)を「145.123.45」の形にする
@@ -78,7 +74,7 @@ Module Ft736
             Case &H8 : Return "FM"
             Case &H88 : Return "FM-N"
         End Select
-        Return "不明(" & Hex(b) & ")"
+        Return "unknown mode " & Hex(b)
     End Function
 
 End Module

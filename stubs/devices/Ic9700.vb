@@ -5,7 +5,8 @@
 ' 16 5A 00/01 サテライトモード OFF/ON、16 5A 読み出し、1A 05 01 27 00/01 トランシーブ OFF/ON、
 ' 03 周波数の読み出し、05 周波数の設定(BCD 5 バイト、下の桁から)、04 モードの読み出し。
 ' MAIN と SUB はそれぞれの周波数とモードを持ち、03/04/05 は選択中のバンドに働く。
-' それ以外の命令には NG(FA)を返す。受けたフレームと応答を標準エラーへ 1 行ずつ書く。
+' それ以外の命令には NG(FA)を返す。受けたフレームごとに標準エラーへ 1 行書く
+' (「ic9700 [応答 状態] < 受けたフレーム」)。
 Module Ic9700
 
     Dim lngFREQ() As Long = {145800000, 435600000}   'MAIN, SUB の周波数(Hz)
@@ -15,27 +16,21 @@ Module Ic9700
     Dim booTRC As Boolean = True
 
     Public Sub Run()
-        Dim stdin As System.IO.Stream = Console.OpenStandardInput()
-        Dim stdout As System.IO.Stream = Console.OpenStandardOutput()
-        Dim buf(255) As Byte
         Dim frm As New List(Of Byte)
-        Dim intLen As Integer
         Do
-            intLen = stdin.Read(buf, 0, buf.Length)
-            If intLen <= 0 Then Exit Do
-            For i As Integer = 0 To intLen - 1
-                ' FE から FD までを 1 フレームとする
-                If frm.Count > 0 Or buf(i) = &HFE Then frm.Add(buf(i))
-                If buf(i) = &HFD And frm.Count > 0 Then
-                    Dim ans() As Byte = Answer(frm.ToArray())
-                    If ans IsNot Nothing Then
-                        stdout.Write(ans, 0, ans.Length)
-                        stdout.Flush()
-                    End If
-                    Console.Error.WriteLine(Hex2(frm.ToArray()) & " -> " & If(ans Is Nothing, "(宛先違い)", Hex2(ans)) & State())
-                    frm.Clear()
+            Dim intB As Integer = inp.ReadByte()
+            If intB < 0 Then Exit Do
+            ' FE から FD までを 1 フレームとする
+            If frm.Count > 0 Or intB = &HFE Then frm.Add(CByte(intB))
+            If intB = &HFD And frm.Count > 0 Then
+                Dim ans() As Byte = Answer(frm.ToArray())
+                If ans IsNot Nothing Then
+                    outp.Write(ans, 0, ans.Length)
+                    outp.Flush()
                 End If
-            Next
+                Log("ic9700 [" & If(ans Is Nothing, "not for A2", Hex2(ans)) & State() & "] < " & Hex2(frm.ToArray()))
+                frm.Clear()
+            End If
         Loop
     End Sub
 
@@ -77,10 +72,10 @@ Module Ic9700
         Return ans.ToArray()
     End Function
 
-    ' ログに添える状態。例「  MAIN* 145.800.000 USB / SUB 435.600.000 LSB / SAT OFF」
+    ' ログに添える状態。例「 MAIN* 145.800.000 USB / SUB 435.600.000 LSB / SAT OFF」
     Function State() As String
         Dim strM() As String = {"LSB", "USB", "AM", "CW", "RTTY", "FM"}
-        Dim strS As String = " "
+        Dim strS As String = ""
         For i As Integer = 0 To 1
             strS = strS & " " & If(i = 0, "MAIN", "/ SUB") & If(intBand = i, "*", "") & " " & lngFREQ(i) \ 1000000 & "." & Format(lngFREQ(i) \ 1000 Mod 1000, "000") & "." & Format(lngFREQ(i) Mod 1000, "000") & " " & strM(bytMODE(i))
         Next

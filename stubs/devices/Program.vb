@@ -12,8 +12,10 @@ Module Program
             Case "cs232" : Cs232.Run()
             Case "gs232b" : Gs232.Run(False)
             Case "fun232" : Gs232.Run(True)
+            Case "ft736" : Ft736.Run()
+            Case "ic9700" : Ic9700.Run()
             Case Else
-                Console.Error.WriteLine("使い方: mono devices.exe cs232|gs232b|fun232")
+                Console.Error.WriteLine("使い方: mono devices.exe cs232|gs232b|fun232|ft736|ic9700")
                 Return 2
         End Select
         Return 0

@@ -1,0 +1,82 @@
+''' <summary>
+''' 無線機のダイアログ(Form13 FT-736、Form40 IC-9700)を、COM3(GARTAFEN.INI の CATPRT)の pty に
+''' つないだ機器の代わりに対して動かし、機器が受け取ったフレームとダイアログの周波数の表示を確かめる。
+''' </summary>
+Public Class RadioTests
+    Inherits StandInTests
+
+    <Fact>
+    Public Sub Form13SetsBandModeFrequenciesAndFollowsDoppler()
+        Attach("ft736")
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        For Each strK As String In {"TRX_MHZ", "TRX_KHZ", "RX_MHZ", "RX_KHZ", "TX_MHZ", "TX_KHZ", "TRX_TRACKB2_", "RX_TRACKB2_", "TX_TRACKB1_", "MODE_TRX", "MODE_RX", "MODE_TX"}
+            For i As Integer = 0 To 3
+                ini.SetIniString("DOPPLER", strK & i, "0")
+            Next
+        Next
+        ini.SetIniString("DOPPLER", "TX_TRACKB1_1", "5000")
+        ini.SetIniString("DOPPLER", "SCROL_MIN", "-10000")
+        ini.SetIniString("DOPPLER", "BAND_TRX", "1")
+        ini.SetIniString("DOPPLER", "BAND_RX", "2")
+        ini.SetIniString("DOPPLER", "BAND_TX", "1")
+        dblRSpeed = 3000
+        Dim f As New Form13
+        f.Opener = New Form1
+        f.Show()
+        f.Button1.PerformClick()
+        f.Button12.PerformClick()
+        f.Button5.PerformClick()
+        Assert.Equal("430.100.00", f.Label11.Text)
+        ' スライダーを動かしたときと同じく Value を変えて Scroll を起こす
+        f.TrackBar2.Value = -1234
+        GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TrackBar2, {EventArgs.Empty})
+        Assert.Equal("430.112.34", f.Label11.Text)
+        f.ComboBox4.SelectedIndex = 4
+        f.RadioButton4.Checked = True
+        Assert.Equal("430.000.00", f.Label11.Text)
+        Assert.Equal("144.050.00", f.Label3.Text)
+        ' 補正を入れてから距離変化率が 1000 m/s 減ると、受信は +1.45 kHz、送信は -0.49 kHz
+        Pump(1100)
+        f.Button13.PerformClick()
+        dblRSpeed = 2000
+        Pump(1500, Function() Got("SAT TX FREQ 144.049.51"))
+        Assert.Equal("430.001.45", f.Label11.Text)
+        Assert.Equal("144.049.51", f.Label3.Text)
+        f.Close()
+        Pump(200)
+        Assert.True(Got("CAT ON") And Got("FREQ 430.100.00") And Got("FREQ 430.112.34") And Got("MODE FM") And Got("SAT ON"))
+        Assert.True(Got("SAT RX FREQ 430.001.45") And Got("SAT TX FREQ 144.049.51") And Got("CAT OFF"))
+    End Sub
+
+    <Fact>
+    Public Sub Form40ReadsBandsSwitchesSatelliteAndStepsBothBands()
+        Attach("ic9700")
+        strStName = New String() {"AO-7"}
+        intSTid = 0
+        dblRSpeed = 3000
+        Dim f As New Form40
+        f.Opener = New Form1
+        f.Show()
+        f.Button1.PerformClick()
+        Assert.Equal("145.800.00", f.Label11.Text)
+        Assert.Equal("USB", f.Label6.Text)
+        Assert.Equal("435.600.00", f.Label3.Text)
+        Assert.Equal("LSB", f.Label7.Text)
+        Assert.True(Got("FEFEA2E01A05012700FD") And Got("FEFEA2E007D201FD") And Got("FEFEA2E003FD"))
+        f.Button12.PerformClick()
+        Assert.True(Got("FEFEA2E0165A01FD"))
+        ' 最初の補正の刻みで基準を取り、距離変化率が 1000 m/s 減ると MAIN +490 Hz、SUB -1450 Hz
+        f.Button13.PerformClick()
+        Pump(2500, Function() f.Label13.Text.EndsWith("kHz"))
+        dblRSpeed = 2000
+        Pump(2500, Function() Got("FEFEA2E0055085594304FD"))
+        Pump(500, Function() f.Label11.Text = "145.800.49")
+        Assert.True(Got("FEFEA2E0059004804501FD"))
+        Assert.Equal("145.800.49", f.Label11.Text)
+        Assert.Equal("435.598.55", f.Label3.Text)
+        f.Close()
+        Pump(200)
+        Assert.True(Got("FEFEA2E0165A00FD") And Got("FEFEA2E01A05012701FD"))
+    End Sub
+
+End Class

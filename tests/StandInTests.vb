@@ -1,0 +1,57 @@
+''' <summary>
+''' 機器の代わり(socat + devices.exe)を GARTAFEN.INI のポート名の pty につなぐテストの土台。
+''' ローテーターは [CS232SET] CS232PRT = COM4、無線機(ft736, ic9700)は [CATSET] CATPRT = COM3。
+''' </summary>
+Public MustInherit Class StandInTests
+    Implements IDisposable
+
+    Protected proc As Process
+    Protected lstLog As New List(Of String)
+
+    Protected Sub Attach(ByVal strDev As String)
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        Dim strPort As String = "COM4"
+        If strDev = "ft736" Or strDev = "ic9700" Then
+            strPort = "COM3"
+            ini.SetIniString("CATSET", "CATPRT", strPort)
+        Else
+            ini.SetIniString("CS232SET", "CS232PRT", strPort)
+            ini.SetIniString("FUN232RT", "RTYPE", "0")
+        End If
+        IO.File.Delete(strPort)
+        proc = New Process
+        proc.StartInfo = New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & strPort & " EXEC:""mono devices.exe " & strDev & """")
+        proc.StartInfo.UseShellExecute = False
+        proc.StartInfo.RedirectStandardError = True
+        AddHandler proc.ErrorDataReceived, Sub(s, e)
+                                               SyncLock lstLog
+                                                   If e.Data IsNot Nothing Then lstLog.Add(e.Data)
+                                               End SyncLock
+                                           End Sub
+        proc.Start()
+        proc.BeginErrorReadLine()
+        Pump(3000, Function() IO.File.Exists(strPort))
+    End Sub
+
+    ' 機器が受け取ったコマンド(devices.exe の表示 "機器 < コマンド")
+    Protected Function Got(ByVal str As String) As Boolean
+        SyncLock lstLog
+            Return lstLog.Exists(Function(l) l.EndsWith(" < " & str))
+        End SyncLock
+    End Function
+
+    ' フォームのタイマーを動かしながら、cond が成り立つか ms が過ぎるまで待つ
+    Protected Sub Pump(ByVal ms As Integer, Optional ByVal cond As Func(Of Boolean) = Nothing)
+        Dim datEnd As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do While DateTime.Now < datEnd AndAlso (cond Is Nothing OrElse Not cond())
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ' SIGTERM なら socat は機器の代わりも止め、リンクを消す
+        If proc IsNot Nothing Then Process.Start("kill", CStr(proc.Id)).WaitForExit()
+    End Sub
+
+End Class
