@@ -16,7 +16,6 @@ Public Class Form1Tests
     Private Function Snap(ByVal f As Form1) As Bitmap
         Snap = New Bitmap(721, 361)
         f.PictureBox1.DrawToBitmap(Snap, New Rectangle(0, 0, 721, 361))
-        Snap.Save("/tmp/f1/snap" & Now.Ticks & ".png")
     End Function
 
     ''' <summary>
@@ -109,7 +108,6 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub CheckBoxesAndRadioButtonsChangeTheMap()
-        strStName = New String() {"TEST"} : intSTid = 0 'TEMP
         Dim f As New Form1
         f.Show()
         f.Timer1.Enabled = False
