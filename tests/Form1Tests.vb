@@ -7,7 +7,7 @@ Public Class Form1Tests
     Private Shared ReadOnly RotatorSet() As Integer = {4, 11, 13, 15, 18, 20, 22, 23, 24, 25, 29, 34}
 
     Private Function Item(ByVal f As Form1, ByVal n As Integer) As MenuItem
-        Return CallByName(f, "MenuItem" & n, CallType.Get)
+        Return f.GetType().GetProperty("MenuItem" & n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f, Nothing)
     End Function
 
     ''' <summary>
