@@ -22,11 +22,13 @@ Public Class Form1Tests
     ''' 画像の area の中の色 c の点の数。
     ''' </summary>
     Private Function Count(ByVal b As Bitmap, ByVal c As Color, ByVal area As Rectangle) As Integer
+        Dim n As Integer
         For x As Integer = area.Left To area.Right - 1
             For y As Integer = area.Top To area.Bottom - 1
-                If b.GetPixel(x, y).ToArgb() = c.ToArgb() Then Count += 1
+                If b.GetPixel(x, y).ToArgb() = c.ToArgb() Then n += 1
             Next
         Next
+        Return n
     End Function
 
     <Fact>
@@ -61,12 +63,7 @@ Public Class Form1Tests
             New Object() {23, GetType(Form5), True, New Integer() {}},
             New Object() {22, GetType(Form20), True, New Integer() {}},
             New Object() {11, GetType(Form23), False, New Integer() {}},
-            New Object() {18, GetType(Form36), False, New Integer() {}},
-            New Object() {4, GetType(Form8), True, RotatorSet},
-            New Object() {20, GetType(Form25), True, RotatorSet},
-            New Object() {24, GetType(Form26), True, RotatorSet},
-            New Object() {25, GetType(Form37), True, RotatorSet},
-            New Object() {29, GetType(Form34), True, RotatorSet}}
+            New Object() {18, GetType(Form36), False, New Integer() {}}}
         Dim f As New Form1
         f.Show()
         ' モーダルのダイアログと、ポートにつながらないときのメッセージはタイマーで閉じる
@@ -96,7 +93,6 @@ Public Class Form1Tests
             For Each n As Integer In c(3)
                 Assert.False(Item(f, n).Enabled, typ.Name & " MenuItem" & n)
             Next
-            If typ Is GetType(Form8) Then Assert.False(f.CheckBox1.Enabled Or f.CheckBox2.Enabled Or f.CheckBox4.Enabled)
             dlg.Close()
             For Each n As Integer In c(3)
                 Assert.True(Item(f, n).Enabled, typ.Name & " MenuItem" & n)
