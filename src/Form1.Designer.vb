@@ -245,9 +245,9 @@ Partial Class Form1
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(740, 14)
+        Me.Label1.Location = New System.Drawing.Point(740, 12)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(76, 18)
+        Me.Label1.Size = New System.Drawing.Size(76, 22)
         Me.Label1.TabIndex = 1
         Me.Label1.Text = "衛星"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -255,18 +255,18 @@ Partial Class Form1
         'Label2
         '
         Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label2.Location = New System.Drawing.Point(820, 14)
+        Me.Label2.Location = New System.Drawing.Point(820, 12)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(160, 18)
+        Me.Label2.Size = New System.Drawing.Size(160, 22)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = ""
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(740, 38)
+        Me.Label3.Location = New System.Drawing.Point(740, 40)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(76, 18)
+        Me.Label3.Size = New System.Drawing.Size(76, 22)
         Me.Label3.TabIndex = 3
         Me.Label3.Text = "日付(JST)"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -274,18 +274,18 @@ Partial Class Form1
         'Label4
         '
         Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label4.Location = New System.Drawing.Point(820, 38)
+        Me.Label4.Location = New System.Drawing.Point(820, 40)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(160, 18)
+        Me.Label4.Size = New System.Drawing.Size(160, 22)
         Me.Label4.TabIndex = 4
         Me.Label4.Text = ""
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(740, 62)
+        Me.Label5.Location = New System.Drawing.Point(740, 68)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(76, 18)
+        Me.Label5.Size = New System.Drawing.Size(76, 22)
         Me.Label5.TabIndex = 5
         Me.Label5.Text = "UTC"
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -293,18 +293,18 @@ Partial Class Form1
         'Label6
         '
         Me.Label6.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label6.Location = New System.Drawing.Point(820, 62)
+        Me.Label6.Location = New System.Drawing.Point(820, 68)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(160, 18)
+        Me.Label6.Size = New System.Drawing.Size(160, 22)
         Me.Label6.TabIndex = 6
         Me.Label6.Text = ""
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(740, 86)
+        Me.Label7.Location = New System.Drawing.Point(740, 96)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(76, 18)
+        Me.Label7.Size = New System.Drawing.Size(76, 22)
         Me.Label7.TabIndex = 7
         Me.Label7.Text = "方位角(度)"
         Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -312,18 +312,18 @@ Partial Class Form1
         'Label8
         '
         Me.Label8.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label8.Location = New System.Drawing.Point(820, 86)
+        Me.Label8.Location = New System.Drawing.Point(820, 96)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(160, 18)
+        Me.Label8.Size = New System.Drawing.Size(160, 22)
         Me.Label8.TabIndex = 8
         Me.Label8.Text = ""
         Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label9
         '
-        Me.Label9.Location = New System.Drawing.Point(740, 110)
+        Me.Label9.Location = New System.Drawing.Point(740, 124)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(76, 18)
+        Me.Label9.Size = New System.Drawing.Size(76, 22)
         Me.Label9.TabIndex = 9
         Me.Label9.Text = "仰角(度)"
         Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -331,18 +331,18 @@ Partial Class Form1
         'Label10
         '
         Me.Label10.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label10.Location = New System.Drawing.Point(820, 110)
+        Me.Label10.Location = New System.Drawing.Point(820, 124)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(160, 18)
+        Me.Label10.Size = New System.Drawing.Size(160, 22)
         Me.Label10.TabIndex = 10
         Me.Label10.Text = ""
         Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label11
         '
-        Me.Label11.Location = New System.Drawing.Point(740, 134)
+        Me.Label11.Location = New System.Drawing.Point(740, 152)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(76, 18)
+        Me.Label11.Size = New System.Drawing.Size(76, 22)
         Me.Label11.TabIndex = 11
         Me.Label11.Text = "距離(km)"
         Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -350,18 +350,18 @@ Partial Class Form1
         'Label12
         '
         Me.Label12.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label12.Location = New System.Drawing.Point(820, 134)
+        Me.Label12.Location = New System.Drawing.Point(820, 152)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(160, 18)
+        Me.Label12.Size = New System.Drawing.Size(160, 22)
         Me.Label12.TabIndex = 12
         Me.Label12.Text = ""
         Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label13
         '
-        Me.Label13.Location = New System.Drawing.Point(740, 158)
+        Me.Label13.Location = New System.Drawing.Point(740, 180)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(76, 18)
+        Me.Label13.Size = New System.Drawing.Size(76, 22)
         Me.Label13.TabIndex = 13
         Me.Label13.Text = "高度(km)"
         Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -369,18 +369,18 @@ Partial Class Form1
         'Label14
         '
         Me.Label14.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label14.Location = New System.Drawing.Point(820, 158)
+        Me.Label14.Location = New System.Drawing.Point(820, 180)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(160, 18)
+        Me.Label14.Size = New System.Drawing.Size(160, 22)
         Me.Label14.TabIndex = 14
         Me.Label14.Text = ""
         Me.Label14.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label15
         '
-        Me.Label15.Location = New System.Drawing.Point(740, 182)
+        Me.Label15.Location = New System.Drawing.Point(740, 208)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(76, 18)
+        Me.Label15.Size = New System.Drawing.Size(76, 22)
         Me.Label15.TabIndex = 15
         Me.Label15.Text = "緯度(度)"
         Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -388,18 +388,18 @@ Partial Class Form1
         'Label16
         '
         Me.Label16.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label16.Location = New System.Drawing.Point(820, 182)
+        Me.Label16.Location = New System.Drawing.Point(820, 208)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(160, 18)
+        Me.Label16.Size = New System.Drawing.Size(160, 22)
         Me.Label16.TabIndex = 16
         Me.Label16.Text = ""
         Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label17
         '
-        Me.Label17.Location = New System.Drawing.Point(740, 206)
+        Me.Label17.Location = New System.Drawing.Point(740, 236)
         Me.Label17.Name = "Label17"
-        Me.Label17.Size = New System.Drawing.Size(76, 18)
+        Me.Label17.Size = New System.Drawing.Size(76, 22)
         Me.Label17.TabIndex = 17
         Me.Label17.Text = "経度(度)"
         Me.Label17.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -407,18 +407,18 @@ Partial Class Form1
         'Label18
         '
         Me.Label18.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label18.Location = New System.Drawing.Point(820, 206)
+        Me.Label18.Location = New System.Drawing.Point(820, 236)
         Me.Label18.Name = "Label18"
-        Me.Label18.Size = New System.Drawing.Size(160, 18)
+        Me.Label18.Size = New System.Drawing.Size(160, 22)
         Me.Label18.TabIndex = 18
         Me.Label18.Text = ""
         Me.Label18.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label19
         '
-        Me.Label19.Location = New System.Drawing.Point(740, 230)
+        Me.Label19.Location = New System.Drawing.Point(740, 264)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(76, 18)
+        Me.Label19.Size = New System.Drawing.Size(76, 22)
         Me.Label19.TabIndex = 19
         Me.Label19.Text = "AOS(JST)"
         Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -426,18 +426,18 @@ Partial Class Form1
         'Label20
         '
         Me.Label20.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label20.Location = New System.Drawing.Point(820, 230)
+        Me.Label20.Location = New System.Drawing.Point(820, 264)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(160, 18)
+        Me.Label20.Size = New System.Drawing.Size(160, 22)
         Me.Label20.TabIndex = 20
         Me.Label20.Text = ""
         Me.Label20.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(740, 254)
+        Me.Label21.Location = New System.Drawing.Point(740, 292)
         Me.Label21.Name = "Label21"
-        Me.Label21.Size = New System.Drawing.Size(76, 18)
+        Me.Label21.Size = New System.Drawing.Size(76, 22)
         Me.Label21.TabIndex = 21
         Me.Label21.Text = "LOS(JST)"
         Me.Label21.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -445,9 +445,9 @@ Partial Class Form1
         'Label22
         '
         Me.Label22.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label22.Location = New System.Drawing.Point(820, 254)
+        Me.Label22.Location = New System.Drawing.Point(820, 292)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(160, 18)
+        Me.Label22.Size = New System.Drawing.Size(160, 22)
         Me.Label22.TabIndex = 22
         Me.Label22.Text = ""
         Me.Label22.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -564,8 +564,7 @@ Partial Class Form1
         '
         'Form1
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(990, 422)
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.GroupBox1)
