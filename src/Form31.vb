@@ -70,8 +70,8 @@ Public Class Form31
     ''' Both maps are loaded when the form is constructed. Image.FromFile throws if a file is
     ''' missing from the startup folder, so the form cannot be created without them.
     ''' </summary>
-    Dim _bmp1 As System.Drawing.Image = System.Drawing.Image.FromFile(System.Windows.Forms.Application.StartupPath & "\MAP.gif")
-    Dim _bmp2 As System.Drawing.Image = System.Drawing.Image.FromFile(System.Windows.Forms.Application.StartupPath & "\MAP2.gif")
+    Dim _bmp1 As System.Drawing.Image = System.Drawing.Image.FromFile(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "MAP.gif"))
+    Dim _bmp2 As System.Drawing.Image = System.Drawing.Image.FromFile(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "MAP2.gif"))
 
     ''' <summary>
     ''' Reads the six chosen satellite ids before starting the timers, because every tick uses its

@@ -90,7 +90,7 @@ Public Class Form33
 
         CalcAt()
         booUp = dblStaELdeg > 0
-        Do While (i < iEnd Or booUp)
+        Do While (i + intStepTime < iEnd Or booUp)
             i = i + intStepTime
             ' Form39 と同じく選んだ日付から約 11.6 日で打ち切る。
             If i > 1000000 Then Exit Do
