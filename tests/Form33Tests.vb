@@ -44,17 +44,17 @@ Public Class Form33Tests
         For Each r In rows
             ' 日付  AOS  MAX  LOS   距離   方位    仰角    ORBIT
             Dim aos As Date = Date.Parse(r.Substring(0, 10) & " " & r.Substring(12, 5))
-            Dim mx As Date = Date.Parse(r.Substring(0, 10) & " " & r.Substring(19, 5))
             Assert.Equal(day, aos.Date)
-            Assert.True(El(aos.AddMinutes(-1)) <= 0 And El(aos) > 0, r)
-            Dim dblMax As Double = El(mx)
-            Assert.Equal(Format(dblMax, "0"), r.Substring(49, 2).Trim)
-            Dim m As Date = aos
+            Assert.True(El(aos.AddMinutes(-1)) <= 0, r)
+            ' MAX は AOS から LOS までで最も高い分、LOS は仰角が 0 以下に戻った分
+            Dim m As Date = aos, dblMax As Double = 0, strMax As String = ""
             Do While El(m) > 0
-                Assert.True(El(m) <= dblMax, r)
+                If dblStaELdeg > dblMax Then dblMax = dblStaELdeg : strMax = m.ToString("HH:mm")
                 m = m.AddMinutes(1)
             Loop
-            Assert.Equal(m.ToString("HH:mm"), r.Substring(26, 5))
+            Assert.True(m > aos, r)
+            Assert.Equal(strMax & "  " & m.ToString("HH:mm"), r.Substring(19, 12))
+            Assert.Equal(Format(dblMax, "0"), r.Substring(49, 2).Trim)
         Next
     End Sub
 
