@@ -541,10 +541,29 @@ Public Class Form1
         myForm.Show()
     End Sub
 
+    'FT-736 ドップラー補正(Form13 が自分で止める)
+    Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
+        Dim myForm As Form13
+        myForm = New Form13
+        myForm.Opener = Me
+        myForm.Show()
+    End Sub
+
     'IC-9700 ドップラー補正(Form40 が自分で止める)
     Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
         Dim myForm As Form40
         myForm = New Form40
+        myForm.Opener = Me
+        myForm.Show()
+    End Sub
+
+    'マルチ衛星位置座標(Form31 は閉じるときに戻すが、止めないので、ここで止める)
+    Private Sub MenuItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
+        Dim myForm As Form31
+        myForm = New Form31
+        MenuItem22.Enabled = False
+        MenuItem28.Enabled = False
+        MenuItem41.Enabled = False
         myForm.Opener = Me
         myForm.Show()
     End Sub

@@ -63,7 +63,8 @@ Public Class Form1Tests
             New Object() {23, GetType(Form5), True, New Integer() {}},
             New Object() {22, GetType(Form20), True, New Integer() {}},
             New Object() {11, GetType(Form23), False, New Integer() {}},
-            New Object() {18, GetType(Form36), False, New Integer() {}}}
+            New Object() {18, GetType(Form36), False, New Integer() {}},
+            New Object() {41, GetType(Form31), True, New Integer() {22, 28, 41}}}
         Dim f As New Form1
         f.Show()
         ' モーダルのダイアログと、ポートにつながらないときのメッセージはタイマーで閉じる
