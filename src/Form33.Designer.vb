@@ -49,7 +49,7 @@ Partial Class Form33
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(372, 40)
+        Me.Label8.Location = New System.Drawing.Point(380, 40)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(40, 16)
         Me.Label8.TabIndex = 51
@@ -57,7 +57,7 @@ Partial Class Form33
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(314, 40)
+        Me.Label7.Location = New System.Drawing.Point(326, 40)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(52, 16)
         Me.Label7.TabIndex = 50
@@ -65,7 +65,7 @@ Partial Class Form33
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(276, 40)
+        Me.Label6.Location = New System.Drawing.Point(274, 40)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(52, 16)
         Me.Label6.TabIndex = 49
@@ -73,7 +73,7 @@ Partial Class Form33
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(232, 40)
+        Me.Label5.Location = New System.Drawing.Point(222, 40)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(52, 16)
         Me.Label5.TabIndex = 48

@@ -19,7 +19,7 @@ Public Class Form33Tests
         Dim f31 As New Form31
         f31.Opener = New Form1
         f31.Show()
-        Dim day As Date = Date.Today
+        Dim day As New Date(2026, 12, 12)
         Dim strList As String = "", strName As String = "", booTimers As Boolean
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick,
