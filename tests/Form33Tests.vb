@@ -15,6 +15,8 @@ Public Class Form33Tests
     <Fact>
     Public Sub ScheduleAListsPassesOfTheDate()
         LoadElements()
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        ini.SetIniString("SELECT", "SATID_M0", "0") ' ISS
         MYLOGdeg = 139.7 : MYLATdeg = 35.7 : MYALT = 0 : intMYLOG = 0 : intMYLAT = 0 : intDiff = 9 : TIMEzone = "JST"
         Dim f31 As New Form31
         f31.Opener = New Form1
