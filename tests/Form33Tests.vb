@@ -15,11 +15,13 @@ Public Class Form33Tests
     <Fact>
     Public Sub ScheduleAListsPassesOfTheDate()
         LoadElements()
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        ini.SetIniString("SELECT", "SATID_M0", "0") ' ISS
         MYLOGdeg = 139.7 : MYLATdeg = 35.7 : MYALT = 0 : intMYLOG = 0 : intMYLAT = 0 : intDiff = 9 : TIMEzone = "JST"
         Dim f31 As New Form31
         f31.Opener = New Form1
         f31.Show()
-        Dim day As Date = Date.Today
+        Dim day As New Date(2026, 12, 12)
         Dim strList As String = "", strName As String = "", booTimers As Boolean
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick,
