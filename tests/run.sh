@@ -4,7 +4,7 @@ set -eu
 cd "$(dirname "$0")/.."
 dotnet build tests/tests.vbproj -nologo -v q
 out=tests/bin/Debug/net48
-export LANG=ja_JP.UTF-8 MONO_IOMAP=all
+export TZ=Asia/Tokyo LANG=ja_JP.UTF-8 MONO_IOMAP=all
 cd "$out"
 set +e
 xvfb-run -a mono xunit.console.exe tests.dll -noappdomain -parallel none -noshadow | tee run.log
