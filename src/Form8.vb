@@ -303,7 +303,7 @@ Public Class Form8
         ' intTotal is the number of steps still left until AOS.
         timeSpan0 = datLos - DateTime.UtcNow
         timeSpan1 = datAos - DateTime.UtcNow
-        Label15.Text = Format(timeSpan0.TotalSeconds, "0")
+        Label15.Text = Format(timeSpan1.TotalSeconds, "0")
         intTotalstep = timeSpan0.TotalSeconds / intStepTime
         Label25.Text = intTotalstep - 1
 

@@ -163,6 +163,8 @@ Public Class RotatorTests
         Assert.True(f.Button3.Enabled)
         Assert.Equal("30 秒", f.Label10.Text)
         f.Button3.PerformClick()
+        ' 転送-AOS 時間(秒)とステップ数(30 秒ごと)
+        Assert.InRange(Val(f.Label15.Text) - 30 * Val(f.Label17.Text), -15, 15)
         Pump(2000, Function() Val(f.Label28.Text) > 0)
         Dim strW As String = lstLog.Find(Function(l) l.StartsWith("cs232 < W030 "))
         Assert.NotNull(strW)
