@@ -175,7 +175,7 @@
         '
         Me.Label13.Location = New System.Drawing.Point(50, 40)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(56, 10)
+        Me.Label13.Size = New System.Drawing.Size(56, 12)
         Me.Label13.TabIndex = 99
         Me.Label13.Text = " "
         '
@@ -215,9 +215,9 @@
         '
         Me.Label3.Font = New System.Drawing.Font("ＭＳ ゴシック", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Blue
-        Me.Label3.Location = New System.Drawing.Point(96, 103)
+        Me.Label3.Location = New System.Drawing.Point(96, 101)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(128, 18)
+        Me.Label3.Size = New System.Drawing.Size(128, 24)
         Me.Label3.TabIndex = 18
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -226,7 +226,7 @@
         Me.Label22.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Label22.Location = New System.Drawing.Point(182, 125)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(28, 10)
+        Me.Label22.Size = New System.Drawing.Size(28, 12)
         Me.Label22.TabIndex = 66
         Me.Label22.Text = "kHz"
         '
@@ -234,9 +234,9 @@
         '
         Me.Label11.Font = New System.Drawing.Font("ＭＳ ゴシック", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.Blue
-        Me.Label11.Location = New System.Drawing.Point(96, 34)
+        Me.Label11.Location = New System.Drawing.Point(96, 32)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(128, 18)
+        Me.Label11.Size = New System.Drawing.Size(128, 24)
         Me.Label11.TabIndex = 29
         Me.Label11.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -245,7 +245,7 @@
         Me.Label10.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Label10.Location = New System.Drawing.Point(135, 56)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(28, 10)
+        Me.Label10.Size = New System.Drawing.Size(28, 12)
         Me.Label10.TabIndex = 30
         Me.Label10.Text = "MHz"
         '
@@ -254,7 +254,7 @@
         Me.Label16.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Label16.Location = New System.Drawing.Point(182, 56)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(28, 10)
+        Me.Label16.Size = New System.Drawing.Size(28, 12)
         Me.Label16.TabIndex = 64
         Me.Label16.Text = "kHz"
         '
@@ -263,7 +263,7 @@
         Me.Label12.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Label12.Location = New System.Drawing.Point(135, 125)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(28, 10)
+        Me.Label12.Size = New System.Drawing.Size(28, 12)
         Me.Label12.TabIndex = 65
         Me.Label12.Text = "MHz"
         '

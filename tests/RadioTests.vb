@@ -19,7 +19,7 @@ Public Class RadioTests
         ini.SetIniString("DOPPLER", "BAND_TRX", "1")
         ini.SetIniString("DOPPLER", "BAND_RX", "2")
         ini.SetIniString("DOPPLER", "BAND_TX", "1")
-        dblRSpeed = 3000
+        dblRSpeed = 0
         Dim f As New Form13
         f.Opener = New Form1
         f.Show()
@@ -35,15 +35,14 @@ Public Class RadioTests
         f.RadioButton4.Checked = True
         Assert.Equal("430.000.00", f.Label11.Text)
         Assert.Equal("144.050.00", f.Label3.Text)
-        ' 補正を入れてから距離変化率が 1000 m/s 減ると、受信は +1.45 kHz、送信は -0.49 kHz
-        Pump(1100)
+        ' 補正を入れてから距離変化率が 0 から -1000 m/s になると、受信は +1.45 kHz、送信は -0.49 kHz
         f.Button13.PerformClick()
-        dblRSpeed = 2000
+        dblRSpeed = -1000
         Pump(1500, Function() Got("SAT TX FREQ 144.049.51"))
         Assert.Equal("430.001.45", f.Label11.Text)
         Assert.Equal("144.049.51", f.Label3.Text)
         f.Close()
-        Pump(200)
+        Pump(500, Function() Got("CAT OFF"))
         Assert.True(Got("CAT ON") And Got("FREQ 430.100.00") And Got("FREQ 430.112.34") And Got("MODE FM") And Got("SAT ON"))
         Assert.True(Got("SAT RX FREQ 430.001.45") And Got("SAT TX FREQ 144.049.51") And Got("CAT OFF"))
     End Sub
@@ -62,9 +61,7 @@ Public Class RadioTests
         Assert.Equal("USB", f.Label6.Text)
         Assert.Equal("435.600.00", f.Label3.Text)
         Assert.Equal("LSB", f.Label7.Text)
-        Assert.True(Got("FEFEA2E01A05012700FD") And Got("FEFEA2E007D201FD") And Got("FEFEA2E003FD"))
         f.Button12.PerformClick()
-        Assert.True(Got("FEFEA2E0165A01FD"))
         ' 最初の補正の刻みで基準を取り、距離変化率が 1000 m/s 減ると MAIN +490 Hz、SUB -1450 Hz
         f.Button13.PerformClick()
         Pump(2500, Function() f.Label13.Text.EndsWith("kHz"))
@@ -75,7 +72,8 @@ Public Class RadioTests
         Assert.Equal("145.800.49", f.Label11.Text)
         Assert.Equal("435.598.55", f.Label3.Text)
         f.Close()
-        Pump(200)
+        Pump(500, Function() Got("FEFEA2E01A05012701FD"))
+        Assert.True(Got("FEFEA2E01A05012700FD") And Got("FEFEA2E007D201FD") And Got("FEFEA2E003FD") And Got("FEFEA2E0165A01FD"))
         Assert.True(Got("FEFEA2E0165A00FD") And Got("FEFEA2E01A05012701FD"))
     End Sub
 
