@@ -64,7 +64,16 @@ Public Class Form1Tests
             New Object() {22, GetType(Form20), True, New Integer() {}},
             New Object() {11, GetType(Form23), False, New Integer() {}},
             New Object() {18, GetType(Form36), False, New Integer() {}},
-            New Object() {41, GetType(Form31), True, New Integer() {22, 28, 41}}}
+            New Object() {41, GetType(Form31), True, New Integer() {22, 28, 41}},
+            New Object() {4, GetType(Form8), True, RotatorSet},
+            New Object() {20, GetType(Form25), True, RotatorSet},
+            New Object() {24, GetType(Form26), True, RotatorSet},
+            New Object() {25, GetType(Form37), True, RotatorSet},
+            New Object() {29, GetType(Form34), True, RotatorSet},
+            New Object() {13, GetType(Form18), True, RotatorSet},
+            New Object() {15, GetType(Form19), True, RotatorSet},
+            New Object() {12, GetType(Form13), True, New Integer() {2, 11, 22, 23, 32}},
+            New Object() {14, GetType(Form40), True, New Integer() {2, 11, 22, 23, 32}}}
         Dim f As New Form1
         f.Show()
         ' モーダルのダイアログと、ポートにつながらないときのメッセージはタイマーで閉じる
@@ -94,6 +103,7 @@ Public Class Form1Tests
             For Each n As Integer In c(3)
                 Assert.False(Item(f, n).Enabled, typ.Name & " MenuItem" & n)
             Next
+            If typ Is GetType(Form8) Then Assert.False(f.CheckBox1.Enabled Or f.CheckBox2.Enabled Or f.CheckBox4.Enabled)
             dlg.Close()
             For Each n As Integer In c(3)
                 Assert.True(Item(f, n).Enabled, typ.Name & " MenuItem" & n)
