@@ -130,6 +130,8 @@ Public Class RotatorTests
         Assert.Equal(Format(Val(Mid(strW, strW.IndexOf("(") + 2)), "+0000"), f.Label29.Text)
         Assert.True(f.GroupBox3.Enabled)
         f.Close()
+        ' 閉じると Form1 の Timer1 が動き出すので、見せていない Form1 も捨てる
+        CType(f.Opener, Form1).Dispose()
     End Sub
 
 End Class
