@@ -95,7 +95,7 @@ Partial Class Form26
         Me.Label1.Font = New System.Drawing.Font("MS UI Gothic", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Label1.Location = New System.Drawing.Point(27, 13)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(283, 24)
+        Me.Label1.Size = New System.Drawing.Size(283, 40)
         Me.Label1.TabIndex = 21
         '
         'Timer1
