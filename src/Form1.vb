@@ -399,7 +399,8 @@ Public Class Form1
         myForm.Opener = Me
         myForm.ShowDialog(Me)
         myForm.Dispose()
-        ' 前の衛星の軌跡を消す
+        ' 新しい衛星を計算してから前の衛星の軌跡を消す
+        Timer1_Tick(Timer1, EventArgs.Empty)
         intTrk = 0
         PictureBox1.Refresh()
     End Sub

@@ -108,8 +108,7 @@ Public Class Form32
         ' overwrites it with the backup, so the file always ends with the id that is shown.
         ini.SetIniString("SELECT", "SATID_M0", CStr(intSTid_M0))
 
-        ' STALT is not changed anywhere in this handler. The test uses whatever value it holds at
-        ' the moment of the click.
+        ORBCalcu1(intSTid_M0, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)
         If STALT < 0 Then
             intSTid_M0 = intSTBid_M0                                            '負のAltは禁止
             MessageBox.Show("衛星を " & strStName(intSTid_M0) & " に戻しました。")
@@ -129,6 +128,7 @@ Public Class Form32
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ini.SetIniString("SELECT", "SATID_M1", CStr(intSTid_M1))
 
+        ORBCalcu1(intSTid_M1, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)
         If STALT < 0 Then
             intSTid_M1 = intSTBid_M1                                            '負のAltは禁止
             MessageBox.Show("衛星を " & strStName(intSTid_M1) & " に戻しました。")
@@ -146,6 +146,7 @@ Public Class Form32
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ini.SetIniString("SELECT", "SATID_M2", CStr(intSTid_M2))
 
+        ORBCalcu1(intSTid_M2, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)
         If STALT < 0 Then
             intSTid_M2 = intSTBid_M2                                            '負のAltは禁止
             MessageBox.Show("衛星を " & strStName(intSTid_M2) & " に戻しました。")
@@ -163,6 +164,7 @@ Public Class Form32
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ini.SetIniString("SELECT", "SATID_M3", CStr(intSTid_M3))
 
+        ORBCalcu1(intSTid_M3, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)
         If STALT < 0 Then
             intSTid_M3 = intSTBid_M3                                            '負のAltは禁止
             MessageBox.Show("衛星を " & strStName(intSTid_M3) & " に戻しました。")
@@ -180,6 +182,7 @@ Public Class Form32
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ini.SetIniString("SELECT", "SATID_M4", CStr(intSTid_M4))
 
+        ORBCalcu1(intSTid_M4, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)
         If STALT < 0 Then
             intSTid_M4 = intSTBid_M4                                            '負のAltは禁止
             MessageBox.Show("衛星を " & strStName(intSTid_M4) & " に戻しました。")
@@ -197,6 +200,7 @@ Public Class Form32
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ini.SetIniString("SELECT", "SATID_M5", CStr(intSTid_M5))
 
+        ORBCalcu1(intSTid_M5, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)
         If STALT < 0 Then
             intSTid_M5 = intSTBid_M5                                            '負のAltは禁止
             MessageBox.Show("衛星を " & strStName(intSTid_M5) & " に戻しました。")

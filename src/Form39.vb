@@ -105,6 +105,7 @@ Public Class Form39
                 End If
 
             Loop
+            i = i - intStepTime     '可視円に入った時刻に戻す
         End If
         Do While (dblStaELdeg > 0)
             STjd = DateTimePicker1.Value.Date.AddSeconds(i).ToString

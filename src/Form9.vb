@@ -82,6 +82,7 @@ Sub FuncTRACK()
                 Exit Sub
             End If
         Loop
+        i = i - intStepTime     '可視円に入った時刻に戻す
     End If
 
     Do While dblStaELdeg > 0.0#

@@ -167,19 +167,52 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub TrackingListsThePassesOfADate()
+    Public Sub TrackingListsAPassFromItsFirstMinute()
         Dim f As New Form1
         f.Show()
+        intSTid = 0
         Dim d As New Form9
         d.Opener = f
         d.Show()
-        d.DateTimePicker1.Value = Date.Today
+        d.DateTimePicker1.Value = New Date(2026, 12, 12)
         d.Button1.PerformClick()
-        Assert.Contains("== " & strStName(intSTid) & " ORBIT #", d.TextBox1.Text)
-        Assert.Matches("\d\d:\d\d +\d+\.\d +\d+\.\d", d.TextBox1.Text)
+        Assert.StartsWith("== ISS (ZARYA) ORBIT #", d.TextBox1.Text)
+        Form31Tests.FirstRowIsTheRise(d.TextBox1.Text, 0)
         Assert.True(f.Timer1.Enabled)
         d.Close()
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingASatelliteLeavesNoTrackOfTheOldOne()
+        Dim f As New Form1
+        f.Show()
+        f.CheckBox3.Checked = True
+        Dim id As Integer = (intSTid + 3) Mod intSTmax
+        Dim closer As New Timer With {.Interval = 200}
+        AddHandler closer.Tick, Sub()
+                                    For Each frm As Form6 In Application.OpenForms.OfType(Of Form6)
+                                        closer.Stop()
+                                        frm.ListBox1.SelectedIndex = id
+                                        frm.Button1.PerformClick()
+                                        Exit For
+                                    Next
+                                End Sub
+        closer.Start()
+        Item(f, 5).PerformClick()
+        f.Timer1.Enabled = False
+        Snap(f)
+        ' 軌跡の最初の点は新しい衛星の今の位置
+        Dim c As New TimeZoneClock(intDiff, 0)
+        dblNowmjd = New SiderealTime2(c.Year, c.Month, c.Day, c.Hour, c.Minute, c.Second).GetCivilMjd
+        ORBCalcu1(id, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)
+        Dim flg As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim row() As Integer = GetType(Form1).GetField("intEicrs", flg).GetValue(f)
+        Dim col() As Integer = GetType(Form1).GetField("intEkcrs", flg).GetValue(f)
+        Assert.InRange(col(0), STLOGrad * dblDeg * 2 - 1, STLOGrad * dblDeg * 2 + 1)
+        Assert.InRange(row(0), 179 - STLATrad * dblDeg * 2, 181 - STLATrad * dblDeg * 2)
+        f.Close()
+        Call New IniFile(Application.StartupPath & "\GARTAFEN.INI").SetIniString("SELECT", "SATID", "0")
     End Sub
 
 End Class

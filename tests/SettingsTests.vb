@@ -1,11 +1,55 @@
 ''' <summary>
-''' 設定ダイアログ(FORM36, Form20, Form23)が実行ファイルのフォルダーの GARTAFEN.INI に保存すること。
+''' 設定ダイアログ(Form5, FORM36, Form20, Form23)が実行ファイルのフォルダーの GARTAFEN.INI に保存すること。
 ''' </summary>
 Public Class SettingsTests
 
     Private Function Ini() As IniFile
         Return New IniFile(Application.StartupPath & "\GARTAFEN.INI")
     End Function
+
+    <Fact>
+    Public Sub Form5SavesOwnStationAndForm1Follows()
+        Dim strPath As String = Application.StartupPath & "\GARTAFEN.INI"
+        Dim bytOld() As Byte = IO.File.ReadAllBytes(strPath)
+        Dim f1 As New Form1
+        Try
+            f1.Show()
+            Dim f As New Form5
+            f.Opener = f1
+            f.Show()
+            f.RadioButton1.Checked = True
+            f.TextBox1.Text = "LU1ZZZ"
+            f.TextBox2.Text = "58.38"
+            f.ComboBox1.SelectedIndex = 1
+            f.TextBox3.Text = "34.6"
+            f.ComboBox2.SelectedIndex = 1
+            f.TextBox4.Text = "25"
+            f.TextBox5.Text = "ART"
+            f.TextBox6.Text = "-3"
+            f.Button1.PerformClick()
+            For Each kv As String() In {({"MYCALL", "LU1ZZZ"}), ({"MYLOG", "58.38"}), ({"SILOG", "1"}), ({"MYLAT", "34.6"}), ({"SILAT", "1"}), ({"MYALT", "25"}), ({"TZONE", "ART"}), ({"DIFF", "-3"})}
+                Assert.Equal(kv(1), Ini.GetIniString("QTHDATA", kv(0), Nothing))
+            Next
+            Dim t As Date = Now.AddSeconds(3)
+            Do While booMYQTH And Now < t
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+            Assert.Equal("gartafen - LU1ZZZ", f1.Text)
+            Assert.Equal("AOS(ART)", f1.Label19.Text)
+            Assert.Equal("LOS(ART)", f1.Label21.Text)
+            Assert.Equal(-3, intDiff)
+            Assert.Equal(-58.38, MYLOGtdeg)
+            Assert.Equal(-34.6, MYLATtdeg)
+        Finally
+            f1.Close()
+            IO.File.WriteAllBytes(strPath, bytOld)
+            ' 元の自局を読み直す
+            Dim g As New Form5
+            g.Show()
+            g.Close()
+        End Try
+    End Sub
 
     <Fact>
     Public Sub Form36SavesRotatorType()
