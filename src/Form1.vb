@@ -425,7 +425,7 @@ Public Class Form1
     Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
         Dim myForm As Form7
         myForm = New Form7
-        myForm.StartPosition = FormStartPosition.CenterParent
+        myForm.StartPosition = FormStartPosition.CenterScreen
         myForm.ShowDialog(Me)
         myForm.Dispose()
     End Sub

@@ -191,14 +191,14 @@
         '
         Me.Label7.Location = New System.Drawing.Point(8, 62)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(70, 12)
+        Me.Label7.Size = New System.Drawing.Size(70, 14)
         Me.Label7.TabIndex = 10
         '
         'Label9
         '
         Me.Label9.Location = New System.Drawing.Point(132, 62)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(70, 12)
+        Me.Label9.Size = New System.Drawing.Size(70, 14)
         Me.Label9.TabIndex = 11
         Me.Label9.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -206,14 +206,14 @@
         '
         Me.Label13.Location = New System.Drawing.Point(8, 92)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(90, 12)
+        Me.Label13.Size = New System.Drawing.Size(90, 14)
         Me.Label13.TabIndex = 12
         '
         'Label18
         '
         Me.Label18.Location = New System.Drawing.Point(206, 16)
         Me.Label18.Name = "Label18"
-        Me.Label18.Size = New System.Drawing.Size(50, 12)
+        Me.Label18.Size = New System.Drawing.Size(50, 14)
         Me.Label18.TabIndex = 13
         Me.Label18.Text = "1MHz"
         Me.Label18.TextAlign = System.Drawing.ContentAlignment.TopCenter
@@ -238,7 +238,7 @@
         '
         Me.Label19.Location = New System.Drawing.Point(256, 16)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(70, 12)
+        Me.Label19.Size = New System.Drawing.Size(70, 14)
         Me.Label19.TabIndex = 16
         Me.Label19.Text = "スライダ幅"
         Me.Label19.TextAlign = System.Drawing.ContentAlignment.TopCenter
@@ -314,14 +314,14 @@
         '
         Me.Label54.Location = New System.Drawing.Point(8, 92)
         Me.Label54.Name = "Label54"
-        Me.Label54.Size = New System.Drawing.Size(90, 12)
+        Me.Label54.Size = New System.Drawing.Size(90, 14)
         Me.Label54.TabIndex = 24
         '
         'Label20
         '
         Me.Label20.Location = New System.Drawing.Point(206, 16)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(50, 12)
+        Me.Label20.Size = New System.Drawing.Size(50, 14)
         Me.Label20.TabIndex = 25
         Me.Label20.Text = "1MHz"
         Me.Label20.TextAlign = System.Drawing.ContentAlignment.TopCenter
@@ -346,7 +346,7 @@
         '
         Me.Label21.Location = New System.Drawing.Point(256, 16)
         Me.Label21.Name = "Label21"
-        Me.Label21.Size = New System.Drawing.Size(70, 12)
+        Me.Label21.Size = New System.Drawing.Size(70, 14)
         Me.Label21.TabIndex = 28
         Me.Label21.Text = "スライダ幅"
         Me.Label21.TextAlign = System.Drawing.ContentAlignment.TopCenter

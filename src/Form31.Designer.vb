@@ -144,9 +144,9 @@ Partial Class Form31
         Me.Label1.BackColor = System.Drawing.Color.OrangeRed
         Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label1.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label1.Location = New System.Drawing.Point(21, 30)
+        Me.Label1.Location = New System.Drawing.Point(21, 27)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(100, 14)
+        Me.Label1.Size = New System.Drawing.Size(100, 16)
         Me.Label1.TabIndex = 17
         '
         'Label2
@@ -154,9 +154,9 @@ Partial Class Form31
         Me.Label2.BackColor = System.Drawing.Color.Lime
         Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label2.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label2.Location = New System.Drawing.Point(144, 30)
+        Me.Label2.Location = New System.Drawing.Point(144, 27)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(100, 14)
+        Me.Label2.Size = New System.Drawing.Size(100, 16)
         Me.Label2.TabIndex = 18
         '
         'Label3
@@ -164,9 +164,9 @@ Partial Class Form31
         Me.Label3.BackColor = System.Drawing.Color.White
         Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label3.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label3.Location = New System.Drawing.Point(265, 30)
+        Me.Label3.Location = New System.Drawing.Point(265, 27)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(100, 14)
+        Me.Label3.Size = New System.Drawing.Size(100, 16)
         Me.Label3.TabIndex = 19
         '
         'Label4
@@ -174,9 +174,9 @@ Partial Class Form31
         Me.Label4.BackColor = System.Drawing.Color.Yellow
         Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label4.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label4.Location = New System.Drawing.Point(387, 30)
+        Me.Label4.Location = New System.Drawing.Point(387, 27)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(100, 14)
+        Me.Label4.Size = New System.Drawing.Size(100, 16)
         Me.Label4.TabIndex = 20
         '
         'Label5
@@ -206,7 +206,7 @@ Partial Class Form31
         Me.Label9.ForeColor = System.Drawing.Color.Blue
         Me.Label9.Location = New System.Drawing.Point(42, 26)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(52, 14)
+        Me.Label9.Size = New System.Drawing.Size(60, 14)
         Me.Label9.TabIndex = 3
         Me.Label9.Text = "--:--:--"
         '
@@ -226,7 +226,7 @@ Partial Class Form31
         Me.Label7.ForeColor = System.Drawing.Color.Blue
         Me.Label7.Location = New System.Drawing.Point(42, 12)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(52, 14)
+        Me.Label7.Size = New System.Drawing.Size(60, 14)
         Me.Label7.TabIndex = 1
         Me.Label7.Text = "--:--:--"
         '
@@ -257,7 +257,7 @@ Partial Class Form31
         Me.Label10.ForeColor = System.Drawing.Color.Blue
         Me.Label10.Location = New System.Drawing.Point(42, 26)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(52, 14)
+        Me.Label10.Size = New System.Drawing.Size(60, 14)
         Me.Label10.TabIndex = 3
         Me.Label10.Text = "--:--:--"
         '
@@ -277,7 +277,7 @@ Partial Class Form31
         Me.Label12.ForeColor = System.Drawing.Color.Blue
         Me.Label12.Location = New System.Drawing.Point(42, 12)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(52, 14)
+        Me.Label12.Size = New System.Drawing.Size(60, 14)
         Me.Label12.TabIndex = 1
         Me.Label12.Text = "--:--:--"
         '
@@ -308,7 +308,7 @@ Partial Class Form31
         Me.Label14.ForeColor = System.Drawing.Color.Blue
         Me.Label14.Location = New System.Drawing.Point(42, 26)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(52, 14)
+        Me.Label14.Size = New System.Drawing.Size(60, 14)
         Me.Label14.TabIndex = 3
         Me.Label14.Text = "--:--:--"
         '
@@ -328,7 +328,7 @@ Partial Class Form31
         Me.Label16.ForeColor = System.Drawing.Color.Blue
         Me.Label16.Location = New System.Drawing.Point(42, 12)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(52, 14)
+        Me.Label16.Size = New System.Drawing.Size(60, 14)
         Me.Label16.TabIndex = 1
         Me.Label16.Text = "--:--:--"
         '
@@ -375,7 +375,7 @@ Partial Class Form31
         Me.Label18.ForeColor = System.Drawing.Color.Blue
         Me.Label18.Location = New System.Drawing.Point(42, 26)
         Me.Label18.Name = "Label18"
-        Me.Label18.Size = New System.Drawing.Size(52, 14)
+        Me.Label18.Size = New System.Drawing.Size(60, 14)
         Me.Label18.TabIndex = 3
         Me.Label18.Text = "--:--:--"
         '
@@ -395,7 +395,7 @@ Partial Class Form31
         Me.Label20.ForeColor = System.Drawing.Color.Blue
         Me.Label20.Location = New System.Drawing.Point(42, 12)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(52, 14)
+        Me.Label20.Size = New System.Drawing.Size(60, 14)
         Me.Label20.TabIndex = 1
         Me.Label20.Text = "--:--:--"
         '
@@ -426,7 +426,7 @@ Partial Class Form31
         Me.Label22.ForeColor = System.Drawing.Color.Blue
         Me.Label22.Location = New System.Drawing.Point(42, 26)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(52, 14)
+        Me.Label22.Size = New System.Drawing.Size(60, 14)
         Me.Label22.TabIndex = 3
         Me.Label22.Text = "--:--:--"
         '
@@ -446,7 +446,7 @@ Partial Class Form31
         Me.Label24.ForeColor = System.Drawing.Color.Blue
         Me.Label24.Location = New System.Drawing.Point(42, 12)
         Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(52, 14)
+        Me.Label24.Size = New System.Drawing.Size(60, 14)
         Me.Label24.TabIndex = 1
         Me.Label24.Text = "--:--:--"
         '
@@ -486,7 +486,7 @@ Partial Class Form31
         Me.Label27.ForeColor = System.Drawing.Color.Blue
         Me.Label27.Location = New System.Drawing.Point(42, 26)
         Me.Label27.Name = "Label27"
-        Me.Label27.Size = New System.Drawing.Size(52, 14)
+        Me.Label27.Size = New System.Drawing.Size(60, 14)
         Me.Label27.TabIndex = 3
         Me.Label27.Text = "--:--:--"
         '
@@ -506,7 +506,7 @@ Partial Class Form31
         Me.Label29.ForeColor = System.Drawing.Color.Blue
         Me.Label29.Location = New System.Drawing.Point(42, 12)
         Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(52, 14)
+        Me.Label29.Size = New System.Drawing.Size(60, 14)
         Me.Label29.TabIndex = 1
         Me.Label29.Text = "--:--:--"
         '

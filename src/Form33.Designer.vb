@@ -141,14 +141,14 @@ Partial Class Form33
         Me.TextBox1.Multiline = true
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.TextBox1.Size = New System.Drawing.Size(440, 244)
+        Me.TextBox1.Size = New System.Drawing.Size(450, 244)
         Me.TextBox1.TabIndex = 39
         '
         'Form33
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 12!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(464, 342)
+        Me.ClientSize = New System.Drawing.Size(474, 342)
         Me.Controls.Add(Me.Label14)
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.Label7)

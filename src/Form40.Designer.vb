@@ -73,7 +73,7 @@
         Me.Button3.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Button3.Location = New System.Drawing.Point(700, 122)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(64, 20)
+        Me.Button3.Size = New System.Drawing.Size(64, 21)
         Me.Button3.TabIndex = 17
         Me.Button3.TabStop = False
         Me.Button3.Text = "閉じる"
@@ -83,7 +83,7 @@
         Me.Button1.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Button1.Location = New System.Drawing.Point(700, 13)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(64, 20)
+        Me.Button1.Size = New System.Drawing.Size(64, 21)
         Me.Button1.TabIndex = 15
         Me.Button1.TabStop = False
         Me.Button1.Text = "CI-V"
@@ -114,14 +114,14 @@
         '
         Me.Label54.Location = New System.Drawing.Point(50, 40)
         Me.Label54.Name = "Label54"
-        Me.Label54.Size = New System.Drawing.Size(54, 12)
+        Me.Label54.Size = New System.Drawing.Size(54, 14)
         Me.Label54.TabIndex = 100
         '
         'Label50
         '
         Me.Label50.Location = New System.Drawing.Point(4, 40)
         Me.Label50.Name = "Label50"
-        Me.Label50.Size = New System.Drawing.Size(32, 12)
+        Me.Label50.Size = New System.Drawing.Size(32, 14)
         Me.Label50.TabIndex = 42
         Me.Label50.Text = "偏移"
         '
@@ -129,7 +129,7 @@
         '
         Me.Label51.Location = New System.Drawing.Point(4, 18)
         Me.Label51.Name = "Label51"
-        Me.Label51.Size = New System.Drawing.Size(40, 12)
+        Me.Label51.Size = New System.Drawing.Size(40, 14)
         Me.Label51.TabIndex = 41
         Me.Label51.Text = "MODE"
         '
@@ -150,7 +150,7 @@
         '
         Me.Label49.Location = New System.Drawing.Point(4, 40)
         Me.Label49.Name = "Label49"
-        Me.Label49.Size = New System.Drawing.Size(32, 12)
+        Me.Label49.Size = New System.Drawing.Size(32, 14)
         Me.Label49.TabIndex = 41
         Me.Label49.Text = "偏移"
         '
@@ -167,7 +167,7 @@
         '
         Me.Label53.Location = New System.Drawing.Point(4, 18)
         Me.Label53.Name = "Label53"
-        Me.Label53.Size = New System.Drawing.Size(40, 12)
+        Me.Label53.Size = New System.Drawing.Size(40, 14)
         Me.Label53.TabIndex = 40
         Me.Label53.Text = "MODE"
         '
@@ -175,7 +175,7 @@
         '
         Me.Label13.Location = New System.Drawing.Point(50, 40)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(56, 12)
+        Me.Label13.Size = New System.Drawing.Size(56, 14)
         Me.Label13.TabIndex = 99
         Me.Label13.Text = " "
         '
@@ -184,7 +184,7 @@
         Me.Button12.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Button12.Location = New System.Drawing.Point(700, 42)
         Me.Button12.Name = "Button12"
-        Me.Button12.Size = New System.Drawing.Size(64, 20)
+        Me.Button12.Size = New System.Drawing.Size(64, 21)
         Me.Button12.TabIndex = 61
         Me.Button12.TabStop = False
         Me.Button12.Text = "SAT"
