@@ -141,8 +141,10 @@ Public Class Form37
 
             Dim intAZ As Integer
             Dim intEL As Integer
-            intAZ = CInt(strC2_AZ)
-            intEL = CInt(strC2_EL)
+            ' Val gives 0 for a piece of a short reply that is empty or not a number, so CInt does not
+            ' throw.
+            intAZ = CInt(Val(strC2_AZ))
+            intEL = CInt(Val(strC2_EL))
             ' The trip through Integer drops leading zeros ("045" becomes "45"). The padding below
             ' restores a width of 3 (" 45").
             strC2_AZ = CType(intAZ, String)

@@ -388,10 +388,10 @@ Partial Public Class Form13
             TxKhz3 = TxKhz3 + 100000
             freq3 = intTXband + TxMhz3 + TxKhz3
         End If
-        If intTXband = 5000000 And freq0 >= 5400000 Then TxMhz0 = TxMhz0 - 100000
-        If intTXband = 14400000 And freq1 >= 14600000 Then TxMhz1 = TxMhz1 - 100000
-        If intTXband = 43000000 And freq2 >= 44000000 Then TxMhz2 = TxMhz2 - 100000
-        If intTXband = 126000000 And freq3 >= 130000000 Then TxMhz3 = TxMhz3 - 100000
+        If intTXband = 5000000 And freq0 >= 5400000 Then TxKhz0 = TxKhz0 - 100000
+        If intTXband = 14400000 And freq1 >= 14600000 Then TxKhz1 = TxKhz1 - 100000
+        If intTXband = 43000000 And freq2 >= 44000000 Then TxKhz2 = TxKhz2 - 100000
+        If intTXband = 126000000 And freq3 >= 130000000 Then TxKhz3 = TxKhz3 - 100000
         If intTXband = 5000000 Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
         If intTXband = 14400000 Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
         If intTXband = 43000000 Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
@@ -426,10 +426,10 @@ Partial Public Class Form13
             TxKhz3 = TxKhz3 - 100000
             freq3 = intTXband + TxMhz3 + TxKhz3
         End If
-        If intTXband = 5000000 And freq0 <= 5000000 - (0 - intTmin) Then TxMhz0 = TxMhz0 + 100000
-        If intTXband = 14400000 And freq1 <= 14400000 - (0 - intTmin) Then TxMhz1 = TxMhz1 + 100000
-        If intTXband = 43000000 And freq2 <= 43000000 - (0 - intTmin) Then TxMhz2 = TxMhz2 + 100000
-        If intTXband = 126000000 And freq3 <= 126000000 - (0 - intTmin) Then TxMhz3 = TxMhz3 + 100000
+        If intTXband = 5000000 And freq0 <= 5000000 - (0 - intTmin) Then TxKhz0 = TxKhz0 + 100000
+        If intTXband = 14400000 And freq1 <= 14400000 - (0 - intTmin) Then TxKhz1 = TxKhz1 + 100000
+        If intTXband = 43000000 And freq2 <= 43000000 - (0 - intTmin) Then TxKhz2 = TxKhz2 + 100000
+        If intTXband = 126000000 And freq3 <= 126000000 - (0 - intTmin) Then TxKhz3 = TxKhz3 + 100000
         If intTXband = 5000000 Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
         If intTXband = 14400000 Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
         If intTXband = 43000000 Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2

@@ -644,9 +644,10 @@ Partial Public Class Form13
 	End Sub
 	''' <summary>
 	''' CheckedChanged is raised when the button is cleared as well as when it is checked, so this
-	''' body also runs when switching away from RadioButton1.
+	''' body returns at once when switching away from RadioButton1.
 	''' </summary>
 	Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+		If RadioButton1.Checked = False Then Exit Sub
 		SAT_OFF()
 		SAT_OFF_MODE_DISP()
 		SAT_OFF_MODE_CMD()
@@ -714,6 +715,7 @@ Partial Public Class Form13
 		GroupBox4.Enabled = False
 	End Sub
 	Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
+		If RadioButton2.Checked = False Then Exit Sub
 
 		' The satellite-on command is sent only when _catEnabled is set.
 		If _catEnabled = True Then SendSatOnCommand()

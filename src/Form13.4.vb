@@ -66,11 +66,12 @@ Partial Public Class Form13
     Dim dblDopDiff_TX10hz As Double
 
     ''' <summary>
-    ''' CheckedChanged fires on both check and uncheck, and nothing here tests Checked, so this also
-    ''' runs when the mode is left. It rebuilds only the transmit frequencies. The receive
-    ''' frequencies keep their last values while the receive controls are disabled.
+    ''' CheckedChanged fires on both check and uncheck, so this returns at once when the mode is
+    ''' left. It rebuilds only the transmit frequencies. The receive frequencies keep their last
+    ''' values while the receive controls are disabled.
     ''' </summary>
     Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
+        If RadioButton3.Checked = False Then Exit Sub
         ' The satellite-on command goes out before the mode commands, and only when CAT is
         ' enabled.
         If _catEnabled = True Then
@@ -140,6 +141,7 @@ Partial Public Class Form13
     ''' transmit mode, and both sets of frequencies are rebuilt.
     ''' </summary>
     Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
+        If RadioButton4.Checked = False Then Exit Sub
         If _catEnabled = True Then
             SendSatOnCommand()
         End If
@@ -211,6 +213,7 @@ Partial Public Class Form13
     ''' other to keep them the same.
     ''' </summary>
     Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton5.CheckedChanged
+        If RadioButton5.Checked = False Then Exit Sub
         If _catEnabled = True Then
             SendSatOnCommand()
         End If

@@ -13,8 +13,9 @@ Public Class Form23
         'iniファイル读み込み（ドップラー）
         intSCROL_MIN = Val(objIniFile.GetIniString("DOPPLER", "SCROL_MIN", Nothing))
         ' Val turns an absent or non-numeric entry into 0, which matches no case, so the designer
-        ' default (100kHz) stays checked. Each constant must equal the one its radio handler
-        ' assigns.
+        ' default (100kHz) stays checked. Checking it again raises no event, so its step is set
+        ' here first. Each constant must equal the one its radio handler assigns.
+        RadioButton1_CheckedChanged(RadioButton1, EventArgs.Empty)
         If intSCROL_MIN = -10000 Then
             RadioButton1.Checked = True
         End If
@@ -72,8 +73,8 @@ Public Class Form23
         Dim objIniFile As IniFile
         objIniFile = New IniFile(Application.StartupPath & "\GARTAFEN.INI")
 
-        ' intTmin, intTtyp and intTmax are set only by the radio handlers, so the saved step is
-        ' the last button that raised CheckedChanged.
+        ' intTmin, intTtyp and intTmax are set by the radio handlers, and by Load for the designer
+        ' default, so the saved step is the last button that raised CheckedChanged.
         objIniFile.SetIniString("DOPPLER", "SCROL_MIN", intTmin)
         objIniFile.SetIniString("DOPPLER", "SCROL_TYP", intTtyp)
         objIniFile.SetIniString("DOPPLER", "SCROL_MAX", intTmax)
@@ -144,7 +145,11 @@ Public Class Form23
 
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' Closing writes nothing, but any step a radio click set in intTmin stays in memory.
+        ' Closing writes nothing, and the step a radio click set goes back to the saved one.
+        Dim objIniFile As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        intTmin = Val(objIniFile.GetIniString("DOPPLER", "SCROL_MIN", Nothing))
+        intTtyp = Val(objIniFile.GetIniString("DOPPLER", "SCROL_TYP", Nothing))
+        intTmax = Val(objIniFile.GetIniString("DOPPLER", "SCROL_MAX", Nothing))
         Me.Close()
 
     End Sub

@@ -114,8 +114,9 @@ Public Class Form25
                 strC2_EL = Mid(str1, 14, 3)
             End If
 
-            inti = CType(strC2_AZ, Integer)
-            intj = CType(strC2_EL, Integer)
+            ' Val gives 0 for an empty or non-numeric piece of a short reply instead of throwing.
+            inti = CType(Val(strC2_AZ), Integer)
+            intj = CType(Val(strC2_EL), Integer)
 
             strC2_AZ = CType(inti, String)
             strC2_EL = CType(intj, String)

@@ -288,6 +288,11 @@ Public Class Form34
             If dblSunELrad * dblDeg < 0 Then str2 = "000"
         End If
 
+        ' A negative adjustment can take the azimuth below 0, which goes round (-3 becomes 357),
+        ' and the elevation below the horizon, which is sent as 000.
+        If Mid(str1, 1, 1) = "-" Then str1 = Format(Val(str1) + 360, "0")
+        If Mid(str2, 1, 1) = "-" Then str2 = "000"
+
         ' Pads to three digits, e.g. 7 becomes "007"; a value longer than three characters skips
         ' this update and sends nothing.
         If Len(str1) = 1 Then

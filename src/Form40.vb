@@ -246,6 +246,10 @@ Public Class Form40
             If strCOMno_1.Length = 5 Then strCOMno_1 = "\\.\" & strCOMno_1
             If obj.Connect(strCOMno_1, intBAURATE_1, intDATA_1, Parity, Stopbit) = False Then
                 MsgBox("RS-232C Err100")
+                ' The disconnect branch below puts the dialog back, and no reading or polling
+                ' starts.
+                Button1_Click(sender, e)
+                Exit Sub
             Else
                 Label11.Visible = True
                 Label3.Visible = True

@@ -182,13 +182,14 @@ Public Class SerialPortComm
         Dim lpBuf(256) As Byte
         Dim bRes As Boolean
 
-        If bRes = ReadFile(hSerialPort, lpBuf, nBytesToRead, nNumberOfBytesRead, IntPtr.Zero) = False Then
-            str = oEnc.GetString(lpBuf)
+        ' Only the bytes read are decoded, so a read that finds nothing gives "".
+        bRes = ReadFile(hSerialPort, lpBuf, nBytesToRead, nNumberOfBytesRead, IntPtr.Zero)
+        If bRes = True Then
+            str = oEnc.GetString(lpBuf, 0, nNumberOfBytesRead)
         Else
             str = ""
         End If
 
-        bRes = False
         Return bRes
 
     End Function
@@ -200,12 +201,13 @@ Public Class SerialPortComm
         Dim lpBuf(256) As Byte
         Dim bRes As Boolean
 
-        If bRes = ReadFile(hSerialPort, lpBuf, nBytesToRead, nNumberOfBytesRead, IntPtr.Zero) = False Then
+        bRes = ReadFile(hSerialPort, lpBuf, nBytesToRead, nNumberOfBytesRead, IntPtr.Zero)
+        If bRes = True Then
+            ReDim Preserve lpBuf(nNumberOfBytesRead - 1)
             byt = lpBuf
         Else
             ReDim byt(0)
         End If
-        bRes = False
         Return bRes
 
     End Function

@@ -77,4 +77,28 @@ Public Class RadioTests
         Assert.True(Got("FEFEA2E0165A00FD") And Got("FEFEA2E01A05012701FD"))
     End Sub
 
+    ' ポートが開かなければ、メッセージの後もつながない状態のまま
+    <Fact>
+    Public Sub Form40StaysDisconnectedWhenPortFails()
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        ini.SetIniString("CATSET", "CATPRT", "COM9")
+        IO.File.Delete("COM9")
+        strStName = New String() {"AO-7"}
+        intSTid = 0
+        Dim f As New Form40
+        f.Opener = New Form1
+        f.Show()
+        Dim tm As New Timer With {.Interval = 300}
+        AddHandler tm.Tick, Sub()
+                                tm.Stop()
+                                Application.OpenForms.OfType(Of Form).First(Function(m) m.Modal).Close()
+                            End Sub
+        tm.Start()
+        f.Button1.PerformClick()
+        Assert.False(f.Timer3.Enabled)
+        Assert.False(f.Label11.Visible)
+        Assert.False(f.Button12.Enabled)
+        f.Close()
+    End Sub
+
 End Class

@@ -19,6 +19,18 @@ Public Class RotatorTests
         f.Close()
     End Sub
 
+    ' 仰角の数字がない途中までの返答でも止まらず、その後に返答がなければ Err25 を出す
+    <Fact>
+    Public Sub Form37SurvivesShortReplyThenReportsSilence()
+        Attach("gs232b", "AZ=18")
+        Dim f As New Form37
+        f.Opener = New Form1
+        f.Show()
+        Pump(6000, Function() f.Label5.Text <> "")
+        Assert.Equal("RS-232C Err25", f.Label5.Text)
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub Form25ShowsPolledPosition()
         Attach("fun232")
@@ -29,6 +41,17 @@ Public Class RotatorTests
         Assert.Equal("180°", f.Label3.Text)
         Assert.Equal("  0°", f.Label4.Text)
         Assert.True(Got("P36") And Got("ZN") And Got("C2"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Form25SurvivesShortReplyThenReportsSilence()
+        Attach("fun232", "C2" & vbCrLf & "AZ=18")
+        Dim f As New Form25
+        f.Opener = New Form1
+        f.Show()
+        Pump(6000, Function() f.Label5.Text <> "")
+        Assert.Equal("RS-232C Err25", f.Label5.Text)
         f.Close()
     End Sub
 
@@ -58,6 +81,13 @@ Public Class RotatorTests
         f.Button1.PerformClick()
         Pump(1000, Function() Got("M205"))
         Assert.True(Got("S") And Got("M205"))
+        ' 負の補正で 0 度を下回る方位は 360 度から引いた値で送る
+        dblSunAZrad = 2 * dblRad
+        intADJaz = -5
+        f.Button2.PerformClick()
+        f.Button1.PerformClick()
+        Pump(1000, Function() Got("M357"))
+        Assert.True(Got("M357"))
         f.Close()
     End Sub
 

@@ -106,6 +106,16 @@ Public Class SettingsTests
         f.RadioButton1.Checked = True
         f.Button1.PerformClick()
         Assert.Equal("-10000", Ini.GetIniString("DOPPLER", "SCROL_MIN", Nothing))
+        ' 取り消した刻みは残らず、何も変えずに OK すると表示の刻みを保存する
+        f = New Form23
+        f.Show()
+        f.RadioButton2.Checked = True
+        f.Button2.PerformClick()
+        Assert.Equal(-10000, intTmin)
+        f = New Form23
+        f.Show()
+        f.Button1.PerformClick()
+        Assert.Equal("-10000", Ini.GetIniString("DOPPLER", "SCROL_MIN", Nothing))
     End Sub
 
 End Class

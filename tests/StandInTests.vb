@@ -8,7 +8,8 @@ Public MustInherit Class StandInTests
     Protected proc As Process
     Protected lstLog As New List(Of String)
 
-    Protected Sub Attach(ByVal strDev As String)
+    ' strReply があれば機器の代わりでなく、1 秒後にそれだけを送って黙る相手をつなぐ(途中で切れた返答)
+    Protected Sub Attach(ByVal strDev As String, Optional ByVal strReply As String = Nothing)
         Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
         Dim strPort As String = "COM4"
         If strDev = "ft736" Or strDev = "ic9700" Then
@@ -20,7 +21,12 @@ Public MustInherit Class StandInTests
         End If
         IO.File.Delete(strPort)
         proc = New Process
-        proc.StartInfo = New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & strPort & " EXEC:""mono devices.exe " & strDev & """")
+        Dim strPeer As String = "EXEC:""mono devices.exe " & strDev & """"
+        If strReply IsNot Nothing Then
+            IO.File.WriteAllText("reply", strReply)
+            strPeer = """SYSTEM:sleep 1; cat reply; exec cat >/dev/null"""
+        End If
+        proc.StartInfo = New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & strPort & " " & strPeer)
         proc.StartInfo.UseShellExecute = False
         proc.StartInfo.RedirectStandardError = True
         AddHandler proc.ErrorDataReceived, Sub(s, e)
