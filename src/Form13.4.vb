@@ -562,11 +562,12 @@ Partial Public Class Form13
                 Label13.Text = Format(RxDoppler, "0.00") + "kHz"
                 Label54.Text = Format(TxDoppler, "0.00") + "kHz"
 
-                ' RadioButton7 adds the receive change to the transmit change. RadioButton8
-                ' subtracts the transmit change from the receive change. With neither checked, the
-                ' transmit change alone is added.
+                ' The transmit side takes up the receive change as well, so the downlink stays put.
+                ' RadioButton7 (normal) subtracts both changes. RadioButton8 (reverse) subtracts
+                ' the transmit change from the receive change. With neither checked, nothing is
+                ' added.
                 If RadioButton7.Checked = True Then
-                    dblDopDiff_TX = dblDopDiff_RX + dblDopDiff_TX
+                    dblDopDiff_TX = -(dblDopDiff_RX + dblDopDiff_TX)
                     dblDopDiff_TX10hz = dblDopDiff_TX10hz + dblDopDiff_TX
 
                 End If
@@ -646,8 +647,8 @@ Partial Public Class Form13
                 Label13.Text = Format(RxDoppler, "0.00") + "KHz"
                 Label54.Text = Format(TxDoppler, "0.00") + "KHz"
 
-                ' This is the same mix as for Dopspeed 1, but folded into the receive change. With
-                ' neither button checked, the receive change alone is added.
+                ' The receive side takes up the transmit change as well. RadioButton7 (normal) adds
+                ' both changes, RadioButton8 (reverse) subtracts the transmit change.
                 If RadioButton7.Checked = True Then
                     dblDopDiff_RX = dblDopDiff_RX + dblDopDiff_TX
                     dblDopDiff_RX10hz = dblDopDiff_RX10hz + dblDopDiff_RX

@@ -299,12 +299,12 @@ Partial Public Class Form13
 			Button9.Enabled = True
 			Button4.Enabled = True
 		Else
-			' The CAT and Doppler flags are cleared first. After that, the rig is set to CAT off
-			' and PTT off before hozon runs.
+			' The CAT and Doppler flags are cleared first. After that, the rig is set to PTT off
+			' and then CAT off, which it obeys last, before hozon runs.
 			_catEnabled = False
 			booDop = False
-			CAT_OFF()
 			PTT_OFF()
+			CAT_OFF()
 			hozon()
 			RadioButton1.Checked = True
 			SAT_OFF()
@@ -379,8 +379,8 @@ Partial Public Class Form13
 	
 	Private Sub Button3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button3.Click
 		
-		CAT_OFF()
 		PTT_OFF()
+		CAT_OFF()
 		obj.Close()
 		hozon()
 		
@@ -393,7 +393,7 @@ Partial Public Class Form13
 		frmForm1.MenuItem2.Enabled = True
 		frmForm1.ControlBox = True
 		
-		' Me.Close raises Closed, which runs CAT_OFF, PTT_OFF, obj.Close, hozon and the menu
+		' Me.Close raises Closed, which runs PTT_OFF, CAT_OFF, obj.Close, hozon and the menu
 		' restore again. Each of these must tolerate a second call.
 		Me.Close()
 	End Sub
@@ -404,8 +404,8 @@ Partial Public Class Form13
 	''' </summary>
 	Private Sub Form13_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 		
-		CAT_OFF()
 		PTT_OFF()
+		CAT_OFF()
 		obj.Close()
 		hozon()
 		

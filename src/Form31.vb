@@ -86,14 +86,13 @@ Public Class Form31
         intSTid_M3 = Val(ini.GetIniString("SELECT", "SATID_M3", Nothing))
         intSTid_M4 = Val(ini.GetIniString("SELECT", "SATID_M4", Nothing))
         intSTid_M5 = Val(ini.GetIniString("SELECT", "SATID_M5", Nothing))
-        ' An id past the last index, intSTmax - 1, falls back to satellite 0. Only the upper bound
-        ' is checked here.
-        If intSTid_M0 > intSTmax - 1 Then intSTid_M0 = 0
-        If intSTid_M1 > intSTmax - 1 Then intSTid_M1 = 0
-        If intSTid_M2 > intSTmax - 1 Then intSTid_M2 = 0
-        If intSTid_M3 > intSTmax - 1 Then intSTid_M3 = 0
-        If intSTid_M4 > intSTmax - 1 Then intSTid_M4 = 0
-        If intSTid_M5 > intSTmax - 1 Then intSTid_M5 = 0
+        ' An id past the last index, intSTmax - 1, or below 0 falls back to satellite 0.
+        If intSTid_M0 > intSTmax - 1 Or intSTid_M0 < 0 Then intSTid_M0 = 0
+        If intSTid_M1 > intSTmax - 1 Or intSTid_M1 < 0 Then intSTid_M1 = 0
+        If intSTid_M2 > intSTmax - 1 Or intSTid_M2 < 0 Then intSTid_M2 = 0
+        If intSTid_M3 > intSTmax - 1 Or intSTid_M3 < 0 Then intSTid_M3 = 0
+        If intSTid_M4 > intSTmax - 1 Or intSTid_M4 < 0 Then intSTid_M4 = 0
+        If intSTid_M5 > intSTmax - 1 Or intSTid_M5 < 0 Then intSTid_M5 = 0
         ' All six timers share the 1000 ms interval set in the designer, so each slot updates once
         ' a second.
         Timer1.Enabled = True
@@ -154,7 +153,7 @@ Public Class Form31
         Dim drawPen As Pen
 
         ' Grid lines every 60 pixels, which is 30 degrees at this scale.
-        drawPen = New Pen(System.Drawing.Color.Gray)
+        drawPen = System.Drawing.Pens.Gray
         e.Graphics.DrawLine(drawPen, 0, 0, 0, 720)
         e.Graphics.DrawLine(drawPen, 60, 0, 60, 720)
         e.Graphics.DrawLine(drawPen, 120, 0, 120, 720)
@@ -191,7 +190,7 @@ Public Class Form31
 
         '---------------------------------------------------------------
         '## 衛星A
-        drawPen = New Pen(System.Drawing.Color.OrangeRed)
+        drawPen = System.Drawing.Pens.OrangeRed
         ' Each satellite block below repeats the same steps. Only the colour and the _Mn fields it
         ' reads change.
         drawBrush = System.Drawing.Brushes.Red
@@ -332,7 +331,7 @@ Public Class Form31
         Next
         '---------------------------------------------------------------
         '## 衛星B
-        drawPen = New Pen(System.Drawing.Color.Lime)
+        drawPen = System.Drawing.Pens.Lime
         ' Same steps as satellite A, using the _M1 fields.
         drawBrush = System.Drawing.Brushes.Lime
         dblSTLOGrad = STLOGrad_M1
@@ -415,7 +414,7 @@ Public Class Form31
         Next
         '---------------------------------------------------------------
         '## 衛星C
-        drawPen = New Pen(System.Drawing.Color.White)
+        drawPen = System.Drawing.Pens.White
         drawBrush = System.Drawing.Brushes.White
         dblSTLOGrad = STLOGrad_M2
         dblSTLATXrad = -STLATrad_M2
@@ -497,7 +496,7 @@ Public Class Form31
         Next
         '---------------------------------------------------------------
         '## 衛星D
-        drawPen = New Pen(System.Drawing.Color.Yellow)
+        drawPen = System.Drawing.Pens.Yellow
         drawBrush = System.Drawing.Brushes.Yellow
         dblSTLOGrad = STLOGrad_M3
         dblSTLATXrad = -STLATrad_M3
@@ -581,7 +580,7 @@ Public Class Form31
         Next
         '---------------------------------------------------------------
         '## 衛星E
-        drawPen = New Pen(System.Drawing.Color.Cyan)
+        drawPen = System.Drawing.Pens.Cyan
         drawBrush = System.Drawing.Brushes.Cyan
         dblSTLOGrad = STLOGrad_M4
         dblSTLATXrad = -STLATrad_M4
@@ -665,7 +664,7 @@ Public Class Form31
         Next
         '---------------------------------------------------------------
         '## 衛星F
-        drawPen = New Pen(System.Drawing.Color.Violet)
+        drawPen = System.Drawing.Pens.Violet
         drawBrush = System.Drawing.Brushes.Violet
         dblSTLOGrad = STLOGrad_M5
         dblSTLATXrad = -STLATrad_M5

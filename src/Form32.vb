@@ -19,24 +19,24 @@ Public Class Form32
     Private Sub Form32_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
-        ' Only the upper bound is corrected here. With intSTmax = 10, an id of 12 becomes 0, while
+        ' An id outside the list becomes 0. With intSTmax = 10, an id of 12 or -1 becomes 0, while
         ' 9 is kept.
-        If intSTid_M0 > intSTmax - 1 Then
+        If intSTid_M0 > intSTmax - 1 Or intSTid_M0 < 0 Then
             intSTid_M0 = 0                                                          '範囲オーバーの補正
         End If
-        If intSTid_M1 > intSTmax - 1 Then
+        If intSTid_M1 > intSTmax - 1 Or intSTid_M1 < 0 Then
             intSTid_M1 = 0                                                          '範囲オーバーの補正
         End If
-        If intSTid_M2 > intSTmax - 1 Then
+        If intSTid_M2 > intSTmax - 1 Or intSTid_M2 < 0 Then
             intSTid_M2 = 0                                                          '範囲オーバーの補正
         End If
-        If intSTid_M3 > intSTmax - 1 Then
+        If intSTid_M3 > intSTmax - 1 Or intSTid_M3 < 0 Then
             intSTid_M3 = 0                                                          '範囲オーバーの補正
         End If
-        If intSTid_M4 > intSTmax - 1 Then
+        If intSTid_M4 > intSTmax - 1 Or intSTid_M4 < 0 Then
             intSTid_M4 = 0                                                          '範囲オーバーの補正
         End If
-        If intSTid_M5 > intSTmax - 1 Then
+        If intSTid_M5 > intSTmax - 1 Or intSTid_M5 < 0 Then
             intSTid_M5 = 0                                                          '範囲オーバーの補正
         End If
 
@@ -100,8 +100,9 @@ Public Class Form32
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' SelectedIndex is -1 when no row is highlighted. Every handler below uses it as an index
-        ' into strStName without a check.
+        ' SelectedIndex is -1 when no row is highlighted; then the slot keeps its satellite and
+        ' nothing is saved. Every handler below does the same.
+        If ListBox1.SelectedIndex = -1 Then Exit Sub
         intSTid_M0 = ListBox1.SelectedIndex
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ' The choice is saved before STALT is checked. When STALT is negative, the save below
@@ -124,6 +125,7 @@ Public Class Form32
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' Same sequence as Button2_Click, for slot M1 and INI key SATID_M1.
+        If ListBox2.SelectedIndex = -1 Then Exit Sub
         intSTid_M1 = ListBox2.SelectedIndex
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ini.SetIniString("SELECT", "SATID_M1", CStr(intSTid_M1))
@@ -142,6 +144,7 @@ Public Class Form32
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' Same sequence as Button2_Click, for slot M2 and INI key SATID_M2.
+        If ListBox3.SelectedIndex = -1 Then Exit Sub
         intSTid_M2 = ListBox3.SelectedIndex
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ini.SetIniString("SELECT", "SATID_M2", CStr(intSTid_M2))
@@ -160,6 +163,7 @@ Public Class Form32
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' Same sequence as Button2_Click, for slot M3 and INI key SATID_M3.
+        If ListBox4.SelectedIndex = -1 Then Exit Sub
         intSTid_M3 = ListBox4.SelectedIndex
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ini.SetIniString("SELECT", "SATID_M3", CStr(intSTid_M3))
@@ -178,6 +182,7 @@ Public Class Form32
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' Same sequence as Button2_Click, for slot M4 and INI key SATID_M4.
+        If ListBox5.SelectedIndex = -1 Then Exit Sub
         intSTid_M4 = ListBox5.SelectedIndex
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ini.SetIniString("SELECT", "SATID_M4", CStr(intSTid_M4))
@@ -196,6 +201,7 @@ Public Class Form32
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         ' Same sequence as Button2_Click, for slot M5 and INI key SATID_M5.
+        If ListBox6.SelectedIndex = -1 Then Exit Sub
         intSTid_M5 = ListBox6.SelectedIndex
         Dim ini As IniFile = New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         ini.SetIniString("SELECT", "SATID_M5", CStr(intSTid_M5))

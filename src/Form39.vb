@@ -107,7 +107,11 @@ Public Class Form39
             Loop
             i = i - intStepTime     '可視円に入った時刻に戻す
         End If
+        Dim intRows As Integer
         Do While (dblStaELdeg > 0)
+            ' As in Form9, one pass lists at most 101 rows, so a satellite that never sets ends the
+            ' list.
+            If intRows > 100 Then Exit Do
             STjd = DateTimePicker1.Value.Date.AddSeconds(i).ToString
             ENDjd = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
             d = New DateTimeParser(STjd, ENDjd)
@@ -181,6 +185,7 @@ Public Class Form39
                     wk4TEXT = "== " & strStName(intSTid_MX) & " ORBIT #" & wkTime & " ==" & vbCrLf & wk4TEXT
                 End If
                 bln = False
+                intRows = intRows + 1
                 TextBox1.Text = Tbuff & wk4TEXT & vbCrLf
                 Tbuff = Tbuff & wk4TEXT & vbCrLf
                 TextBox1.SelectionStart = TextBox1.Text.Length

@@ -338,8 +338,10 @@ Public Class Form8
 
         ProgressBar1.Minimum = 0
         ' The maximum is the sum of the two loops' last indices, matching Value = intProg1 +
-        ' intProg2 in the second loop.
-        ProgressBar1.Maximum = (intTotal - 2) + inti - 2
+        ' intProg2 in the second loop. When AOS is under 1.5 steps away the first loop does not
+        ' run, so intProg1 and its part of the maximum are 0.
+        intProg1 = 0
+        ProgressBar1.Maximum = Math.Max(intTotal - 2, 0) + inti - 2
         ' Layout: "W", the three-digit step time, then " aaa eee" for each step, then CR; "T" and
         ' CR follow. E.g. step 10 s: W010 045 000 045 000 ... 123 015.
         obj.Send("W")
@@ -600,6 +602,12 @@ Public Class Form8
             frmForm1.STLATrad_0 = STLATrad
             frmForm1.STALT_0 = STALT
             frmForm1.PictureBox1.Refresh()
+
+            ' The same cap as the search below, for a satellite that never goes below the horizon.
+            If intStepX > 50000 Then
+                booSTrise_232 = False
+                Exit Sub
+            End If
         Loop
 
         '検索
@@ -725,10 +733,14 @@ Public Class Form8
             If El2 < 0.0 Then El2 = 0.0
             If El2 > 180.0 Then El2 = 180.0
 
-            strCSaz(inti) = Format(Az2, "0")
-            strCSel(inti) = Format(El2, "0")
-            dblCSaz(inti) = Az2
-            dblCSel(inti) = El2
+            ' Samples past index 1900 are not kept. Such a pass has over 1900 steps, which Button1
+            ' refuses to transfer.
+            If inti <= 1900 Then
+                strCSaz(inti) = Format(Az2, "0")
+                strCSel(inti) = Format(El2, "0")
+                dblCSaz(inti) = Az2
+                dblCSel(inti) = El2
+            End If
             inti = inti + 1
 
 

@@ -5,7 +5,7 @@ Public Class JulianDateConverter
         intY = Year : dblD = Day
     End Sub
     Public Function ToModifiedJulianDate() As Double
-        intY -= 1
-        Return Int(365.25 * intY) + Int(intY / 400) - Int(intY / 100) + Int(336.49) + dblD - 678912
+        Dim y As Integer = intY - 1
+        Return Int(365.25 * y) + Int(y / 400) - Int(y / 100) + Int(336.49) + dblD - 678912
     End Function
 End Class

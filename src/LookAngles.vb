@@ -14,9 +14,9 @@ Public Class LookAngles
 
         'X,Y,Z座標をZ軸周りに経度分回転 第一視野を基準
 
-        X1 = Xr * Math.Cos(keido) + Yr * Math.Sin(keido)
-        Y1 = Xr * -Math.Sin(keido) + Yr * Math.Cos(keido)
-        Z1 = Zr
+        X1 = X0 * Math.Cos(keido) + Y0 * Math.Sin(keido)
+        Y1 = X0 * -Math.Sin(keido) + Y0 * Math.Cos(keido)
+        Z1 = Z0
 
         'X,Y,Z座標をY軸周りにマイナス緯度分回転
 
@@ -35,9 +35,8 @@ Public Class LookAngles
 
         '　仰角演算　ArcSinと同等の計算式　= ATan(Sin / Sqrt(-Sin * Sin + 1))
 
-        SinEel = Z2 / Er
-        ' This is arcsine written with Atan; if the absolute value of Z2 is greater than Er, the
-        ' square root argument goes negative and Eel is NaN.
+        SinEel = Z2 / Math.Sqrt(X0 ^ 2 + Y0 ^ 2 + Z0 ^ 2)
+        ' This is arcsine written with Atan, with Z2 divided by the length of the passed vector.
         Eel = Math.Atan(SinEel / Math.Pow(-SinEel * SinEel + 1, 0.5))
         ' Turns the azimuth by half a turn and keeps it below 2*pi.
         Eaz = Eaz + dblPi : If Eaz >= 2 * dblPi Then Eaz = Eaz - 2 * dblPi

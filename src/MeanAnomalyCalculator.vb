@@ -4,12 +4,12 @@ Public Class MeanAnomalyCalculator
         MeanMotion = MM : MeanAnomalyAtEpoch = MA : DAY = D
     End Sub
     Public Function MAnomaly() As Double
-        MeanMotion *= DAY
+        Dim dblM As Double = MeanMotion * DAY
         ' Drops whole revolutions: 1234.75 leaves 0.75, that is 270 degrees.
-        MeanMotion -= Int(MeanMotion)
-        MeanMotion = MeanMotion * 360 + MeanAnomalyAtEpoch
+        dblM -= Int(dblM)
+        dblM = dblM * 360 + MeanAnomalyAtEpoch
         ' One subtraction suffices while the epoch anomaly stays within 0 to 360.
-        If MeanMotion > 360 Then MeanMotion -= 360
-        Return MeanMotion * dblRad
+        If dblM > 360 Then dblM -= 360
+        Return dblM * dblRad
     End Function
 End Class

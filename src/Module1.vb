@@ -167,7 +167,7 @@ Module Module1
             Xjgc = Xggc : Yjgc = Yggc : Zjgc = Zggc
             Dim kyk As New GeodeticToEcef(lonDeg, latDeg, altM)
             KXjgc = kyk.EcefXMeters() : KYjgc = kyk.EcefYMeters() : KZjgc = kyk.EcefZMeters()
-            ' LookAngles は Xr, Yr, Zr, Er を読むので先に求める
+            ' LookAngles に渡す Xr, Yr, Zr を先に求める
             Xr = Xjgc - KXjgc : Yr = Yjgc - KYjgc : Zr = Zjgc - KZjgc
             Er = Math.Sqrt(Xr ^ 2 + Yr ^ 2 + Zr ^ 2)
             Dim look As New LookAngles(Xr, Yr, Zr, lonDeg, latDeg)

@@ -215,6 +215,8 @@ Public Class SerialPortComm
     <MethodImpl(MethodImplOptions.Synchronized)>
     Public Function Close() As Boolean
         Close = CloseHandle(hSerialPort)
+        ' A later send, read or close then fails instead of reaching a handle opened since.
+        hSerialPort = New IntPtr(-1)
     End Function
 
 End Class

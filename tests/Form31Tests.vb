@@ -96,6 +96,24 @@ Public Class Form31Tests
         FirstRowIsTheRise(strList, 1)
     End Sub
 
+    ' アテネからいつも見える静止衛星 QO-100 でも、一覧は Form9 と同じく 101 行で終わる
+    <Fact>
+    Public Sub TrackingAEndsForASatelliteThatNeverSets()
+        Dim f31 As Form31 = Multi(7) ' QO-100
+        MYLOGdeg = 23.7 : MYLATdeg = 38.0
+        Dim strList As String = ""
+        InDialog(Of Form39)(f31.トラッキングAToolStripMenuItem,
+            Sub(f)
+                f.DateTimePicker1.Value = New Date(2026, 12, 12)
+                f.Button1.PerformClick()
+                strList = f.TextBox1.Text
+            End Sub)
+        f31.Close()
+        Dim rows = strList.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Equal(101, rows.Length)
+        Assert.StartsWith("2026/12/12   00:01", rows(0))
+    End Sub
+
     <Fact>
     Public Sub Form32SavesTheChoiceAndRefusesADecayedSatellite()
         Dim strPath As String = Application.StartupPath & "\nasabare.txt"
@@ -106,9 +124,11 @@ Public Class Form31Tests
             "1 25544U 98067A   26345.51736111  .00012805  00000-0  22850-3 0  9991" & vbCrLf &
             "2 25544  51.6392 152.4187 0003871  42.3950 317.7343 17.50000000603185" & vbCrLf)
         ini.SetIniString("SELECT", "SATID_M2", "0")
+        ' 何も選ばずに押したボタンが以前に残した -1
+        ini.SetIniString("SELECT", "SATID_M1", "-1")
         Dim f1 As New Form1
         Dim f31 As New Form31 With {.Opener = f1}
-        Dim intMsg As Integer, strSaved As String = "", strShown As String = ""
+        Dim intMsg As Integer, strSaved As String = "", strShown As String = "", strSlotB As String = "", strKept As String = ""
         Dim closer As New Timer With {.Interval = 200}
         AddHandler closer.Tick,
             Sub()
@@ -128,12 +148,19 @@ Public Class Form31Tests
                     f.ListBox3.SelectedIndex = intSTmax - 1
                     f.Button4.PerformClick()
                     strShown = f.Label3.Text
+                    strSlotB = f.Label2.Text
+                    ' 何も選ばずに押しても、スロットはそのままで保存もしない
+                    f.ListBox3.SelectedIndex = -1
+                    f.Button4.PerformClick()
+                    strKept = f.Label3.Text
                 End Sub)
             Assert.Equal("1", strSaved)
             Assert.Equal(strStName(0), strShown)
             Assert.Equal(1, intMsg)
             Assert.Equal(0, intSTid_M2)
             Assert.Equal("0", ini.GetIniString("SELECT", "SATID_M2"))
+            Assert.Equal(strStName(0), strKept)
+            Assert.Equal(strStName(0), strSlotB)
             f31.Refresh()
         Finally
             closer.Stop()

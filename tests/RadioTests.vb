@@ -41,8 +41,18 @@ Public Class RadioTests
         Pump(1500, Function() Got("SAT TX FREQ 144.049.51"))
         Assert.Equal("430.001.45", f.Label11.Text)
         Assert.Equal("144.049.51", f.Label3.Text)
+        ' 受信固定・ノーマルで距離変化率が 0 m/s に戻ると、受信はそのままで送信が +1.45 +0.49 kHz
+        f.ComboBox5.SelectedIndex = 1
+        f.RadioButton7.Checked = True
+        dblRSpeed = 0
+        Pump(1500, Function() f.Label3.Text <> "144.049.51")
+        Assert.Equal("144.051.45", f.Label3.Text)
+        Assert.Equal("430.001.45", f.Label11.Text)
+        ' 送信中に閉じても、CAT OFF の前に PTT OFF が届く
+        f.Button14.PerformClick()
         f.Close()
         Pump(500, Function() Got("CAT OFF"))
+        Assert.True(Got("PTT ON") And Got("PTT OFF"))
         Assert.True(Got("CAT ON") And Got("FREQ 430.100.00") And Got("FREQ 430.112.34") And Got("MODE FM") And Got("SAT ON"))
         Assert.True(Got("SAT RX FREQ 430.001.45") And Got("SAT TX FREQ 144.049.51") And Got("CAT OFF"))
     End Sub
@@ -75,6 +85,30 @@ Public Class RadioTests
         Pump(500, Function() Got("FEFEA2E01A05012701FD"))
         Assert.True(Got("FEFEA2E01A05012700FD") And Got("FEFEA2E007D201FD") And Got("FEFEA2E003FD") And Got("FEFEA2E0165A01FD"))
         Assert.True(Got("FEFEA2E0165A00FD") And Got("FEFEA2E01A05012701FD"))
+    End Sub
+
+    ' 切断した後で閉じても、その間にローテーターのダイアログが開いたポートには送らず、閉じない
+    <Fact>
+    Public Sub Form40ClosedAfterDisconnectLeavesRotatorPortAlone()
+        Attach("ic9700")
+        Attach("gs232b")
+        strStName = New String() {"AO-7"}
+        intSTid = 0
+        Dim frm1 As New Form1
+        Dim f As New Form40
+        f.Opener = frm1
+        f.Show()
+        f.Button1.PerformClick()
+        f.Button1.PerformClick()
+        Dim f34 As New Form34
+        f34.Opener = frm1
+        f34.Show()
+        f.Close()
+        f34.RadioButton5.Checked = True
+        f34.Button1.PerformClick()
+        Pump(1000, Function() Got("M" & Format(frm1.dblStaAZdeg_0 + intADJaz, "000")))
+        Assert.True(Got("M" & Format(frm1.dblStaAZdeg_0 + intADJaz, "000")))
+        f34.Close()
     End Sub
 
     ' ポートが開かなければ、メッセージの後もつながない状態のまま

@@ -159,9 +159,24 @@ Public Class RotatorTests
         Assert.Equal("+0001", f.Label28.Text)
         Assert.Equal(Format(Val(Mid(strW, strW.IndexOf("(") + 2)), "+0000"), f.Label29.Text)
         Assert.True(f.GroupBox3.Enabled)
+        ' 止めて探し直し、AOS まで 1.5 ステップを切ってから転送しても、進み具合は最大を超えない
+        f.Button2.PerformClick()
+        f.Button1.PerformClick()
+        GetType(Form8).GetField("datAos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, DateTime.UtcNow.AddSeconds(20))
+        f.Button3.PerformClick()
+        Assert.Equal("CS232へWコマンドを転送しました。", f.Label24.Text)
+        ' 1 秒刻みで 1900 ステップを超えるパス(1 日 2 周の軌道)は、探せるが転送できない
+        f.Button2.PerformClick()
+        dblStElem(1, 7) = 2.0
+        f.ComboBox1.SelectedIndex = 0
+        f.ComboBox2.SelectedIndex = 5
+        f.Button1.PerformClick()
+        Assert.Equal("ステップ数オーバーのため転送できません。", f.Label24.Text)
+        Assert.False(f.Button3.Enabled)
         f.Close()
         ' 閉じると Form1 の Timer1 が動き出すので、見せていない Form1 も捨てる
         CType(f.Opener, Form1).Dispose()
+        LoadElements()
     End Sub
 
 End Class

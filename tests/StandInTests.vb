@@ -5,7 +5,8 @@
 Public MustInherit Class StandInTests
     Implements IDisposable
 
-    Protected proc As Process
+    ' つないだ機器の代わり(ローテーターと無線機を同時につなぐこともある)
+    Protected lstProc As New List(Of Process)
     Protected lstLog As New List(Of String)
 
     ' strReply があれば機器の代わりでなく、1 秒後にそれだけを送って黙る相手をつなぐ(途中で切れた返答)
@@ -20,7 +21,8 @@ Public MustInherit Class StandInTests
             ini.SetIniString("FUN232RT", "RTYPE", "0")
         End If
         IO.File.Delete(strPort)
-        proc = New Process
+        Dim proc As New Process
+        lstProc.Add(proc)
         Dim strPeer As String = "EXEC:""mono devices.exe " & strDev & """"
         If strReply IsNot Nothing Then
             IO.File.WriteAllText("reply", strReply)
@@ -57,7 +59,9 @@ Public MustInherit Class StandInTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ' SIGTERM なら socat は機器の代わりも止め、リンクを消す
-        If proc IsNot Nothing Then Process.Start("kill", CStr(proc.Id)).WaitForExit()
+        For Each proc As Process In lstProc
+            Process.Start("kill", CStr(proc.Id)).WaitForExit()
+        Next
     End Sub
 
 End Class
