@@ -81,9 +81,8 @@ Public Class Form31Tests
         Next
     End Sub
 
-    <Fact>
-    Public Sub TrackingAListsAPassFromItsFirstMinute()
-        Dim f31 As Form31 = Multi(1) ' AO-07
+    ' Form31 のトラッキング A(Form39)で 2026/12/12 から計算した一覧
+    Private Function TrackingA(f31 As Form31) As String
         Dim strList As String = ""
         InDialog(Of Form39)(f31.トラッキングAToolStripMenuItem,
             Sub(f)
@@ -92,6 +91,12 @@ Public Class Form31Tests
                 strList = f.TextBox1.Text
             End Sub)
         f31.Close()
+        Return strList
+    End Function
+
+    <Fact>
+    Public Sub TrackingAListsAPassFromItsFirstMinute()
+        Dim strList As String = TrackingA(Multi(1)) ' AO-07
         Assert.StartsWith("== AO-07 ORBIT #", strList)
         FirstRowIsTheRise(strList, 1)
     End Sub
@@ -101,15 +106,7 @@ Public Class Form31Tests
     Public Sub TrackingAEndsForASatelliteThatNeverSets()
         Dim f31 As Form31 = Multi(7) ' QO-100
         MYLOGdeg = 23.7 : MYLATdeg = 38.0
-        Dim strList As String = ""
-        InDialog(Of Form39)(f31.トラッキングAToolStripMenuItem,
-            Sub(f)
-                f.DateTimePicker1.Value = New Date(2026, 12, 12)
-                f.Button1.PerformClick()
-                strList = f.TextBox1.Text
-            End Sub)
-        f31.Close()
-        Dim rows = strList.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+        Dim rows = TrackingA(f31).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal(101, rows.Length)
         Assert.StartsWith("2026/12/12   00:01", rows(0))
     End Sub

@@ -19,15 +19,19 @@ Public Class RotatorTests
         f.Close()
     End Sub
 
-    ' 仰角の数字がない途中までの返答でも止まらず、その後に返答がなければ Err25 を出す
-    <Fact>
-    Public Sub Form37SurvivesShortReplyThenReportsSilence()
-        Attach("gs232b", "AZ=18")
-        Dim f As New Form37
+    ' 仰角の数字がない途中までの返答でも止まらず、その後に返答がなければ Err25 を出す(FORM37、Form25)
+    <Theory>
+    <InlineData("gs232b", "AZ=18")>
+    <InlineData("fun232", "C2" & vbCrLf & "AZ=18")>
+    Public Sub PositionDialogsSurviveShortReplyThenReportSilence(ByVal strDev As String, ByVal strReply As String)
+        Attach(strDev, strReply)
+        Dim f As Object
+        If strDev = "gs232b" Then f = New Form37 Else f = New Form25
         f.Opener = New Form1
         f.Show()
-        Pump(6000, Function() f.Label5.Text <> "")
-        Assert.Equal("RS-232C Err25", f.Label5.Text)
+        Dim lbl As Label = CType(f, Form).Controls.Find("Label5", True)(0)
+        Pump(6000, Function() lbl.Text <> "")
+        Assert.Equal("RS-232C Err25", lbl.Text)
         f.Close()
     End Sub
 
@@ -41,17 +45,6 @@ Public Class RotatorTests
         Assert.Equal("180°", f.Label3.Text)
         Assert.Equal("  0°", f.Label4.Text)
         Assert.True(Got("P36") And Got("ZN") And Got("C2"))
-        f.Close()
-    End Sub
-
-    <Fact>
-    Public Sub Form25SurvivesShortReplyThenReportsSilence()
-        Attach("fun232", "C2" & vbCrLf & "AZ=18")
-        Dim f As New Form25
-        f.Opener = New Form1
-        f.Show()
-        Pump(6000, Function() f.Label5.Text <> "")
-        Assert.Equal("RS-232C Err25", f.Label5.Text)
         f.Close()
     End Sub
 
