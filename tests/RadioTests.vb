@@ -95,6 +95,8 @@ Public Class RadioTests
         strStName = New String() {"AO-7"}
         intSTid = 0
         Dim frm1 As New Form1
+        frm1.dblStaAZdeg_0 = 150
+        intADJaz = 0
         Dim f As New Form40
         f.Opener = frm1
         f.Show()
@@ -106,8 +108,8 @@ Public Class RadioTests
         f.Close()
         f34.RadioButton5.Checked = True
         f34.Button1.PerformClick()
-        Pump(1000, Function() Got("M" & Format(frm1.dblStaAZdeg_0 + intADJaz, "000")))
-        Assert.True(Got("M" & Format(frm1.dblStaAZdeg_0 + intADJaz, "000")))
+        Pump(1000, Function() Got("M150"))
+        Assert.True(Got("M150"))
         f34.Close()
     End Sub
 
