@@ -74,7 +74,7 @@ Public Class RotatorTests
         f.Button1.PerformClick()
         Pump(1000, Function() Got("M205"))
         Assert.True(Got("S") And Got("M205"))
-        ' 負の補正で 0 度を下回る方位は 360 度から引いた値で送る
+        ' 負の補正で 0 度を下回る方位は 360 度を足して送る(-3 は 357)
         dblSunAZrad = 2 * dblRad
         intADJaz = -5
         f.Button2.PerformClick()
