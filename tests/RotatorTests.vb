@@ -137,6 +137,10 @@ Public Class RotatorTests
         Dim f As New Form8
         f.Opener = New Form1
         f.Show()
+        ' 刻みの欄は打ち込めない(打った文字では刻みが 0 秒のままで、探す繰り返しが終わらなかった)
+        f.ComboBox1.Text = "7"
+        f.ComboBox2.Text = "7"
+        Assert.Equal({"自動", "自動"}, {f.ComboBox1.Text, f.ComboBox2.Text})
         f.ComboBox1.SelectedIndex = 8
         f.ComboBox2.SelectedIndex = 1
         f.Button1.PerformClick()
