@@ -122,7 +122,7 @@ Public Class Form1
         Dim ji As String = pCtime.Hour()
         Dim fun As String = pCtime.Minute()
         Dim byou As String = pCtime.Second()
-        Dim pmjd As New SiderealTime2(nen, gatu, niti, ji, fun, byou)
+        Dim pmjd As New CalendarSiderealTime(nen, gatu, niti, ji, fun, byou)
         '//MJD形式に引数をセット
         dblNowmjd = pmjd.GetCivilMjd()
         strJST = pCtime.Now_jst()
@@ -142,7 +142,7 @@ Public Class Form1
         dblSunLOGrad_0 = pSun.Keido()
         If dblSunLOGrad_0 < 0 Then dblSunLOGrad_0 = dblSunLOGrad_0 + 2 * dblPi
         dblSunLATrad_0 = pSun.SekiI()
-        Dim pMoon As New SunPosition2(nen, gatu, niti, ji, fun, byou)
+        Dim pMoon As New MoonPosition(nen, gatu, niti, ji, fun, byou)
         dblMoonLOGrad_0 = pMoon.Keido()
         If dblMoonLOGrad_0 < 0 Then dblMoonLOGrad_0 = dblMoonLOGrad_0 + 2 * dblPi
         dblMoonLATrad_0 = pMoon.SekiI()

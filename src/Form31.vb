@@ -756,7 +756,7 @@ Public Class Form31
         ' The clock globals are refreshed at the start of every tick, ahead of the orbit and pass
         ' calls.
         Dim pCtime As New TimeZoneClock(intDiff, 0)
-        Dim pmjd As New SiderealTime2(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
+        Dim pmjd As New CalendarSiderealTime(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
         '//MJD形式に引数をセット
         dblNowmjd = pmjd.GetCivilMjd()
         strJST = pCtime.Now_jst()
@@ -816,7 +816,7 @@ Public Class Form31
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Dim pCtime As New TimeZoneClock(intDiff, 0)
-        Dim pmjd As New SiderealTime2(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
+        Dim pmjd As New CalendarSiderealTime(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
         '//MJD形式に引数をセット
         dblNowmjd = pmjd.GetCivilMjd()
         strJST = pCtime.Now_jst()
@@ -855,7 +855,7 @@ Public Class Form31
 
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         Dim pCtime As New TimeZoneClock(intDiff, 0)
-        Dim pmjd As New SiderealTime2(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
+        Dim pmjd As New CalendarSiderealTime(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
         '//MJD形式に引数をセット
         dblNowmjd = pmjd.GetCivilMjd()
         strJST = pCtime.Now_jst()
@@ -897,7 +897,7 @@ Public Class Form31
 
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
         Dim pCtime As New TimeZoneClock(intDiff, 0)
-        Dim pmjd As New SiderealTime2(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
+        Dim pmjd As New CalendarSiderealTime(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
         '//MJD形式に引数をセット
         dblNowmjd = pmjd.GetCivilMjd()
         strJST = pCtime.Now_jst()
@@ -937,7 +937,7 @@ Public Class Form31
 
     Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         Dim pCtime As New TimeZoneClock(intDiff, 0)
-        Dim pmjd As New SiderealTime2(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
+        Dim pmjd As New CalendarSiderealTime(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
         '//MJD形式に引数をセット
         dblNowmjd = pmjd.GetCivilMjd()
         strJST = pCtime.Now_jst()
@@ -979,7 +979,7 @@ Public Class Form31
     Private Sub Timer6_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer6.Tick
 
         Dim pCtime As New TimeZoneClock(intDiff, 0)
-        Dim pmjd As New SiderealTime2(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
+        Dim pmjd As New CalendarSiderealTime(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
         '//MJD形式に引数をセット
         dblNowmjd = pmjd.GetCivilMjd()
         strJST = pCtime.Now_jst()

@@ -61,7 +61,7 @@ Public Class Form33
     ''' </summary>
     Private Sub CalcAt()
         Dim d As New DateTimeParser(DateTimePicker1.Value.Date.AddSeconds(i).ToString, DateTimePicker1.Value.Date.AddSeconds(i + k).ToString)
-        Dim jd As New SiderealTime2(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
+        Dim jd As New CalendarSiderealTime(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
         dblNowmjd = jd.GetCivilMjd
         strJST = d.JstText
         ORBCalcu1(intSTid_MX, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)

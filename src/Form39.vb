@@ -74,7 +74,7 @@ Public Class Form39
         STjd = DateTimePicker1.Value.Date.AddSeconds(i).ToString
         ENDjd = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
         Dim d As New DateTimeParser(STjd, ENDjd)
-        Dim jd As New SiderealTime2(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
+        Dim jd As New CalendarSiderealTime(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
         dblNowmjd = jd.GetCivilMjd
 
         strJST = d.JstText
@@ -90,7 +90,7 @@ Public Class Form39
                 STjd = DateTimePicker1.Value.Date.AddSeconds(i).ToString
                 ENDjd = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
                 d = New DateTimeParser(STjd, ENDjd)
-                jd = New SiderealTime2(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
+                jd = New CalendarSiderealTime(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
                 dblNowmjd = jd.GetCivilMjd
 
                 strJST = d.JstText
@@ -115,7 +115,7 @@ Public Class Form39
             STjd = DateTimePicker1.Value.Date.AddSeconds(i).ToString
             ENDjd = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
             d = New DateTimeParser(STjd, ENDjd)
-            jd = New SiderealTime2(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
+            jd = New CalendarSiderealTime(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
             dblNowmjd = jd.GetCivilMjd
             strJST = DateTimePicker1.Value.Date.AddSeconds(i + k)
             strJST = d.JstText

@@ -28,8 +28,8 @@ Public Class Form6
         ' 現在時刻
         Dim cal1 As TimeZoneClock
         cal1 = New TimeZoneClock(intDiff, 0.0#)
-        Dim gmt1 As SiderealTime2
-        gmt1 = New SiderealTime2(cal1.Year(), cal1.Month(), cal1.Day(), cal1.Hour(), cal1.Minute(), cal1.Second())
+        Dim gmt1 As CalendarSiderealTime
+        gmt1 = New CalendarSiderealTime(cal1.Year(), cal1.Month(), cal1.Day(), cal1.Hour(), cal1.Minute(), cal1.Second())
         dblNowmjd = gmt1.GetCivilMjd()
         ORBCalcu()
 

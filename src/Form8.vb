@@ -581,7 +581,7 @@ Public Class Form8
         ' Every sample time is stepTIME plus intStepX seconds; Load and Button2 set intStepX to 0,
         ' Button1 does not.
         Dim c As New TimeStepClock(stepTIME, intStepX)
-        Dim r As New SiderealTime2(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
+        Dim r As New CalendarSiderealTime(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
         dblNowmjd = r.GetCivilMjd()
         ORBCalcu()
         ' Copying the position to Form1 on every step lets PictureBox1 draw each step of the
@@ -595,7 +595,7 @@ Public Class Form8
         Do While dblStaELdeg > 0.0
             intStepX += intStepTime
             c = New TimeStepClock(stepTIME, intStepX)
-            r = New SiderealTime2(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
+            r = New CalendarSiderealTime(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
             dblNowmjd = r.GetCivilMjd()
             ORBCalcu()
             frmForm1.STLOGrad_0 = STLOGrad
@@ -616,7 +616,7 @@ Public Class Form8
             ' so AOS lies within the last jump.
             intStepX = intStepX + intSrchTime
             c = New TimeStepClock(stepTIME, intStepX)
-            r = New SiderealTime2(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
+            r = New CalendarSiderealTime(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
             dblNowmjd = r.GetCivilMjd()
             ORBCalcu()
             frmForm1.STLOGrad_0 = STLOGrad
@@ -638,7 +638,7 @@ Public Class Form8
         ' Backing off one coarse jump returns to a point below the horizon, so the fine loop can
         ' find AOS to within one intStepTime.
         c = New TimeStepClock(stepTIME, intStepX)
-        r = New SiderealTime2(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
+        r = New CalendarSiderealTime(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
         dblNowmjd = r.GetCivilMjd()
         ORBCalcu()
         frmForm1.STLOGrad_0 = STLOGrad
@@ -650,7 +650,7 @@ Public Class Form8
             intStepX = intStepX + intStepTime
 
             c = New TimeStepClock(stepTIME, intStepX)
-            r = New SiderealTime2(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
+            r = New CalendarSiderealTime(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
             dblNowmjd = r.GetCivilMjd()
             ORBCalcu()
             frmForm1.STLOGrad_0 = STLOGrad
@@ -710,7 +710,7 @@ Public Class Form8
             intStepX = intStepX + intStepTime
 
             c = New TimeStepClock(stepTIME, intStepX)
-            r = New SiderealTime2(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
+            r = New CalendarSiderealTime(c.Year(), c.Month(), c.Day(), c.Hour(), c.Minute(), c.Second())
             dblNowmjd = r.GetCivilMjd()
             ORBCalcu()
             frmForm1.STLOGrad_0 = STLOGrad

@@ -48,7 +48,7 @@ Sub FuncTRACK()
     STOPTIME = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString()
     Dim cMJD As New DateTimeParser(STARTTIME, STOPTIME)
 
-    Dim Calender As New SiderealTime2(cMJD.Year(), cMJD.Month(), cMJD.Day(), cMJD.Hour(), cMJD.Minute(), cMJD.Second())
+    Dim Calender As New CalendarSiderealTime(cMJD.Year(), cMJD.Month(), cMJD.Day(), cMJD.Hour(), cMJD.Minute(), cMJD.Second())
     dblNowmjd = Calender.GetCivilMjd()
     strJST = cMJD.JstText()
 
@@ -68,7 +68,7 @@ Sub FuncTRACK()
             STOPTIME = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString()
             Dim cMJD2 As New DateTimeParser(STARTTIME, STOPTIME)
 
-            Dim Calender2 As New SiderealTime2(cMJD2.Year(), cMJD2.Month(), cMJD2.Day(), cMJD2.Hour(), cMJD2.Minute(), cMJD2.Second())
+            Dim Calender2 As New CalendarSiderealTime(cMJD2.Year(), cMJD2.Month(), cMJD2.Day(), cMJD2.Hour(), cMJD2.Minute(), cMJD2.Second())
             dblNowmjd = Calender2.GetCivilMjd()
             strJST = cMJD2.JstText()
 
@@ -98,7 +98,7 @@ Sub FuncTRACK()
             Dim cMJD3 As New DateTimeParser(STARTTIME, STOPTIME)
 
 
-            Dim Calender3 As New SiderealTime2(cMJD3.Year(), cMJD3.Month(), cMJD3.Day(), cMJD3.Hour(), cMJD3.Minute(), cMJD3.Second())
+            Dim Calender3 As New CalendarSiderealTime(cMJD3.Year(), cMJD3.Month(), cMJD3.Day(), cMJD3.Hour(), cMJD3.Minute(), cMJD3.Second())
             dblNowmjd = Calender3.GetCivilMjd()
             strJST = cMJD3.JstText()
 

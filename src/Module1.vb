@@ -160,7 +160,7 @@ Module Module1
             dblYop = dblRV * Math.Sin(dblTArad)
             Dim eci As New PerifocalToEci(dblXop, dblYop, dblRAANrad_1, dblAPrad_1, dblINCrad)
             Xgec = eci.PositionX() : Ygec = eci.PositionY() : Zgec = eci.PositionZ()
-            dblGMSTrad = New SiderealTime(dblEPOCHmjd, dblTIMEmjd).GreenwichSiderealDegrees()
+            dblGMSTrad = New SiderealTime(dblEPOCHmjd, dblTIMEmjd).GreenwichSiderealRadians()
             Dim grw As New GreenwichRotation(Xgec, Ygec, Zgec, dblGMSTrad)
             Xggc = grw.GreenwichX() : Yggc = grw.GreenwichY() : Zggc = grw.GreenwichZ()
             ' G系とJ系(ベッセル楕円体)の原点のずれ(1km 未満)は無視する
@@ -264,13 +264,13 @@ Module Module1
 
     ' 太陽と月の方位・高度(UTC の年月日時分秒、自局 MYLOGdeg, MYLATdeg)
     Public Sub SunMoon(ByVal nen As String, ByVal gatu As String, ByVal niti As String, ByVal ji As String, ByVal fun As String, ByVal byou As String)
-        ' SunPosition と SunPosition2 は東経・北緯を正として読むので、その間だけ西経・南緯を負にする
+        ' SunPosition と MoonPosition は東経・北緯を正として読むので、その間だけ西経・南緯を負にする
         Dim dblLog As Double = MYLOGdeg, dblLat As Double = MYLATdeg
         If intMYLOG = 1 Then MYLOGdeg = -MYLOGdeg
         If intMYLAT = 1 Then MYLATdeg = -MYLATdeg
         Dim sun As New SunPosition(nen, gatu, niti, ji, fun, byou)
         dblSunAZrad = sun.Houi() : dblSunELrad = sun.High()
-        Dim moon As New SunPosition2(nen, gatu, niti, ji, fun, byou)
+        Dim moon As New MoonPosition(nen, gatu, niti, ji, fun, byou)
         dblMoonAZrad = moon.Houi() : dblMoonELrad = moon.High()
         MYLOGdeg = dblLog : MYLATdeg = dblLat
     End Sub

@@ -17,7 +17,7 @@ Public Class SiderealTime
 
     End Sub
 
-    Public Function GreenwichSiderealDegrees() As Double
+    Public Function GreenwichSiderealRadians() As Double
 
 
         CMJD = EPOCH + TIME
@@ -37,7 +37,7 @@ Public Class SiderealTime
         ' The 1.00273791 factor converts elapsed solar day into sidereal turns.
         dblTg = dblTg0 + dblLt + (dblLt * 0.00273791)
 
-        GreenwichSiderealDegrees = (dblTg - Int(dblTg)) * 360 * dblRad
+        GreenwichSiderealRadians = (dblTg - Int(dblTg)) * 360 * dblRad
 
     End Function
 

@@ -204,7 +204,7 @@ Public Class Form1Tests
         Snap(f)
         ' 軌跡の最初の点は新しい衛星の今の位置
         Dim c As New TimeZoneClock(intDiff, 0)
-        dblNowmjd = New SiderealTime2(c.Year, c.Month, c.Day, c.Hour, c.Minute, c.Second).GetCivilMjd
+        dblNowmjd = New CalendarSiderealTime(c.Year, c.Month, c.Day, c.Hour, c.Minute, c.Second).GetCivilMjd
         ORBCalcu1(id, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)
         Dim flg As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Dim row() As Integer = GetType(Form1).GetField("intEicrs", flg).GetValue(f)

@@ -6,7 +6,7 @@ Public Class Form31Tests
     ' 地方時 t の衛星 id の仰角
     Friend Shared Function El(id As Integer, t As Date) As Double
         Dim u As Date = t.AddHours(-intDiff)
-        Dim jd As New SiderealTime2(u.Year, u.Month, u.Day, u.Hour, u.Minute, u.Second)
+        Dim jd As New CalendarSiderealTime(u.Year, u.Month, u.Day, u.Hour, u.Minute, u.Second)
         dblNowmjd = jd.GetCivilMjd
         ORBCalcu1(id, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)
         Return dblStaELdeg

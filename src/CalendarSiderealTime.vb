@@ -1,4 +1,4 @@
-Public Class SiderealTime2
+Public Class CalendarSiderealTime
 
     Dim intY, intMo, intD, intH, intMi, intS As Int32
     Dim dblCmjd, dblLt, dblTu, dblTg0, dblTg, dblTg1 As Double

@@ -4,7 +4,7 @@ Option Explicit On
 ''' Computes the Moon's position for one date and time given as strings. All the work happens in the
 ''' constructor; the functions only return stored results, angles in radians and Distance in metres.
 ''' </summary>
-Public Class SunPosition2
+Public Class MoonPosition
     '****************************************************************************'
     '入力変数
     '西暦（年月日）と（時分秒）
