@@ -46,15 +46,15 @@ Public Class Form37
         Dim intStopbits As Integer
 
         '''パリティビットの設定　
-        If strPARITY = "even" Then intParity = 2         '偶数 Even parity
-        If strPARITY = "odd" Then intParity = 1          '奇数 Odd parity
-        If strPARITY = "none" Then intParity = 0         'なし No parity
+        If strPARITY = "even" Then intParity = SerialPortComm.EVENPARITY         '偶数 Even parity
+        If strPARITY = "odd" Then intParity = SerialPortComm.ODDPARITY          '奇数 Odd parity
+        If strPARITY = "none" Then intParity = SerialPortComm.NOPARITY         'なし No parity
 
         '''StopBitsの処理
         ' OneStopBit = 0 その他 OnePoint5StopBits = 1 その他 TwoStopBits = 2 その他 
-        If intSTOP = 1 Then intStopbits = 0
+        If intSTOP = 1 Then intStopbits = SerialPortComm.ONESTOPBIT
         ' A stop-bit value other than 1 or 2 leaves 0, which is one stop bit.
-        If intSTOP = 2 Then intStopbits = 2
+        If intSTOP = 2 Then intStopbits = SerialPortComm.TWOSTOPBITS
 
         ' Prefixes names like "COM10" as "\\.\COM10". Windows needs the device-namespace form for
         ' ports from COM10 up.

@@ -26,13 +26,13 @@ Partial Public Class Form13
 		
 		' These are exact string matches on lowercase values. An unmatched parity or a stop-bit
 		' value other than 1 or 2 leaves 0 in the variable that is passed.
-		If strPARITY_1 = "even" Then intPARITY = 2
-		If strPARITY_1 = "odd" Then intPARITY = 1
-		If strPARITY_1 = "none" Then intPARITY = 0
+		If strPARITY_1 = "even" Then intPARITY = SerialPortComm.EVENPARITY
+		If strPARITY_1 = "odd" Then intPARITY = SerialPortComm.ODDPARITY
+		If strPARITY_1 = "none" Then intPARITY = SerialPortComm.NOPARITY
 		' One stop bit is passed to Connect as 0 and two as 2. Connect takes these codes, not the
 		' count from the file.
-		If intSTOP_1 = 1 Then intSTOP = 0
-		If intSTOP_1 = 2 Then intSTOP = 2
+		If intSTOP_1 = 1 Then intSTOP = SerialPortComm.ONESTOPBIT
+		If intSTOP_1 = 2 Then intSTOP = SerialPortComm.TWOSTOPBITS
 		
 		' A failed connection only shows a message. Loading continues and later commands go to an
 		' unopened link.

@@ -27,13 +27,13 @@ Public Class Form18
         intSTOP = Val(objIniFile.GetIniString("CS232SET", "CS232STP", Nothing))
 
         ' Matching is case-sensitive, and any other value leaves parity 0, the same as "none".
-        If strPARITY = "even" Then intPARITY_NO = 2
-        If strPARITY = "odd" Then intPARITY_NO = 1
-        If strPARITY = "none" Then intPARITY_NO = 0
+        If strPARITY = "even" Then intPARITY_NO = SerialPortComm.EVENPARITY
+        If strPARITY = "odd" Then intPARITY_NO = SerialPortComm.ODDPARITY
+        If strPARITY = "none" Then intPARITY_NO = SerialPortComm.NOPARITY
 
         ' A stop-bit setting other than 1 or 2 leaves 0, the same as 1.
-        If intSTOP = 1 Then intSTOP_BIT = 0
-        If intSTOP = 2 Then intSTOP_BIT = 2
+        If intSTOP = 1 Then intSTOP_BIT = SerialPortComm.ONESTOPBIT
+        If intSTOP = 2 Then intSTOP_BIT = SerialPortComm.TWOSTOPBITS
 
         ' Only five-character names such as COM10 get the "\\.\" device prefix, which Windows
         ' needs for ports above COM9; COM1 to COM9 are opened as they stand.

@@ -36,11 +36,11 @@ Public Class Form19
 
         ' Comparisons are case-sensitive, and other parity text leaves PARITY at 0, the same as
         ' "none"; a stop-bit value other than 1 or 2 leaves STP at 0.
-        If strPARITY = "even" Then PARITY = 2
-        If strPARITY = "odd" Then PARITY = 1
-        If strPARITY = "none" Then PARITY = 0
-        If intSTOP = 1 Then STP = 0
-        If intSTOP = 2 Then STP = 2
+        If strPARITY = "even" Then PARITY = SerialPortComm.EVENPARITY
+        If strPARITY = "odd" Then PARITY = SerialPortComm.ODDPARITY
+        If strPARITY = "none" Then PARITY = SerialPortComm.NOPARITY
+        If intSTOP = 1 Then STP = SerialPortComm.ONESTOPBIT
+        If intSTOP = 2 Then STP = SerialPortComm.TWOSTOPBITS
         ' Five-character names such as COM10 get the Win32 device prefix, which ports above COM9
         ' need in order to open; COM1 to COM9 pass unchanged.
         If strCOMno.Length = 5 Then strCOMno = "\\.\" & strCOMno

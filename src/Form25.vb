@@ -25,13 +25,13 @@ Public Class Form25
 
         ' Any other parity text leaves intpar at 0, as none does. A stop-bit value other than 1 or
         ' 2 leaves intsto at 0.
-        If strPARITY = "even" Then intpar = 2
-        If strPARITY = "odd" Then intpar = 1
-        If strPARITY = "none" Then intpar = 0
+        If strPARITY = "even" Then intpar = SerialPortComm.EVENPARITY
+        If strPARITY = "odd" Then intpar = SerialPortComm.ODDPARITY
+        If strPARITY = "none" Then intpar = SerialPortComm.NOPARITY
         Dim intsto As Integer
 
-        If intSTOP = 1 Then intsto = 0
-        If intSTOP = 2 Then intsto = 2
+        If intSTOP = 1 Then intsto = SerialPortComm.ONESTOPBIT
+        If intSTOP = 2 Then intsto = SerialPortComm.TWOSTOPBITS
 
         ' Five-character names such as COM10 get the Windows device-namespace prefix.
         ' Four-character names such as COM1 pass unchanged.

@@ -21,14 +21,14 @@ Public Class Form26
 
         Dim prty As Integer
         ' An unrecognised parity string leaves prty at 0.
-        If strPARITY = "even" Then prty = 2
-        If strPARITY = "odd" Then prty = 1
-        If strPARITY = "none" Then prty = 0
+        If strPARITY = "even" Then prty = SerialPortComm.EVENPARITY
+        If strPARITY = "odd" Then prty = SerialPortComm.ODDPARITY
+        If strPARITY = "none" Then prty = SerialPortComm.NOPARITY
 
         Dim stp As Integer
         ' Any stop value other than 1 or 2 leaves stp at 0.
-        If intSTOP = 1 Then stp = 0
-        If intSTOP = 2 Then stp = 2
+        If intSTOP = 1 Then stp = SerialPortComm.ONESTOPBIT
+        If intSTOP = 2 Then stp = SerialPortComm.TWOSTOPBITS
 
         ' Windows opens COM10 and above only through the \\.\ device prefix, so a five-character
         ' name like COM10 gets it while COM1 to COM9 are used as they are.

@@ -28,14 +28,14 @@ Public Class Form34
         intVDET_EL = Val(pcINI.GetIniString("VDET", "EL", Nothing))
 
         Dim intPARITY As Integer
-        If (strPARITY = "even") Then intPARITY = 2
-        If (strPARITY = "odd") Then intPARITY = 1
-        If (strPARITY = "none") Then intPARITY = 0
+        If (strPARITY = "even") Then intPARITY = SerialPortComm.EVENPARITY
+        If (strPARITY = "odd") Then intPARITY = SerialPortComm.ODDPARITY
+        If (strPARITY = "none") Then intPARITY = SerialPortComm.NOPARITY
         Dim intSTOPbit As Integer
         ' Any stop-bit value other than 1 or 2, or any parity word other than even, odd or none,
         ' leaves the code at 0.
-        If intSTOP = 1 Then intSTOPbit = 0
-        If intSTOP = 2 Then intSTOPbit = 2
+        If intSTOP = 1 Then intSTOPbit = SerialPortComm.ONESTOPBIT
+        If intSTOP = 2 Then intSTOPbit = SerialPortComm.TWOSTOPBITS
 
         ' Windows opens COM ports above COM9 only through the "\\.\" device prefix; a
         ' five-character name such as "COM12" gets it, shorter names are used as they stand.

@@ -236,11 +236,11 @@ Public Class Form40
 
             ' These numbers follow the Win32 DCB constants: parity none 0, odd 1, even 2; stop
             ' bits one 0, two 2. Any other text leaves 0, meaning no parity and one stop bit.
-            If strPARITY_1 = "even" Then Parity = 2
-            If strPARITY_1 = "odd" Then Parity = 1
-            If strPARITY_1 = "none" Then Parity = 0
-            If intSTOP_1 = 1 Then Stopbit = 0
-            If intSTOP_1 = 2 Then Stopbit = 2
+            If strPARITY_1 = "even" Then Parity = SerialPortComm.EVENPARITY
+            If strPARITY_1 = "odd" Then Parity = SerialPortComm.ODDPARITY
+            If strPARITY_1 = "none" Then Parity = SerialPortComm.NOPARITY
+            If intSTOP_1 = 1 Then Stopbit = SerialPortComm.ONESTOPBIT
+            If intSTOP_1 = 2 Then Stopbit = SerialPortComm.TWOSTOPBITS
 
             'rs232c通信の開始
             If strCOMno_1.Length = 5 Then strCOMno_1 = "\\.\" & strCOMno_1

@@ -69,14 +69,14 @@ Public Class Form8
         Dim myPARITY As Integer
         ' Parity codes passed to Connect are even 2, odd 1 and none 0; any other INI text also
         ' gives 0.
-        If strPARITY = "even" Then myPARITY = 2
-        If strPARITY = "odd" Then myPARITY = 1
-        If strPARITY = "none" Then myPARITY = 0
+        If strPARITY = "even" Then myPARITY = SerialPortComm.EVENPARITY
+        If strPARITY = "odd" Then myPARITY = SerialPortComm.ODDPARITY
+        If strPARITY = "none" Then myPARITY = SerialPortComm.NOPARITY
 
         Dim myStopBits As Integer
         ' Stop bits 1 is passed as 0 and 2 as 2; any other value passes 0.
-        If intSTOP = 1 Then myStopBits = 0
-        If intSTOP = 2 Then myStopBits = 2
+        If intSTOP = 1 Then myStopBits = SerialPortComm.ONESTOPBIT
+        If intSTOP = 2 Then myStopBits = SerialPortComm.TWOSTOPBITS
 
         If obj.Connect(strCOMno, intBAURATE, CType(intDATA, Byte), myPARITY, myStopBits) = False Then
             MsgBox("RS-232C Connect ERR")

@@ -73,11 +73,11 @@ Public Class SerialPortComm
 
     Public Function Connect() As Boolean
         ' This defaults to COM1, 9600 baud, 8 data bits, no parity (0) and one stop bit (0).
-        Return Connect("COM1", 9600, 8, 0, 0)
+        Return Connect("COM1", 9600, 8, NOPARITY, ONESTOPBIT)
     End Function
 
     Public Function Connect(ByVal PortNum As String) As Boolean
-        Return Connect(PortNum, 9600, 8, 0, 0)
+        Return Connect(PortNum, 9600, 8, NOPARITY, ONESTOPBIT)
     End Function
 
     Public Function Connect(ByVal PortNum As String, ByVal BaudRate As Integer, ByVal ByteSize As Byte, ByVal Parity As Integer, ByVal StopBit As Integer) As Boolean
