@@ -278,8 +278,8 @@ Public Class Form1
         If CheckBox2.Checked = False Then Exit Sub
         Dim dblEtmp, dblRatmp, dblTtmp, dblXtmp, dblYtmp, dblZtmp As Double
         Dim dblXtmp2, dblYtmp2, dblZtmp2, dblEtmp2, dblTtmp2, dblTtmp3, dblEtmp3 As Double
-        Dim sngDtmp As Double
-        Dim sngWtmp As Double
+        Dim dblDtmp As Double
+        Dim dblWtmp As Double
         Dim intDtmp, intWtmp, intDtmp2, intWtmp2 As Integer
 
         dblEtmp = dblEa / (dblEa + dblSTALT)
@@ -307,32 +307,32 @@ Public Class Form1
 
             If dblTtmp <> 0 Then
                 '中心線越え
-                If sngDtmp - dblTtmp3 < -250 Then
-                    sngWtmp = (sngWtmp + dblEtmp3) / 2
-                    intDtmp = CInt(sngDtmp * dblDia)
-                    intWtmp = CInt(sngWtmp * dblDia)
+                If dblDtmp - dblTtmp3 < -250 Then
+                    dblWtmp = (dblWtmp + dblEtmp3) / 2
+                    intDtmp = CInt(dblDtmp * dblDia)
+                    intWtmp = CInt(dblWtmp * dblDia)
                     intDtmp2 = CInt(dblTtmp3 * dblDia)
                     intWtmp2 = CInt(dblEtmp3 * dblDia)
                     e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 0, intWtmp)
                     e.Graphics.DrawLine(drawPen, 720, intWtmp, intDtmp2, intWtmp2)
-                ElseIf sngDtmp - dblTtmp3 > 250 Then
-                    sngWtmp = (sngWtmp + dblEtmp3) / 2
-                    intDtmp = CInt(sngDtmp * dblDia)
-                    intWtmp = CInt(sngWtmp * dblDia)
+                ElseIf dblDtmp - dblTtmp3 > 250 Then
+                    dblWtmp = (dblWtmp + dblEtmp3) / 2
+                    intDtmp = CInt(dblDtmp * dblDia)
+                    intWtmp = CInt(dblWtmp * dblDia)
                     intDtmp2 = CInt(dblTtmp3 * dblDia)
                     intWtmp2 = CInt(dblEtmp3 * dblDia)
                     e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 720, intWtmp)
                     e.Graphics.DrawLine(drawPen, 0, intWtmp, intDtmp2, intWtmp2)
                 Else
-                    intDtmp = CInt(sngDtmp * dblDia)
-                    intWtmp = CInt(sngWtmp * dblDia)
+                    intDtmp = CInt(dblDtmp * dblDia)
+                    intWtmp = CInt(dblWtmp * dblDia)
                     intDtmp2 = CInt(dblTtmp3 * dblDia)
                     intWtmp2 = CInt(dblEtmp3 * dblDia)
                     e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, intDtmp2, intWtmp2)
                 End If
             End If
-            sngDtmp = dblTtmp3
-            sngWtmp = dblEtmp3
+            dblDtmp = dblTtmp3
+            dblWtmp = dblEtmp3
         Next
     End Sub
 

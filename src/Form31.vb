@@ -140,8 +140,8 @@ Public Class Form31
         Dim intSTid As Integer
         Dim intEi As Integer
         Dim intEk As Integer
-        Dim sngDtmp As Double
-        Dim sngWtmp As Double
+        Dim dblDtmp As Double
+        Dim dblWtmp As Double
         Dim intDtmp As Integer
         Dim intWtmp As Integer
         Dim intEItmp As Integer
@@ -293,28 +293,28 @@ Public Class Form31
                     ' the circle crosses the 0/360 seam. It is drawn as two stubs to opposite
                     ' edges instead of a line across the whole map. For example, 5 then 355 gives
                     ' -350 here, so this draws to x 0 and then from x 720.
-                    If sngDtmp - dblTtmp3 < -250 Then
+                    If dblDtmp - dblTtmp3 < -250 Then
                         ' Both edge stubs use the average of the two heights as the crossing
                         ' height.
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 0, intWtmp)
                         e.Graphics.DrawLine(drawPen, 720, intWtmp, intDtmp2, intWtmp2)
-                    ElseIf sngDtmp - dblTtmp3 > 250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    ElseIf dblDtmp - dblTtmp3 > 250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 720, intWtmp)
                         e.Graphics.DrawLine(drawPen, 0, intWtmp, intDtmp2, intWtmp2)
                     Else
                         ' Normal case: a straight segment from the previous point to this one.
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, intDtmp2, intWtmp2)
@@ -325,8 +325,8 @@ Public Class Form31
 
 
             ' Saved only after drawing, because the segment above needs the previous point.
-            sngDtmp = dblTtmp3
-            sngWtmp = dblEtmp3
+            dblDtmp = dblTtmp3
+            dblWtmp = dblEtmp3
 
         Next
         '---------------------------------------------------------------
@@ -383,25 +383,25 @@ Public Class Form31
             Else
                 '中心線越え
                 If CheckBox2.Checked = True Then
-                    If sngDtmp - dblTtmp3 < -250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    If dblDtmp - dblTtmp3 < -250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 0, intWtmp)
                         e.Graphics.DrawLine(drawPen, 720, intWtmp, intDtmp2, intWtmp2)
-                    ElseIf sngDtmp - dblTtmp3 > 250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    ElseIf dblDtmp - dblTtmp3 > 250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 720, intWtmp)
                         e.Graphics.DrawLine(drawPen, 0, intWtmp, intDtmp2, intWtmp2)
                     Else
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, intDtmp2, intWtmp2)
@@ -409,8 +409,8 @@ Public Class Form31
                 End If
             End If
 
-            sngDtmp = dblTtmp3
-            sngWtmp = dblEtmp3
+            dblDtmp = dblTtmp3
+            dblWtmp = dblEtmp3
         Next
         '---------------------------------------------------------------
         '## 衛星C
@@ -465,25 +465,25 @@ Public Class Form31
             Else
                 '中心線越え
                 If CheckBox2.Checked = True Then
-                    If sngDtmp - dblTtmp3 < -250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    If dblDtmp - dblTtmp3 < -250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 0, intWtmp)
                         e.Graphics.DrawLine(drawPen, 720, intWtmp, intDtmp2, intWtmp2)
-                    ElseIf sngDtmp - dblTtmp3 > 250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    ElseIf dblDtmp - dblTtmp3 > 250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 720, intWtmp)
                         e.Graphics.DrawLine(drawPen, 0, intWtmp, intDtmp2, intWtmp2)
                     Else
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, intDtmp2, intWtmp2)
@@ -491,8 +491,8 @@ Public Class Form31
                 End If
             End If
 
-            sngDtmp = dblTtmp3
-            sngWtmp = dblEtmp3
+            dblDtmp = dblTtmp3
+            dblWtmp = dblEtmp3
         Next
         '---------------------------------------------------------------
         '## 衛星D
@@ -548,25 +548,25 @@ Public Class Form31
             Else
                 '中心線越え
                 If CheckBox2.Checked = True Then
-                    If sngDtmp - dblTtmp3 < -250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    If dblDtmp - dblTtmp3 < -250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 0, intWtmp)
                         e.Graphics.DrawLine(drawPen, 720, intWtmp, intDtmp2, intWtmp2)
-                    ElseIf sngDtmp - dblTtmp3 > 250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    ElseIf dblDtmp - dblTtmp3 > 250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 720, intWtmp)
                         e.Graphics.DrawLine(drawPen, 0, intWtmp, intDtmp2, intWtmp2)
                     Else
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, intDtmp2, intWtmp2)
@@ -574,8 +574,8 @@ Public Class Form31
                 End If
             End If
 
-            sngDtmp = dblTtmp3
-            sngWtmp = dblEtmp3
+            dblDtmp = dblTtmp3
+            dblWtmp = dblEtmp3
 
         Next
         '---------------------------------------------------------------
@@ -632,25 +632,25 @@ Public Class Form31
             Else
                 '中心線越え
                 If CheckBox2.Checked = True Then
-                    If sngDtmp - dblTtmp3 < -250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    If dblDtmp - dblTtmp3 < -250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 0, intWtmp)
                         e.Graphics.DrawLine(drawPen, 720, intWtmp, intDtmp2, intWtmp2)
-                    ElseIf sngDtmp - dblTtmp3 > 250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    ElseIf dblDtmp - dblTtmp3 > 250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 720, intWtmp)
                         e.Graphics.DrawLine(drawPen, 0, intWtmp, intDtmp2, intWtmp2)
                     Else
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, intDtmp2, intWtmp2)
@@ -658,8 +658,8 @@ Public Class Form31
                 End If
             End If
 
-            sngDtmp = dblTtmp3
-            sngWtmp = dblEtmp3
+            dblDtmp = dblTtmp3
+            dblWtmp = dblEtmp3
 
         Next
         '---------------------------------------------------------------
@@ -716,25 +716,25 @@ Public Class Form31
             Else
                 '中心線越え
                 If CheckBox2.Checked = True Then
-                    If sngDtmp - dblTtmp3 < -250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    If dblDtmp - dblTtmp3 < -250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 0, intWtmp)
                         e.Graphics.DrawLine(drawPen, 720, intWtmp, intDtmp2, intWtmp2)
-                    ElseIf sngDtmp - dblTtmp3 > 250 Then
-                        sngWtmp = (sngWtmp + dblEtmp3) / 2
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                    ElseIf dblDtmp - dblTtmp3 > 250 Then
+                        dblWtmp = (dblWtmp + dblEtmp3) / 2
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, 720, intWtmp)
                         e.Graphics.DrawLine(drawPen, 0, intWtmp, intDtmp2, intWtmp2)
                     Else
-                        intDtmp = CInt(sngDtmp * dblDia)
-                        intWtmp = CInt(sngWtmp * dblDia)
+                        intDtmp = CInt(dblDtmp * dblDia)
+                        intWtmp = CInt(dblWtmp * dblDia)
                         intDtmp2 = CInt(dblTtmp3 * dblDia)
                         intWtmp2 = CInt(dblEtmp3 * dblDia)
                         e.Graphics.DrawLine(drawPen, intDtmp, intWtmp, intDtmp2, intWtmp2)
@@ -742,8 +742,8 @@ Public Class Form31
                 End If
             End If
 
-            sngDtmp = dblTtmp3
-            sngWtmp = dblEtmp3
+            dblDtmp = dblTtmp3
+            dblWtmp = dblEtmp3
 
         Next
     End Sub

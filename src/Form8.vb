@@ -658,8 +658,8 @@ Public Class Form8
             frmForm1.STALT_0 = STALT
 
             BUFX = c.JstStepText()
-            utc1 = c.utcstp()
-            datAos = c.utcstp()
+            utc1 = c.UtcStepText()
+            datAos = c.UtcStepText()
 
         Loop
 
@@ -718,8 +718,8 @@ Public Class Form8
             frmForm1.STALT_0 = STALT
 
             BUFX = c.JstStepText()
-            utc1 = c.utcstp()
-            datLos = c.utcstp()
+            utc1 = c.UtcStepText()
+            datLos = c.UtcStepText()
 
             ' The station offsets go only into the stored rotator values. The maximum elevation
             ' and the AOS, MAX and LOS azimuths use the unadjusted position.

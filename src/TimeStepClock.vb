@@ -87,7 +87,7 @@ Public Class TimeStepClock
 
     End Function
 
-    Function utcstp() As String
+    Function UtcStepText() As String
 
         strAddstp1 = datAddstp1.ToString
         i = strAddstp1.IndexOf(":")
@@ -97,11 +97,11 @@ Public Class TimeStepClock
         If Mid(strAddstp1, i, 1) = " " Then
 
             ' Pads a one-digit hour, so the text always has the date HH:mm:ss layout.
-            utcstp = Mid(strAddstp1, 1, 10) + " 0" + Mid(strAddstp1, i + 1, 7)
+            UtcStepText = Mid(strAddstp1, 1, 10) + " 0" + Mid(strAddstp1, i + 1, 7)
 
         Else
 
-            utcstp = Mid(strAddstp1, 1, 10) + " " + Mid(strAddstp1, i, 8)
+            UtcStepText = Mid(strAddstp1, 1, 10) + " " + Mid(strAddstp1, i, 8)
 
         End If
 
