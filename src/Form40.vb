@@ -104,10 +104,13 @@ Public Class Form40
     Dim intTXf As Integer
 
     Dim booMAIN As Boolean
+    ''' <summary>
+    ''' booDopON is the blink phase for Timer4.
+    ''' </summary>
     Dim booDopON As Boolean
     ''' <summary>
     ''' booMHosei is True when the next MAIN frequency change was caused by this form's own write,
-    ''' not by the dial. booDopON is the blink phase for Timer4.
+    ''' not by the dial.
     ''' </summary>
     Dim booMHosei As Boolean
 
@@ -161,11 +164,11 @@ Public Class Form40
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Call SAT_OFF()           'SAT mode OFF
-        Call nop6()       'Interval
+        Call Nop6()       'Interval
         obj.Read_I(byt)       'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
         Call TRC_ON()           'Transceive ON
-        Call nop3()          'Interval
+        Call Nop3()          'Interval
         obj.Read_I(byt)
         RD_hex = ByteToHex(byt)
         obj.Close()
@@ -183,11 +186,11 @@ Public Class Form40
         ' Runs on every close, including from the title bar. It returns the radio to SAT off and
         ' transceive on, closes the port and re-enables the opener's controls.
         Call SAT_OFF()           'SAT mode OFF
-        Call nop6()       'Interval
+        Call Nop6()       'Interval
         obj.Read_I(byt)       'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
         Call TRC_ON()           'Transceive ON
-        Call nop3()          'Interval
+        Call Nop3()          'Interval
         obj.Read_I(byt)
         RD_hex = ByteToHex(byt)
         obj.Close()
@@ -258,13 +261,13 @@ Public Class Form40
             ' Transceive off keeps the radio from sending unrequested frames between commands, so
             ' the reads only see replies.
             Call TRC_OFF()           'Transceive OFF
-            Call nop4()          'Interval
+            Call Nop4()          'Interval
             obj.Read_I(byt)      'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
 
             ' Starts from a known state: satellite mode stays off until Button12 turns it on.
             Call SAT_OFF()           'SAT mode OFF
-            Call nop6()       'Interval
+            Call Nop6()       'Interval
             obj.Read_I(byt)       'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -273,13 +276,13 @@ Public Class Form40
 
             'MAIN BAND SELECT
             Call MAIN_BAND_SEL()           'MAIN BAND SELECT
-            Call nop7()        'Interval
+            Call Nop7()        'Interval
             obj.Read_I(byt)    'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
 
             'READ MODE
             Call READ_MODE()
-            Call nop2()
+            Call Nop2()
             obj.Read_I(byt)        'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
             Label6.Text = ""
@@ -298,7 +301,7 @@ Public Class Form40
 
             'MAIN Frequency READ
             Call READ_F()
-            Call nop1()
+            Call Nop1()
             obj.Read_I(byt)        'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
             ' The frequency reply is "FEFEE0A203" followed by ten digits of five BCD bytes,
@@ -343,13 +346,13 @@ Public Class Form40
 
             'SUB BAND SELECT
             Call SUB_BAND_SEL()           'SUB BAND SELECT
-            Call nop8()        'Interval
+            Call Nop8()        'Interval
             obj.Read_I(byt)    'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
 
             'READ MODE
             Call READ_MODE()
-            Call nop2()
+            Call Nop2()
             obj.Read_I(byt)        'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
             Label7.Text = ""
@@ -366,7 +369,7 @@ Public Class Form40
 
             'SUB Frequency Read
             Call READ_F()
-            Call nop1()
+            Call Nop1()
             obj.Read_I(byt)        'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
             If Mid(RD_hex, 1, 10) = "FEFEE0A203" Then
@@ -405,7 +408,7 @@ Public Class Form40
 
             'MAIN BAND SELECT
             Call MAIN_BAND_SEL()           'MAIN BAND SELECT
-            Call nop7()        'Interval
+            Call Nop7()        'Interval
             obj.Read_I(byt)    'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -424,12 +427,12 @@ Public Class Form40
             Timer4.Enabled = False
             Button13.Text = "ON"
             Call SAT_OFF()           'SAT mode OFF
-            Call nop6()       'Interval
+            Call Nop6()       'Interval
             obj.Read_I(byt)       'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
 
             Call TRC_ON()           'Transceive ON
-            Call nop3()          'Interval
+            Call Nop3()          'Interval
             obj.Read_I(byt)
             RD_hex = ByteToHex(byt)
 
@@ -479,13 +482,13 @@ Public Class Form40
         ' Re-reads SUB and sets strSB_F. It leaves SUB selected, so the next Timer3 poll takes the
         ' SUB path and pauses correction if it is on.
         Call SUB_BAND_SEL()          'Sub Band Select
-        Call nop8()        'Interval
+        Call Nop8()        'Interval
         obj.Read_I(byt)     'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
 
         'READ MODE
         Call READ_MODE()
-        Call nop2()
+        Call Nop2()
         obj.Read_I(byt)        'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
         Label7.Text = ""
@@ -501,7 +504,7 @@ Public Class Form40
         If Mid(RD_hex, 1, 12) = "FEFEE0A20422" Then Label7.Text = "DD"
 
         Call READ_F()     'Read
-        Call nop1()        'Interval
+        Call Nop1()        'Interval
         obj.Read_I(byt)       'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
         If Mid(RD_hex, 1, 10) = "FEFEE0A203" Then
@@ -537,13 +540,13 @@ Public Class Form40
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' Re-reads MAIN mode and frequency, sets strMB_F and ends with MAIN selected.
         Call MAIN_BAND_SEL()          'MAIN BAND SELECT
-        Call nop7()        'Interval
+        Call Nop7()        'Interval
         obj.Read_I(byt)     'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
 
         'READ MODE
         Call READ_MODE()
-        Call nop2()
+        Call Nop2()
         obj.Read_I(byt)        'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
         Label6.Text = ""
@@ -559,7 +562,7 @@ Public Class Form40
         If Mid(RD_hex, 1, 12) = "FEFEE0A20422" Then Label6.Text = "DD"
 
         Call READ_F()     'Read
-        Call nop1()        'Interval
+        Call Nop1()        'Interval
         obj.Read_I(byt)       'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
         If Mid(RD_hex, 1, 10) = "FEFEE0A203" Then
@@ -587,7 +590,7 @@ Public Class Form40
         End If
 
         Call MAIN_BAND_SEL()           'MAIN BAND SELECT
-        Call nop7()        'Interval
+        Call Nop7()        'Interval
         obj.Read_I(byt)    'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -603,7 +606,7 @@ Public Class Form40
         If booSAT = False And booCI_V = True Then
             booSAT = True
             Call SAT_ON()        'SAT MODE ON
-            Call nop5()      'Interval
+            Call Nop5()      'Interval
             obj.Read_I(byt)     'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
             Button12.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
@@ -631,7 +634,7 @@ Public Class Form40
             Button4.Enabled = False
             Button5.Enabled = False
             Call SAT_OFF()           'SAT mode OFF
-            Call nop6()       'Interval
+            Call Nop6()       'Interval
             obj.Read_I(byt)       'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -662,13 +665,13 @@ Public Class Form40
         ' to pick the nominal frequency, match the radio. MAIN is selected last so Timer3 sees
         ' MAIN.
         Call MAIN_BAND_SEL()           'MAIN BAND SELECT
-        Call nop7()        'Interval
+        Call Nop7()        'Interval
         obj.Read_I(byt)    'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
 
         'READ MODE
         Call READ_MODE()
-        Call nop2()
+        Call Nop2()
         obj.Read_I(byt)        'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
         Label6.Text = ""
@@ -685,7 +688,7 @@ Public Class Form40
 
         'MAIN Frequency READ
         Call READ_F()     'Read
-        Call nop1()        'Interval
+        Call Nop1()        'Interval
         obj.Read_I(byt)       'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
         If Mid(RD_hex, 1, 10) = "FEFEE0A203" Then
@@ -726,13 +729,13 @@ Public Class Form40
 
         'SUB BAND SELECT
         Call SUB_BAND_SEL()           'SUB BAND SELECT
-        Call nop8()        'Interval
+        Call Nop8()        'Interval
         obj.Read_I(byt)    'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
 
         'READ MODE
         Call READ_MODE()
-        Call nop2()
+        Call Nop2()
         obj.Read_I(byt)        'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
         Label7.Text = ""
@@ -749,7 +752,7 @@ Public Class Form40
 
         'SUB Frequency Read
         Call READ_F()     'Read
-        Call nop1()        'Interval
+        Call Nop1()        'Interval
         obj.Read_I(byt)       'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
         If Mid(RD_hex, 1, 10) = "FEFEE0A203" Then
@@ -791,7 +794,7 @@ Public Class Form40
 
         'MAIN BAND SELECT
         Call MAIN_BAND_SEL()           'MAIN BAND SELECT
-        Call nop7()        'Interval
+        Call Nop7()        'Interval
         obj.Read_I(byt)    'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -911,11 +914,11 @@ Public Class Form40
                 ' The write acts on the selected band, so MAIN is selected first. booMHosei,
                 ' already set, tells Timer3 that the coming change on MAIN is this form's own.
                 Call MAIN_BAND_SEL()           'MAIN BAND SELECT
-                Call nop7()        'Interval
+                Call Nop7()        'Interval
                 obj.Read_I(byt)    'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
                 Call MAIN_F_DATA_SET()            'MAIN周波数の書き込み
-                Call nop9()  'Interval
+                Call Nop9()  'Interval
                 obj.Read_I(byt)       'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -941,14 +944,14 @@ Public Class Form40
                 ' Unlike MAIN, the SUB frequency is read fresh after selecting SUB, so the step
                 ' builds on the radio's current value.
                 Call SUB_BAND_SEL()           'SUB BAND SELECT
-                Call nop8()        'Interval
+                Call Nop8()        'Interval
                 obj.Read_I(byt)    'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
                 Label11.Enabled = False
                 Label3.Enabled = True
 
                 Call READ_F()     'Read
-                Call nop1()        'Interval
+                Call Nop1()        'Interval
                 obj.Read_I(byt)       'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
                 If Mid(RD_hex, 1, 10) = "FEFEE0A203" Then
@@ -984,14 +987,14 @@ Public Class Form40
                     Exit Sub
                 End If
                 Call SUB_F_DATA_SET()            'SUB周波数の書き込み
-                Call nop10()  'Interval
+                Call Nop10()  'Interval
                 obj.Read_I(byt)       'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納 
 
                 ' Reading back after the write makes strSB_FRQ and the display hold the written
                 ' value for the next step.
                 Call READ_F()     'Read
-                Call nop1()        'Interval
+                Call Nop1()        'Interval
                 obj.Read_I(byt)       'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
                 If Mid(RD_hex, 1, 10) = "FEFEE0A203" Then
@@ -1017,7 +1020,7 @@ Public Class Form40
                 ' MAIN must be selected again before returning, because while SUB is selected
                 ' Timer3 stops this timer and clears the accumulators.
                 Call MAIN_BAND_SEL()           'MAIN BAND SELECT
-                Call nop7()        'Interval
+                Call Nop7()        'Interval
                 obj.Read_I(byt)    'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -1045,14 +1048,14 @@ Public Class Form40
             If Math.Abs(dblDopDiff_TRX10hz * 1000) > 10 Then
 
                 Call SUB_BAND_SEL()           'SUB BAND SELECT
-                Call nop8()        'Interval
+                Call Nop8()        'Interval
                 obj.Read_I(byt)    'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
                 Label11.Enabled = False
                 Label3.Enabled = True
 
                 Call READ_F()     'Read
-                Call nop1()        'Interval
+                Call Nop1()        'Interval
                 obj.Read_I(byt)       'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -1093,12 +1096,12 @@ Public Class Form40
                 Label9.Text = Format(dblDopDiff_TRX10hz, "0.00") * 1000 & "Hz" 'MHz単位ドップラーシフト/レート　正負符号付
 
                 Call SUB_F_DATA_SET()            'SUB周波数の書き込み
-                Call nop10()  'Interval
+                Call Nop10()  'Interval
                 obj.Read_I(byt)       'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
 
                 Call READ_F()     'Read
-                Call nop1()        'Interval
+                Call Nop1()        'Interval
                 obj.Read_I(byt)       'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
                 If Mid(RD_hex, 1, 10) = "FEFEE0A203" Then
@@ -1123,7 +1126,7 @@ Public Class Form40
                 End If
 
                 Call MAIN_BAND_SEL()           'MAIN BAND SELECT
-                Call nop7()        'Interval
+                Call Nop7()        'Interval
                 obj.Read_I(byt)    'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -1166,11 +1169,11 @@ Public Class Form40
                     Exit Sub
                 End If
                 Call MAIN_BAND_SEL()           'MAIN BAND SELECT
-                Call nop7()        'Interval
+                Call Nop7()        'Interval
                 obj.Read_I(byt)    'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
                 Call MAIN_F_DATA_SET()           'MAIN周波数の書き込み
-                Call nop9()  'Interval
+                Call Nop9()  'Interval
                 obj.Read_I(byt)       'Read Interval
                 RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -1210,7 +1213,7 @@ Public Class Form40
 
         'MAIN SUB SELECT
         Call READ_MS()          'MAIN/SUB 選択状態の読み込み
-        Call nop11()        'Interval
+        Call Nop11()        'Interval
         obj.Read_I(byt)     'Read Interval
         RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -1226,7 +1229,7 @@ Public Class Form40
 
             'MAIN BAND READ MODE
             Call READ_MODE()
-            Call nop2()
+            Call Nop2()
             obj.Read_I(byt)        'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
             Label6.Text = ""
@@ -1243,7 +1246,7 @@ Public Class Form40
 
             'MAIN Frequency READ
             Call READ_F()     'Read
-            Call nop1()        'Interval
+            Call Nop1()        'Interval
             obj.Read_I(byt)       'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -1326,7 +1329,7 @@ Public Class Form40
 
             'SUB BAND READ MODE
             Call READ_MODE()
-            Call nop2()
+            Call Nop2()
             obj.Read_I(byt)        'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
             Label7.Text = ""
@@ -1343,7 +1346,7 @@ Public Class Form40
 
             'SUB Frequency Read
             Call READ_F()     'Read
-            Call nop1()        'Interval
+            Call Nop1()        'Interval
             obj.Read_I(byt)       'Read Interval
             RD_hex = ByteToHex(byt)   'データの変換、格納
 
@@ -1509,13 +1512,11 @@ Public Class Form40
         obj.Send_I(253)   'FD
     End Sub
 
-    Public Function ByteToHex(ByVal text As Byte()) As String
-        Dim data As Byte() = text
+    Public Function ByteToHex(ByVal bytes As Byte()) As String
         ' BitConverter.ToString gives "FE-FE-..."; removing the dashes leaves two uppercase hex
         ' characters per byte, so byte n starts at character 2n-1, as every Mid offset assumes. A
         ' Nothing array throws ArgumentNullException.
-        Dim ret As String = System.BitConverter.ToString(data).Replace("-", "")
-        Return ret
+        Return System.BitConverter.ToString(bytes).Replace("-", "")
     End Function
 
     'MAIN周波数DATAの書き込み

@@ -76,14 +76,14 @@ Public Class SerialPortComm
         Return Connect("COM1", 9600, 8, NOPARITY, ONESTOPBIT)
     End Function
 
-    Public Function Connect(ByVal PortNum As String) As Boolean
-        Return Connect(PortNum, 9600, 8, NOPARITY, ONESTOPBIT)
+    Public Function Connect(ByVal PortName As String) As Boolean
+        Return Connect(PortName, 9600, 8, NOPARITY, ONESTOPBIT)
     End Function
 
-    Public Function Connect(ByVal PortNum As String, ByVal BaudRate As Integer, ByVal ByteSize As Byte, ByVal Parity As Integer, ByVal StopBit As Integer) As Boolean
+    Public Function Connect(ByVal PortName As String, ByVal BaudRate As Integer, ByVal ByteSize As Byte, ByVal Parity As Integer, ByVal StopBit As Integer) As Boolean
         ' A share mode of 0 asks for exclusive access, so a port already held by another
         ' handle fails to open here.
-        hSerialPort = CreateFile(PortNum, GENERIC_READ Or GENERIC_WRITE, _
+        hSerialPort = CreateFile(PortName, GENERIC_READ Or GENERIC_WRITE, _
          0, IntPtr.Zero, OPEN_EXISTING, FILE_ATTRIBUTE_NORMAL, IntPtr.Zero)
 
         Dim portDcb As DCB
@@ -149,12 +149,12 @@ Public Class SerialPortComm
     Public Function Send(ByRef strSend As String) As Boolean
         ' Encoding.Default is the system ANSI code page, so characters outside it may not
         ' reach the device unchanged.
-        Dim strBuffer() As Byte = oEnc.GetBytes(strSend)
+        Dim bytBuffer() As Byte = oEnc.GetBytes(strSend)
         Dim lpNumberOfBytesWritten As Integer
 
         ' Only the success flag is checked, and lpNumberOfBytesWritten is not compared with
         ' the buffer length.
-        If WriteFile(hSerialPort, strBuffer, strBuffer.Length, lpNumberOfBytesWritten, IntPtr.Zero) = False Then
+        If WriteFile(hSerialPort, bytBuffer, bytBuffer.Length, lpNumberOfBytesWritten, IntPtr.Zero) = False Then
             Return False
         Else
             Return True
@@ -168,7 +168,7 @@ Public Class SerialPortComm
         Dim lpNumberOfBytesWritten As Integer
 
         SendBuffer(0) = bytSend
-        If WriteFile(hSerialPort, SendBuffer, (SendBuffer.Length), lpNumberOfBytesWritten, IntPtr.Zero) = False Then
+        If WriteFile(hSerialPort, SendBuffer, SendBuffer.Length, lpNumberOfBytesWritten, IntPtr.Zero) = False Then
             Return False
         Else
             Return True
