@@ -211,7 +211,7 @@ Public Class Form1
         Dim intMyE As Integer
         Dim intMyK As Integer
         intMyE = CInt(Format(MYLOGtdeg * 2, "0"))
-        intMyK = CInt(Format((-(MYLATtdeg - 90)) * 2, "0"))
+        intMyK = CInt(Format(-(MYLATtdeg - 90) * 2, "0"))
         If intMyE < 0 Then intMyE = 720 + intMyE
         If intMyE > 720 Then intMyE = intMyE - 720
         drawBrush = System.Drawing.Brushes.Red

@@ -10,7 +10,7 @@ Public Class Form23
         objIniFile = New IniFile(Application.StartupPath & "\GARTAFEN.INI")
 
 
-        'iniファイル读み込み（ドップラー）
+        'iniファイル読み込み（ドップラー）
         intSCROL_MIN = Val(objIniFile.GetIniString("DOPPLER", "SCROL_MIN", Nothing))
         ' Val turns an absent or non-numeric entry into 0, which matches no case, so the designer
         ' default (100kHz) stays checked. Checking it again raises no event, so its step is set

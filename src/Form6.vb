@@ -21,16 +21,16 @@ Public Class Form6
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         intSTid = ListBox1.SelectedIndex
 
-        Dim ini1 As IniFile
-        ini1 = New IniFile(Application.StartupPath & "\GARTAFEN.INI")
-        ini1.SetIniString("SELECT", "SATID", CStr(intSTid))
+        Dim ini As IniFile
+        ini = New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        ini.SetIniString("SELECT", "SATID", CStr(intSTid))
 
         ' 現在時刻
-        Dim cal1 As TimeZoneClock
-        cal1 = New TimeZoneClock(intDiff, 0.0#)
-        Dim gmt1 As CalendarSiderealTime
-        gmt1 = New CalendarSiderealTime(cal1.Year(), cal1.Month(), cal1.Day(), cal1.Hour(), cal1.Minute(), cal1.Second())
-        dblNowmjd = gmt1.GetCivilMjd()
+        Dim pCtime As TimeZoneClock
+        pCtime = New TimeZoneClock(intDiff, 0.0#)
+        Dim pmjd As CalendarSiderealTime
+        pmjd = New CalendarSiderealTime(pCtime.Year(), pCtime.Month(), pCtime.Day(), pCtime.Hour(), pCtime.Minute(), pCtime.Second())
+        dblNowmjd = pmjd.GetCivilMjd()
         ORBCalcu()
 
         ' A negative STALT counts as an orbit calculation failure; the previous satellite is
@@ -39,7 +39,7 @@ Public Class Form6
             MessageBox.Show("衛星 " & strStName(intSTid) & " は軌道計算エラーが発生しました。")
             intSTid = intSTBid
             MessageBox.Show("衛星を " & strStName(intSTid) & " に戻しました。")
-            ini1.SetIniString("SELECT", "SATID", CStr(intSTid))
+            ini.SetIniString("SELECT", "SATID", CStr(intSTid))
         End If
 
         ' Runs after any restore, so pass times use the satellite actually kept.

@@ -121,8 +121,8 @@ Module Module1
         dicPass.Clear()
 
         ' 衛星の選択(Form6 が書く)
-        Dim ini1 As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
-        intSTid = Val(ini1.GetIniString("SELECT", "SATID"))
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        intSTid = Val(ini.GetIniString("SELECT", "SATID"))
         If intSTid > intSTmax - 1 Then intSTid = intSTmax - 1
         If intSTid < 0 Then intSTid = 0
     End Sub
