@@ -1,18 +1,18 @@
 Public Class DateTimeParser
 
     Dim i As Int32
-    Dim dy1, dy2 As String
+    Dim strUtcText, strJstText As String
 
     Public Sub New(DTPu As String, DTPj As String)
 
-        dy1 = DTPu
-        dy2 = DTPj
+        strUtcText = DTPu
+        strJstText = DTPj
 
     End Sub    '年
 
     Function Year() As String
 
-        Year = Mid(dy1, 1, 4)
+        Year = Mid(strUtcText, 1, 4)
 
     End Function
 
@@ -20,7 +20,7 @@ Public Class DateTimeParser
 
     Function Month() As String
 
-        Month = Mid(dy1, 6, 2)
+        Month = Mid(strUtcText, 6, 2)
 
     End Function
 
@@ -28,7 +28,7 @@ Public Class DateTimeParser
 
     Function Day() As String
 
-        Day = Mid(dy1, 9, 2)
+        Day = Mid(strUtcText, 9, 2)
 
     End Function
 
@@ -39,16 +39,16 @@ Public Class DateTimeParser
         ' IndexOf is zero-based. Adding 1 gives the colon's Mid position, and subtracting 2 gives
         ' the hour start. A space there means a one-digit hour. With no colon, i becomes -2 and
         ' Mid throws.
-        i = dy1.IndexOf(":")
+        i = strUtcText.IndexOf(":")
         i = i + 1 : i = i - 2
 
-        If Mid(dy1, i, 1) = " " Then
+        If Mid(strUtcText, i, 1) = " " Then
 
-            Hour = "0" + Mid(dy1, i + 1, 1)
+            Hour = "0" + Mid(strUtcText, i + 1, 1)
 
         Else
 
-            Hour = Mid(dy1, i, 2)
+            Hour = Mid(strUtcText, i, 2)
 
         End If
 
@@ -58,10 +58,10 @@ Public Class DateTimeParser
 
     Function Minute() As String
 
-        i = dy1.IndexOf(":")
+        i = strUtcText.IndexOf(":")
         i = i + 1
 
-        Minute = Mid(dy1, i + 1, 2)
+        Minute = Mid(strUtcText, i + 1, 2)
 
     End Function
 
@@ -69,11 +69,11 @@ Public Class DateTimeParser
 
     Function Second() As String
 
-        i = dy1.IndexOf(":")
+        i = strUtcText.IndexOf(":")
         i = i + 1
 
         ' Skips the two minute digits and the second colon.
-        Second = Mid(dy1, i + 4, 2)
+        Second = Mid(strUtcText, i + 4, 2)
 
     End Function
 
@@ -81,17 +81,17 @@ Public Class DateTimeParser
 
     Function UtcText() As String
 
-        i = dy1.IndexOf(":")
+        i = strUtcText.IndexOf(":")
         i = i + 1 : i = i - 2
 
-        If Mid(dy1, i, 1) = " " Then
+        If Mid(strUtcText, i, 1) = " " Then
 
             ' The one-digit hour is padded, so both branches give the same date HH:mm:ss layout.
-            UtcText = Mid(dy1, 1, 10) + " 0" + Mid(dy1, i + 1, 7)
+            UtcText = Mid(strUtcText, 1, 10) + " 0" + Mid(strUtcText, i + 1, 7)
 
         Else
 
-            UtcText = Mid(dy1, 1, 10) + " " + Mid(dy1, i, 8)
+            UtcText = Mid(strUtcText, 1, 10) + " " + Mid(strUtcText, i, 8)
 
         End If
 
@@ -101,16 +101,16 @@ Public Class DateTimeParser
 
     Function JstText() As String
 
-        i = dy2.IndexOf(":")
+        i = strJstText.IndexOf(":")
         i = i + 1 : i = i - 2
 
-        If Mid(dy2, i, 1) = " " Then
+        If Mid(strJstText, i, 1) = " " Then
 
-            JstText = Mid(dy2, 1, 10) + " 0" + Mid(dy2, i + 1, 7)
+            JstText = Mid(strJstText, 1, 10) + " 0" + Mid(strJstText, i + 1, 7)
 
         Else
 
-            JstText = Mid(dy2, 1, 10) + " " + Mid(dy2, i, 8)
+            JstText = Mid(strJstText, 1, 10) + " " + Mid(strJstText, i, 8)
 
         End If
 

@@ -31,7 +31,7 @@ Public Class MoonPosition
     Dim dblHoui, dblKoudo As Double
     Dim intY, intMo, intD, intH, intMi, intS As Integer
     Dim intMth, intYer As Integer
-    Dim dblae As Double
+    Dim dblEaMeters As Double
     Public Sub New(ByVal nen As String, ByVal gatu As String, ByVal niti As String, ByVal ji As String, ByVal fun As String, ByVal byou As String)
         ' Val reads leading digits and returns 0, without raising, for text that does not start
         ' with a number. The Double is then rounded to Integer, so fractional seconds are lost,
@@ -74,7 +74,7 @@ Public Class MoonPosition
         dblS = Int(dblS)
 
         ' 6378140 is the Earth's equatorial radius in metres, so Distance comes out in metres.
-        dblae = 6378140.0#
+        dblEaMeters = 6378140.0#
         'Ｚ　＝　Ｙ　＋　（31 ＊ mm）　＋　ｄｄ　＋　（Ｘ　－　１）　＊　Ｒ　－　Ｘ　＊　Ｓ　－　２７４２４
 
         intMth = intMo
@@ -1035,7 +1035,7 @@ Public Class MoonPosition
     Public Function Distance() As Double
         ' Earth radius divided by the parallax in radians, the small-angle form of a / sin p.
         ' Worked number: Sp = 0.9507° = 0.016593 rad gives about 384,390 km.
-        Distance = dblae / (dblSp * dblRad)
+        Distance = dblEaMeters / (dblSp * dblRad)
     End Function
     Public Function SekiKei() As Double
         SekiKei = dblSekiKei

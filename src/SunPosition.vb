@@ -389,7 +389,8 @@ Public Class SunPosition
 
         dblSekiKei = Math.Atan(dblMm / dblLl)
 
-        ' This uses the same half-turn choice and wrap as before, keeping SekiKei in [0, 2π).
+        ' A negative dblLl adds a half turn, and a result still negative adds a full turn, keeping
+        ' SekiKei in [0, 2π).
         If dblLl < 0 Then
 
             dblSekiKei = dblSekiKei + dblPi

@@ -8,8 +8,8 @@ Public Class TimeStepClock
 
         ' Both times are fixed here, so every later call agrees. The second time differs from the
         ' first by exactly intDiff*3600 seconds. A result outside the Date range throws.
-        datAddstp1 = UTCnow : datAddstp1 = datAddstp1.AddSeconds(stp)
-        datAddstp2 = UTCnow : datAddstp2 = datAddstp2.AddSeconds(stp + intDiff * 3600)
+        datAddstp1 = UTCnow.AddSeconds(stp)
+        datAddstp2 = UTCnow.AddSeconds(stp + intDiff * 3600)
 
     End Sub
 
