@@ -30,8 +30,8 @@ Public Class Form33
 
         Dim fmain As Form31 = CType(Opener, Form31)
 
-        fmain.Timer1.Enabled = False    '軌道再計算ON\OFF
-        fmain.Timer2.Enabled = False    '自動追尾ON\OFF
+        fmain.Timer1.Enabled = False
+        fmain.Timer2.Enabled = False
         fmain.Timer3.Enabled = False
         fmain.Timer4.Enabled = False
         fmain.Timer5.Enabled = False
@@ -43,8 +43,8 @@ Public Class Form33
         TextBox1.Text = ""
         FuncSCHEDULE()
 
-        fmain.Timer1.Enabled = True    '軌道再計算ON\OFF
-        fmain.Timer2.Enabled = True    '自動追尾ON\OFF
+        fmain.Timer1.Enabled = True
+        fmain.Timer2.Enabled = True
         fmain.Timer3.Enabled = True
         fmain.Timer4.Enabled = True
         fmain.Timer5.Enabled = True

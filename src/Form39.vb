@@ -13,7 +13,7 @@ Public Class Form39
     ''' Runs once per window. i starts at minus the zone offset, so step 0 is local midnight of the
     ''' picked date expressed in UTC; with intDiff = 9, i = -32400 and k = 32400.
     ''' </summary>
-    Private Sub Form34_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form39_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         intStepTime = 60
         k = intDiff * 3600
         i = i - intDiff * 3600
@@ -33,8 +33,8 @@ Public Class Form39
 
         Dim fmain As Form31 = CType(Opener, Form31)
 
-        fmain.Timer1.Enabled = False    '軌道再計算ON\OFF
-        fmain.Timer2.Enabled = False    '自動追尾ON\OFF
+        fmain.Timer1.Enabled = False
+        fmain.Timer2.Enabled = False
         fmain.Timer3.Enabled = False
         fmain.Timer4.Enabled = False
         fmain.Timer5.Enabled = False
@@ -48,8 +48,8 @@ Public Class Form39
         FuncTRACK()
 
         ' Also reached when no pass is found, because FuncTRACK returns normally in that case.
-        fmain.Timer1.Enabled = True    '軌道再計算ON\OFF
-        fmain.Timer2.Enabled = True    '自動追尾ON\OFF
+        fmain.Timer1.Enabled = True
+        fmain.Timer2.Enabled = True
         fmain.Timer3.Enabled = True
         fmain.Timer4.Enabled = True
         fmain.Timer5.Enabled = True
@@ -67,13 +67,13 @@ Public Class Form39
     ''' 追尾シミュレーション
     ''' </summary>
     Private Sub FuncTRACK()
-        Dim wk4day, wk4jikan, wk4TEXT, wkTime, wkAZ, wkEL, wkDistance, wkLongitude, wkLatitude, wkMd As String
-        Dim bln As Boolean
-        Dim STjd, ENDjd, Ss1, Ss2 As String
-        ' STjd is the UTC instant and ENDjd is the same instant shifted by k into local time.
-        STjd = DateTimePicker1.Value.Date.AddSeconds(i).ToString
-        ENDjd = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
-        Dim d As New DateTimeParser(STjd, ENDjd)
+        Dim wk4day, wk4jikan, wk4TEXT, wkOrbit, wkAZ, wkEL, wkDistance, wkLongitude, wkLatitude, wkMd As String
+        Dim booHeader As Boolean
+        Dim strUtcText, strJstText As String
+        ' strUtcText is the UTC instant and strJstText is the same instant shifted by k into local time.
+        strUtcText = DateTimePicker1.Value.Date.AddSeconds(i).ToString
+        strJstText = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
+        Dim d As New DateTimeParser(strUtcText, strJstText)
         Dim jd As New CalendarSiderealTime(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
         dblNowmjd = jd.GetCivilMjd
 
@@ -85,11 +85,11 @@ Public Class Form39
         If dblStaELdeg > 0 Then
             i = i + intStepTime
         Else
-            bln = True
+            booHeader = True
             Do While (dblStaELdeg < 0)
-                STjd = DateTimePicker1.Value.Date.AddSeconds(i).ToString
-                ENDjd = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
-                d = New DateTimeParser(STjd, ENDjd)
+                strUtcText = DateTimePicker1.Value.Date.AddSeconds(i).ToString
+                strJstText = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
+                d = New DateTimeParser(strUtcText, strJstText)
                 jd = New CalendarSiderealTime(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
                 dblNowmjd = jd.GetCivilMjd
 
@@ -112,12 +112,11 @@ Public Class Form39
             ' As in Form9, one pass lists at most 101 rows, so a satellite that never sets ends the
             ' list.
             If intRows > 100 Then Exit Do
-            STjd = DateTimePicker1.Value.Date.AddSeconds(i).ToString
-            ENDjd = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
-            d = New DateTimeParser(STjd, ENDjd)
+            strUtcText = DateTimePicker1.Value.Date.AddSeconds(i).ToString
+            strJstText = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
+            d = New DateTimeParser(strUtcText, strJstText)
             jd = New CalendarSiderealTime(d.Year, d.Month, d.Day, d.Hour, d.Minute, d.Second)
             dblNowmjd = jd.GetCivilMjd
-            strJST = DateTimePicker1.Value.Date.AddSeconds(i + k)
             strJST = d.JstText
 
             ORBCalcu1(intSTid_MX, MYLOGdeg, MYLATdeg, MYALT, intMYLOG, intMYLAT)
@@ -126,15 +125,14 @@ Public Class Form39
             If dblStaELdeg < 0 Then
                 Exit Do
             Else
-                wkTime = Int(dblStRevx)
-                Dim u As Integer = Len(wkTime)
+                wkOrbit = Int(dblStRevx)
+                Dim intLen As Integer = Len(wkOrbit)
                 ' Right-aligns the orbit number to 5 characters.
-                If u = 1 Then wkTime = "    " & wkTime
-                If u = 2 Then wkTime = "   " & wkTime
-                If u = 3 Then wkTime = "  " & wkTime
-                If u = 4 Then wkTime = " " & wkTime
-                If u > 5 Then wkTime = wkTime
-                If u > 6 Then wkTime = "******"
+                If intLen = 1 Then wkOrbit = "    " & wkOrbit
+                If intLen = 2 Then wkOrbit = "   " & wkOrbit
+                If intLen = 3 Then wkOrbit = "  " & wkOrbit
+                If intLen = 4 Then wkOrbit = " " & wkOrbit
+                If intLen > 6 Then wkOrbit = "******"
 
                 wk4day = Mid(strJST, 1, 10)
                 ' A colon at position 13 means a one-digit hour, so "9:30" becomes "09:30".
@@ -157,22 +155,20 @@ Public Class Form39
                 ' Er is in metres; the result is right-aligned to 7 characters, for example
                 ' "812.3" becomes "  812.3".
                 wkDistance = Format(Er * 0.001, "0.0")
-                u = Len(wkDistance)
-                If u = 3 Then wkDistance = "    " & wkDistance
-                If u = 4 Then wkDistance = "   " & wkDistance
-                If u = 5 Then wkDistance = "  " & wkDistance
-                If u = 6 Then wkDistance = " " & wkDistance
-                If u > 7 Then wkDistance = "*****.*"
+                intLen = Len(wkDistance)
+                If intLen = 3 Then wkDistance = "    " & wkDistance
+                If intLen = 4 Then wkDistance = "   " & wkDistance
+                If intLen = 5 Then wkDistance = "  " & wkDistance
+                If intLen = 6 Then wkDistance = " " & wkDistance
+                If intLen > 7 Then wkDistance = "*****.*"
 
-                Ss1 = Format(STLOGrad * dblDeg, "0.0")
-                If Mid(Ss1, 2, 1) = "." Then Ss1 = "  " & Ss1
-                If Mid(Ss1, 3, 1) = "." Then Ss1 = " " & Ss1
-                wkLongitude = Ss1
+                wkLongitude = Format(STLOGrad * dblDeg, "0.0")
+                If Mid(wkLongitude, 2, 1) = "." Then wkLongitude = "  " & wkLongitude
+                If Mid(wkLongitude, 3, 1) = "." Then wkLongitude = " " & wkLongitude
 
-                Ss2 = Format(STLATrad * dblDeg, "0.0")
-                If Mid(Ss2, 2, 1) = "." Then Ss2 = "  " & Ss2
-                If Mid(Ss2, 3, 1) = "." Then Ss2 = " " & Ss2
-                wkLatitude = Ss2
+                wkLatitude = Format(STLATrad * dblDeg, "0.0")
+                If Mid(wkLatitude, 2, 1) = "." Then wkLatitude = "  " & wkLatitude
+                If Mid(wkLatitude, 3, 1) = "." Then wkLatitude = " " & wkLatitude
 
                 wkMd = Format(MA, "0.0")
                 If Mid(wkMd, 2, 1) = "." Then wkMd = "  " & wkMd
@@ -181,10 +177,10 @@ Public Class Form39
 
                 wk4TEXT = wk4day & "   " & wk4jikan & "   " & wkAZ & "   " & wkEL & "   " & wkLongitude & "   " & wkLatitude & "   " & wkDistance & "   " & wkMd
 
-                If bln Then
-                    wk4TEXT = "== " & strStName(intSTid_MX) & " ORBIT #" & wkTime & " ==" & vbCrLf & wk4TEXT
+                If booHeader Then
+                    wk4TEXT = "== " & strStName(intSTid_MX) & " ORBIT #" & wkOrbit & " ==" & vbCrLf & wk4TEXT
                 End If
-                bln = False
+                booHeader = False
                 intRows = intRows + 1
                 TextBox1.Text = Tbuff & wk4TEXT & vbCrLf
                 Tbuff = Tbuff & wk4TEXT & vbCrLf
