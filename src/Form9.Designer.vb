@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form9
     Inherits System.Windows.Forms.Form

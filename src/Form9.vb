@@ -36,21 +36,21 @@ End Sub
 
 '================◆ FuncTRACK ==============================
 Sub FuncTRACK()
-    Dim kan As Integer
+    Dim intLen As Integer
     Dim Noraoka As Boolean
-    Dim Jing As Integer
+    Dim intRows As Integer
     Dim strEL As String, strAZ As String, strKIRO As String, STLALA_Deg As String, STLALO_Deg As String
-    Dim strREV As String, strHIZUKE As String, STARTTIME As String, STOPTIME As String, strOUT As String
-    Dim Mrv As String, STRdate As String
+    Dim strREV As String, strHIZUKE As String, strUtcText As String, strJstText As String, strOUT As String
+    Dim strMd As String, STRtime As String
 
     ' i is a form field, so each click resumes from where the previous search stopped.
-    STARTTIME = DateTimePicker1.Value.Date.AddSeconds(i).ToString()
-    STOPTIME = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString()
-    Dim cMJD As New DateTimeParser(STARTTIME, STOPTIME)
+    strUtcText = DateTimePicker1.Value.Date.AddSeconds(i).ToString()
+    strJstText = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString()
+    Dim d As New DateTimeParser(strUtcText, strJstText)
 
-    Dim Calender As New CalendarSiderealTime(cMJD.Year(), cMJD.Month(), cMJD.Day(), cMJD.Hour(), cMJD.Minute(), cMJD.Second())
-    dblNowmjd = Calender.GetCivilMjd()
-    strJST = cMJD.JstText()
+    Dim jd As New CalendarSiderealTime(d.Year(), d.Month(), d.Day(), d.Hour(), d.Minute(), d.Second())
+    dblNowmjd = jd.GetCivilMjd()
+    strJST = d.JstText()
 
     '軌道計算
     ORBCalcu()
@@ -64,13 +64,13 @@ Sub FuncTRACK()
         Noraoka = True
         Do While dblStaELdeg < 0.0#
 
-            STARTTIME = DateTimePicker1.Value.Date.AddSeconds(i).ToString()
-            STOPTIME = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString()
-            Dim cMJD2 As New DateTimeParser(STARTTIME, STOPTIME)
+            strUtcText = DateTimePicker1.Value.Date.AddSeconds(i).ToString()
+            strJstText = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString()
+            d = New DateTimeParser(strUtcText, strJstText)
 
-            Dim Calender2 As New CalendarSiderealTime(cMJD2.Year(), cMJD2.Month(), cMJD2.Day(), cMJD2.Hour(), cMJD2.Minute(), cMJD2.Second())
-            dblNowmjd = Calender2.GetCivilMjd()
-            strJST = cMJD2.JstText()
+            jd = New CalendarSiderealTime(d.Year(), d.Month(), d.Day(), d.Hour(), d.Minute(), d.Second())
+            dblNowmjd = jd.GetCivilMjd()
+            strJST = d.JstText()
 
             '軌道計算
             ORBCalcu()
@@ -87,20 +87,20 @@ Sub FuncTRACK()
 
     Do While dblStaELdeg > 0.0#
 
-        ' Jing starts at 0 and counts printed rows, so one pass lists at most 101 rows.
-        If Jing > 100 Then
+        ' intRows starts at 0 and counts printed rows, so one pass lists at most 101 rows.
+        If intRows > 100 Then
             Exit Do
         Else
 
-            STARTTIME = DateTimePicker1.Value.Date.AddSeconds(i).ToString()
-            STOPTIME = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString()
+            strUtcText = DateTimePicker1.Value.Date.AddSeconds(i).ToString()
+            strJstText = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString()
 
-            Dim cMJD3 As New DateTimeParser(STARTTIME, STOPTIME)
+            d = New DateTimeParser(strUtcText, strJstText)
 
 
-            Dim Calender3 As New CalendarSiderealTime(cMJD3.Year(), cMJD3.Month(), cMJD3.Day(), cMJD3.Hour(), cMJD3.Minute(), cMJD3.Second())
-            dblNowmjd = Calender3.GetCivilMjd()
-            strJST = cMJD3.JstText()
+            jd = New CalendarSiderealTime(d.Year(), d.Month(), d.Day(), d.Hour(), d.Minute(), d.Second())
+            dblNowmjd = jd.GetCivilMjd()
+            strJST = d.JstText()
 
             '軌道計算
             ORBCalcu()
@@ -111,25 +111,24 @@ Sub FuncTRACK()
             If dblStaELdeg < 0.0# Then
             Else
                 strREV = Int(dblStRevx)
-                kan = Len(strREV)
+                intLen = Len(strREV)
                 ' This pads the orbit number to five characters.
-                If kan = 1 Then strREV = "    " & strREV
-                If kan = 2 Then strREV = "   " & strREV
-                If kan = 3 Then strREV = "  " & strREV
-                If kan = 4 Then strREV = " " & strREV
-                If kan > 5 Then strREV = strREV
-                If kan > 6 Then strREV = "******"
+                If intLen = 1 Then strREV = "    " & strREV
+                If intLen = 2 Then strREV = "   " & strREV
+                If intLen = 3 Then strREV = "  " & strREV
+                If intLen = 4 Then strREV = " " & strREV
+                If intLen > 6 Then strREV = "******"
 
                 strHIZUKE = Mid(strJST, 1, 10)
                 ' When the hour has one digit, position 13 is the colon, so a leading zero is
                 ' added to give hh:mm.
                 If Mid(strJST, 13, 1) = ":" Then
-                    STRdate = Mid(strJST, 12, 4)
-                    STRdate = "0" & STRdate
+                    STRtime = Mid(strJST, 12, 4)
+                    STRtime = "0" & STRtime
                 Else
-                    STRdate = Mid(strJST, 12, 5)
+                    STRtime = Mid(strJST, 12, 5)
                 End If
-                If Mid(strJST, 12, 1) = "" Then STRdate = "00:00"
+                If Mid(strJST, 12, 1) = "" Then STRtime = "00:00"
 
                 strAZ = Format(dblStaAZdeg, "0.0")
                 ' This right-aligns the value to five characters, so 5.0 becomes "  5.0".
@@ -141,12 +140,12 @@ Sub FuncTRACK()
 
                 strKIRO = Format(Er * 0.001, "0.0")
 
-                kan = Len(strKIRO)
-                If kan = 3 Then strKIRO = "    " & strKIRO
-                If kan = 4 Then strKIRO = "   " & strKIRO
-                If kan = 5 Then strKIRO = "  " & strKIRO
-                If kan = 6 Then strKIRO = " " & strKIRO
-                If kan > 7 Then strKIRO = "*****.*"
+                intLen = Len(strKIRO)
+                If intLen = 3 Then strKIRO = "    " & strKIRO
+                If intLen = 4 Then strKIRO = "   " & strKIRO
+                If intLen = 5 Then strKIRO = "  " & strKIRO
+                If intLen = 6 Then strKIRO = " " & strKIRO
+                If intLen > 7 Then strKIRO = "*****.*"
 
                 STLALO_Deg = Format(STLOGrad * dblDeg, "0.0")
                 If Mid(STLALO_Deg, 2, 1) = "." Then STLALO_Deg = "  " & STLALO_Deg
@@ -156,13 +155,13 @@ Sub FuncTRACK()
                 If Mid(STLALA_Deg, 2, 1) = "." Then STLALA_Deg = "  " & STLALA_Deg
                 If Mid(STLALA_Deg, 3, 1) = "." Then STLALA_Deg = " " & STLALA_Deg
 
-                Mrv = Format(MA, "0.0")
-                If Mid(Mrv, 2, 1) = "." Then Mrv = "  " & Mrv
-                If Mid(Mrv, 3, 1) = "." Then Mrv = " " & Mrv
+                strMd = Format(MA, "0.0")
+                If Mid(strMd, 2, 1) = "." Then strMd = "  " & strMd
+                If Mid(strMd, 3, 1) = "." Then strMd = " " & strMd
 
 
-                strOUT = strHIZUKE & "   " & STRdate & "   " & strAZ & "   " & _
-                    strEL & "   " & STLALO_Deg & "   " & STLALA_Deg & "   " & strKIRO & "   " & Mrv
+                strOUT = strHIZUKE & "   " & STRtime & "   " & strAZ & "   " & _
+                    strEL & "   " & STLALO_Deg & "   " & STLALA_Deg & "   " & strKIRO & "   " & strMd
                 ' The station and orbit header goes only above the first row of a pass.
                 If Noraoka Then
                     strOUT = "== " & strStName(intSTid) & " ORBIT #" & strREV & " ==" & vbNewLine & strOUT
@@ -173,7 +172,7 @@ Sub FuncTRACK()
                 Tbuff = Tbuff & strOUT & vbNewLine
                 TextBox1.SelectionStart = TextBox1.Text.Length()
                 TextBox1.ScrollToCaret()
-                Jing = Jing + 1
+                intRows = intRows + 1
             End If
         End If
 
