@@ -121,7 +121,6 @@ Public Class Form31
 
         e.Graphics.DrawImage(_bmp, 0, 0, 720, 360)
         Dim dblSTLOGrad As Double
-        Dim dblSTLATrad As Double
         Dim dblSTLATXrad As Double
         Dim dblSTALT As Double  '//単位はkm
         Dim dblEtmp As Double
@@ -138,8 +137,6 @@ Public Class Form31
         Dim dblTtmp3 As Double
         Dim dblEtmp3 As Double
         Dim intSTid As Integer
-        Dim intEi As Integer
-        Dim intEk As Integer
         Dim dblDtmp As Double
         Dim dblWtmp As Double
         Dim intDtmp As Integer
@@ -179,7 +176,7 @@ Public Class Form31
         ' example, latitude 35 gives row 110 and longitude -140 gives -280, which wraps to column
         ' 440.
         intMyE = CInt(Format(MYLOGtdeg * 2, "0"))
-        intMyK = CInt(Format((-(MYLATtdeg - 90)) * 2, "0"))
+        intMyK = CInt(Format(-(MYLATtdeg - 90) * 2, "0"))
         ' Wraps a west (negative) longitude onto the 0..720 strip. Values are folded only once.
         If intMyE < 0 Then intMyE = 720 + intMyE
         If intMyE > 720 Then intMyE = intMyE - 720
@@ -791,9 +788,9 @@ Public Class Form31
 
             ' TimeSpan Hours, Minutes and Seconds drop whole days. For example, 26 hours remaining
             ' shows as 02:00:00.
-            tsRemain = dtmAOS_M0 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmAOS_M0 - System.DateTime.UtcNow
             strAOSms_M0 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
-            tsRemain = dtmLOS_M0 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmLOS_M0 - System.DateTime.UtcNow
             strLOSms_M0 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
             ' Once the rise time has passed, the set countdown is shown in place of the rise
             ' countdown.
@@ -839,9 +836,9 @@ Public Class Form31
                 dtmLOS_M1 = strLOS_M
             End If
 
-            tsRemain = dtmAOS_M1 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmAOS_M1 - System.DateTime.UtcNow
             strAOSms_M1 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
-            tsRemain = dtmLOS_M1 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmLOS_M1 - System.DateTime.UtcNow
             strLOSms_M1 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
             If Mid(strAOSms_M1, 1, 1) = "-" Or Mid(strAOSms_M1, 4, 1) = "-" Or Mid(strAOSms_M1, 7, 1) = "-" Then
                 Label12.Text = "--:--:--"
@@ -879,9 +876,9 @@ Public Class Form31
                 dtmLOS_M2 = strLOS_M
             End If
 
-            tsRemain = dtmAOS_M2 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmAOS_M2 - System.DateTime.UtcNow
             strAOSms_M2 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
-            tsRemain = dtmLOS_M2 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmLOS_M2 - System.DateTime.UtcNow
             strLOSms_M2 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
 
             If Mid(strAOSms_M2, 1, 1) = "-" Or Mid(strAOSms_M2, 4, 1) = "-" Or Mid(strAOSms_M2, 7, 1) = "-" Then
@@ -921,9 +918,9 @@ Public Class Form31
                 dtmLOS_M3 = strLOS_M
             End If
 
-            tsRemain = dtmAOS_M3 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmAOS_M3 - System.DateTime.UtcNow
             strAOSms_M3 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
-            tsRemain = dtmLOS_M3 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmLOS_M3 - System.DateTime.UtcNow
             strLOSms_M3 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
             If Mid(strAOSms_M3, 1, 1) = "-" Or Mid(strAOSms_M3, 4, 1) = "-" Or Mid(strAOSms_M3, 7, 1) = "-" Then
                 Label20.Text = "--:--:--"
@@ -962,9 +959,9 @@ Public Class Form31
                 dtmLOS_M4 = strLOS_M
             End If
 
-            tsRemain = dtmAOS_M4 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmAOS_M4 - System.DateTime.UtcNow
             strAOSms_M4 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
-            tsRemain = dtmLOS_M4 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmLOS_M4 - System.DateTime.UtcNow
             strLOSms_M4 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
             If Mid(strAOSms_M4, 1, 1) = "-" Or Mid(strAOSms_M4, 4, 1) = "-" Or Mid(strAOSms_M4, 7, 1) = "-" Then
                 Label24.Text = "--:--:--"
@@ -1005,9 +1002,9 @@ Public Class Form31
                 dtmLOS_M5 = strLOS_M
             End If
 
-            tsRemain = dtmAOS_M5 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmAOS_M5 - System.DateTime.UtcNow
             strAOSms_M5 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
-            tsRemain = dtmLOS_M5 - System.DateTime.UtcNow.AddSeconds(0)
+            tsRemain = dtmLOS_M5 - System.DateTime.UtcNow
             strLOSms_M5 = Format(tsRemain.Hours, "00") & ":" & Format(tsRemain.Minutes, "00") & ":" & Format(tsRemain.Seconds, "00")
             If Mid(strAOSms_M5, 1, 1) = "-" Or Mid(strAOSms_M5, 4, 1) = "-" Or Mid(strAOSms_M5, 7, 1) = "-" Then
                 Label29.Text = "--:--:--"
@@ -1053,12 +1050,12 @@ Public Class Form31
         Timer4.Enabled = False
         Timer5.Enabled = False
         Timer6.Enabled = False
-        Dim myForm6 As Form32
+        Dim myForm As Form32
 
-        myForm6 = New Form32
-        myForm6.StartPosition = FormStartPosition.CenterParent
-        myForm6.ShowDialog(Me)
-        myForm6.Dispose()
+        myForm = New Form32
+        myForm.StartPosition = FormStartPosition.CenterParent
+        myForm.ShowDialog(Me)
+        myForm.Dispose()
         ' The load-time id range check is not repeated after the dialog.
         Timer1.Enabled = True
         Timer2.Enabled = True
@@ -1095,7 +1092,7 @@ Public Class Form31
         myForm.Dispose()
     End Sub
 
-    Private Sub スケジュールCToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles スケジュールCToolStripMenuItem.Click
+    Private Sub スケジュールCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles スケジュールCToolStripMenuItem.Click
         Dim myForm As Form33
 
         myForm = New Form33
