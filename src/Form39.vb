@@ -70,7 +70,8 @@ Public Class Form39
         Dim wk4day, wk4jikan, wk4TEXT, wkOrbit, wkAZ, wkEL, wkDistance, wkLongitude, wkLatitude, wkMd As String
         Dim booHeader As Boolean
         Dim strUtcText, strJstText As String
-        ' strUtcText is the UTC instant and strJstText is the same instant shifted by k into local time.
+        ' strUtcText is the UTC instant and strJstText is the same instant shifted by k into local
+        ' time.
         strUtcText = DateTimePicker1.Value.Date.AddSeconds(i).ToString
         strJstText = DateTimePicker1.Value.Date.AddSeconds(i + k).ToString
         Dim d As New DateTimeParser(strUtcText, strJstText)

@@ -37,7 +37,7 @@ End Sub
 '================◆ FuncTRACK ==============================
 Sub FuncTRACK()
     Dim intLen As Integer
-    Dim Noraoka As Boolean
+    Dim booHeader As Boolean
     Dim intRows As Integer
     Dim strEL As String, strAZ As String, strKIRO As String, STLALA_Deg As String, STLALO_Deg As String
     Dim strREV As String, strHIZUKE As String, strUtcText As String, strJstText As String, strOUT As String
@@ -61,7 +61,7 @@ Sub FuncTRACK()
         i = i + intStepTime
     Else
 
-        Noraoka = True
+        booHeader = True
         Do While dblStaELdeg < 0.0#
 
             strUtcText = DateTimePicker1.Value.Date.AddSeconds(i).ToString()
@@ -163,10 +163,10 @@ Sub FuncTRACK()
                 strOUT = strHIZUKE & "   " & STRtime & "   " & strAZ & "   " & _
                     strEL & "   " & STLALO_Deg & "   " & STLALA_Deg & "   " & strKIRO & "   " & strMd
                 ' The station and orbit header goes only above the first row of a pass.
-                If Noraoka Then
+                If booHeader Then
                     strOUT = "== " & strStName(intSTid) & " ORBIT #" & strREV & " ==" & vbNewLine & strOUT
                 End If
-                Noraoka = False
+                booHeader = False
                 ' Tbuff is never cleared, so the box also shows earlier passes.
                 TextBox1.Text = Tbuff & strOUT & vbNewLine
                 Tbuff = Tbuff & strOUT & vbNewLine
