@@ -38,7 +38,7 @@ Public Class Form25
         If strCOMno.Length = 5 Then strCOMno = "\\.\" & strCOMno
 
         '「RS-232C　ボーレートの設定」
-        If Not (obj.Connect(strCOMno, CType(intBAURATE, Integer), CType(intDATA, Byte), intpar, intsto)) Then
+        If Not (obj.Connect(strCOMno, intBAURATE, CType(intDATA, Byte), intpar, intsto)) Then
             MsgBox("RS-232C Connect ERR")
         End If
 

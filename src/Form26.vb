@@ -33,7 +33,7 @@ Public Class Form26
         ' Windows opens COM10 and above only through the \\.\ device prefix, so a five-character
         ' name like COM10 gets it while COM1 to COM9 are used as they are.
         If strCOMno.Length = 5 Then strCOMno = "\\.\" + strCOMno
-        If obj.Connect(strCOMno, intBAURATE, intDATA, CType(prty, Integer), CType(stp, Integer)) = False Then
+        If obj.Connect(strCOMno, intBAURATE, intDATA, prty, stp) = False Then
             MsgBox("RS-232C Connect ERR")
         End If
 

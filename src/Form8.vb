@@ -116,7 +116,6 @@ Public Class Form8
         frmForm1 = Opener
         frmForm1.intTrk = 0
         intStepX = 0
-        frmForm1 = Opener
         chkbox1 = frmForm1.CheckBox1.Checked
         chkbox2 = frmForm1.CheckBox2.Checked
         chkbox3 = frmForm1.CheckBox3.Checked
@@ -136,7 +135,7 @@ Public Class Form8
 
         GroupBox3.Enabled = False
 
-        obj.Send((vbCr))
+        obj.Send(vbCr)
 
         ToolTip1.SetToolTip(CheckBox1, "通常は、仰角を90度に制限しているため、方位角180度を横切る" + vbCr + _
         "オービットでは、1分ほど(ローテーターが一回転する時間)" + vbCr + _
@@ -257,7 +256,7 @@ Public Class Form8
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
 
-        obj.Send("S" + CStr(vbCr))
+        obj.Send("S" + vbCr)
         ProgressBar1.Value = 0
 
 
@@ -430,16 +429,15 @@ Public Class Form8
             intProg2 = i
             ProgressBar1.Value = intProg1 + intProg2
 
-            Dim s As String = strAz + "  " + strEl
-            TextBox2.Text = TextBox2.Text & s & vbNewLine
+            TextBox2.Text = TextBox2.Text & strAz & "  " & strEl & vbNewLine
 
         Next
 
-        obj.Send((vbCr))
+        obj.Send(vbCr)
         Nop2()
         obj.Send("T")
         Nop()
-        obj.Send((vbCr))
+        obj.Send(vbCr)
 
         Label20.Text = "転送-AOS 時間(秒)"
         Label22.Text = "転送-AOS ステップ数"
@@ -562,17 +560,14 @@ Public Class Form8
         Dim buf3 As String = vbNullString
         Dim buf4 As String = vbNullString
         Dim buf5 As String = vbNullString
-        Dim strSi As String
         Dim mon As String
         Dim ELmax2 As Double
         Dim strMAX As String
         Dim BUFX As String = vbNullString
-        Dim utc1 As String
         Dim stepTIME As Date
         Dim Az2 As Double
         Dim El2 As Double
 
-        strSi = DateTime.UtcNow
         stepTIME = DateTime.UtcNow
         booSTrise_232 = True
         inti = 0
@@ -658,7 +653,6 @@ Public Class Form8
             frmForm1.STALT_0 = STALT
 
             BUFX = c.JstStepText()
-            utc1 = c.UtcStepText()
             datAos = c.UtcStepText()
 
         Loop
@@ -700,7 +694,6 @@ Public Class Form8
         ' Step back once without recomputing: dblStaELdeg still holds the AOS value, so the loop
         ' below runs, and its first pass lands on AOS again, which makes index 0 the AOS sample.
         intStepX = intStepX - intStepTime
-        Dim ELi As Double
 
         ' Each step is stored before the condition is tested again, so the last stored sample
         ' (index inti-1) is the first one at or below the horizon, clamped to elevation 0, and
@@ -718,7 +711,6 @@ Public Class Form8
             frmForm1.STALT_0 = STALT
 
             BUFX = c.JstStepText()
-            utc1 = c.UtcStepText()
             datLos = c.UtcStepText()
 
             ' The station offsets go only into the stored rotator values. The maximum elevation
@@ -744,10 +736,8 @@ Public Class Form8
             inti = inti + 1
 
 
-            ELi = dblStaELdeg
-
-            If ELmax2 < ELi Then
-                ELmax2 = ELi
+            If ELmax2 < dblStaELdeg Then
+                ELmax2 = dblStaELdeg
                 dblAzMAX = dblStaAZdeg
 
                 If Mid(BUFX, 13, 1) = ":" Then
@@ -1005,7 +995,7 @@ Public Class Form8
 
         ' Polls the controller with "N" and CR. Reply characters 1 to 5 go to Label28, and
         ' characters 6 to 10 go to Label29.
-        obj.Send("N" + CStr(vbCr))
+        obj.Send("N" + vbCr)
         obj.Read(buf)
 
         Label28.Text = Mid(buf, 1, 1) & Mid(buf, 2, 4)
