@@ -25,21 +25,21 @@ Public Class Form8
     Dim obj As New SerialPortComm
     ''' <summary>
     ''' These arrays, indexed 0 to 1900, hold one rotator sample per step; CS232 fills them and
-    ''' leaves the count in inti.
+    ''' leaves the count in intSampleCount.
     ''' </summary>
     Dim strCSel(1900) As String
     Dim strCSaz(1900) As String
-    Dim inti As Integer
+    Dim intSampleCount As Integer
     Dim dblCSel(1900) As Double
     Dim dblCSaz(1900) As Double
 
     Dim datAos As Date
     Dim datLos As Date
-    Dim timeSpan0 As TimeSpan
-    Dim timeSpan1 As TimeSpan
+    Dim tsToLos As TimeSpan
+    Dim tsToAos As TimeSpan
     Dim intTotalstep As Integer
     Dim strORBIT As String
-    Dim intJ As Integer
+    Dim intERRcount As Integer
     Dim intProg1 As Integer
     Dim intProg2 As Integer
     Dim dblAzAOS As Double
@@ -221,14 +221,14 @@ Public Class Form8
             ' El_0_180 reads the AOS, MAX and LOS azimuths that CS232 has just set, so it must
             ' come after it.
             El_0_180()
-            timeSpan0 = datLos - DateTime.UtcNow
-            timeSpan1 = datAos - DateTime.UtcNow
+            tsToLos = datLos - DateTime.UtcNow
+            tsToAos = datAos - DateTime.UtcNow
 
-            Label15.Text = Format(timeSpan1.TotalSeconds, "0")
+            Label15.Text = Format(tsToAos.TotalSeconds, "0")
             ' Steps from now to LOS. Assigning the Double to an Integer rounds it; e.g. 600 s / 5
             ' s = 120.
-            intTotalstep = timeSpan0.TotalSeconds / intStepTime
-            Label17.Text = Format(timeSpan1.TotalSeconds / intStepTime, "0")
+            intTotalstep = tsToLos.TotalSeconds / intStepTime
+            Label17.Text = Format(tsToAos.TotalSeconds / intStepTime, "0")
             Label18.Text = strORBIT
             Label25.Text = intTotalstep - 1
 
@@ -300,13 +300,13 @@ Public Class Form8
         Dim intTotal As Integer
         ' Times are recomputed at transfer because the clock has moved on since the search;
         ' intTotal is the number of steps still left until AOS.
-        timeSpan0 = datLos - DateTime.UtcNow
-        timeSpan1 = datAos - DateTime.UtcNow
-        Label15.Text = Format(timeSpan1.TotalSeconds, "0")
-        intTotalstep = timeSpan0.TotalSeconds / intStepTime
+        tsToLos = datLos - DateTime.UtcNow
+        tsToAos = datAos - DateTime.UtcNow
+        Label15.Text = Format(tsToAos.TotalSeconds, "0")
+        intTotalstep = tsToLos.TotalSeconds / intStepTime
         Label25.Text = intTotalstep - 1
 
-        intTotal = Format(timeSpan1.TotalSeconds / intStepTime, "0")
+        intTotal = Format(tsToAos.TotalSeconds / intStepTime, "0")
         Label17.Text = intTotal
         Label18.Text = strORBIT
 
@@ -340,7 +340,7 @@ Public Class Form8
         ' intProg2 in the second loop. When AOS is under 1.5 steps away the first loop does not
         ' run, so intProg1 and its part of the maximum are 0.
         intProg1 = 0
-        ProgressBar1.Maximum = Math.Max(intTotal - 2, 0) + inti - 2
+        ProgressBar1.Maximum = Math.Max(intTotal - 2, 0) + intSampleCount - 2
         ' Layout: "W", the three-digit step time, then " aaa eee" for each step, then CR; "T" and
         ' CR follow. E.g. step 10 s: W010 045 000 045 000 ... 123 015.
         obj.Send("W")
@@ -372,7 +372,7 @@ Public Class Form8
             ProgressBar1.Value = intProg1
         Next
 
-        For i = 0 To inti - 2
+        For i = 0 To intSampleCount - 2
 
             Dim dblAz As Double = dblCSaz(i)
             Dim strAz As String
@@ -554,24 +554,24 @@ Public Class Form8
 
     Private Sub CS232()
 
-        Dim ELstr As String = vbNullString
-        Dim buf As String
-        Dim buf2 As String = vbNullString
-        Dim buf3 As String = vbNullString
-        Dim buf4 As String = vbNullString
-        Dim buf5 As String = vbNullString
-        Dim mon As String
-        Dim ELmax2 As Double
+        Dim strAosTime As String = vbNullString
+        Dim strLine As String
+        Dim strLosTime As String = vbNullString
+        Dim strDist As String = vbNullString
+        Dim strMaxTime As String = vbNullString
+        Dim strMaxAz As String = vbNullString
+        Dim strDate As String
+        Dim dblELmax As Double
         Dim strMAX As String
-        Dim BUFX As String = vbNullString
+        Dim strStepText As String = vbNullString
         Dim stepTIME As Date
         Dim Az2 As Double
         Dim El2 As Double
 
         stepTIME = DateTime.UtcNow
         booSTrise_232 = True
-        inti = 0
-        ELmax2 = 0.0
+        intSampleCount = 0
+        dblELmax = 0.0
 
         ' Every sample time is stepTIME plus intStepX seconds; Load and Button2 set intStepX to 0,
         ' Button1 does not.
@@ -652,25 +652,25 @@ Public Class Form8
             frmForm1.STLATrad_0 = STLATrad
             frmForm1.STALT_0 = STALT
 
-            BUFX = c.JstStepText()
+            strStepText = c.JstStepText()
             datAos = c.UtcStepText()
 
         Loop
 
         ' The first ten characters of the step text form the date column.
-        mon = Mid(BUFX, 1, 10)
+        strDate = Mid(strStepText, 1, 10)
         dblAzAOS = dblStaAZdeg
 
         ' A ":" at position 13 means a one-digit hour, which is padded to HH:MM; e.g. "9:05"
         ' becomes "09:05". Text too short to hold a time gives "00:00".
-        If Mid(BUFX, 13, 1) = ":" Then
-            ELstr = Mid(BUFX, 12, 4)
-            ELstr = "0" & ELstr
+        If Mid(strStepText, 13, 1) = ":" Then
+            strAosTime = Mid(strStepText, 12, 4)
+            strAosTime = "0" & strAosTime
         Else
-            ELstr = Mid(BUFX, 12, 5)
+            strAosTime = Mid(strStepText, 12, 5)
         End If
-        If Mid(BUFX, 12, 1) = "" Then
-            ELstr = "00:00"
+        If Mid(strStepText, 12, 1) = "" Then
+            strAosTime = "00:00"
         End If
 
         ' The orbit number is taken at AOS and right-aligned to five places; anything longer than
@@ -696,8 +696,8 @@ Public Class Form8
         intStepX = intStepX - intStepTime
 
         ' Each step is stored before the condition is tested again, so the last stored sample
-        ' (index inti-1) is the first one at or below the horizon, clamped to elevation 0, and
-        ' datLos is its time. Button3 sends only indices 0 to inti-2.
+        ' (index intSampleCount-1) is the first one at or below the horizon, clamped to elevation
+        ' 0, and datLos is its time. Button3 sends only indices 0 to intSampleCount-2.
         Do While dblStaELdeg > 0.0
 
             intStepX = intStepX + intStepTime
@@ -710,7 +710,7 @@ Public Class Form8
             frmForm1.STLATrad_0 = STLATrad
             frmForm1.STALT_0 = STALT
 
-            BUFX = c.JstStepText()
+            strStepText = c.JstStepText()
             datLos = c.UtcStepText()
 
             ' The station offsets go only into the stored rotator values. The maximum elevation
@@ -727,54 +727,54 @@ Public Class Form8
 
             ' Samples past index 1900 are not kept. Such a pass has over 1900 steps, which Button1
             ' refuses to transfer.
-            If inti <= 1900 Then
-                strCSaz(inti) = Format(Az2, "0")
-                strCSel(inti) = Format(El2, "0")
-                dblCSaz(inti) = Az2
-                dblCSel(inti) = El2
+            If intSampleCount <= 1900 Then
+                strCSaz(intSampleCount) = Format(Az2, "0")
+                strCSel(intSampleCount) = Format(El2, "0")
+                dblCSaz(intSampleCount) = Az2
+                dblCSel(intSampleCount) = El2
             End If
-            inti = inti + 1
+            intSampleCount = intSampleCount + 1
 
 
-            If ELmax2 < dblStaELdeg Then
-                ELmax2 = dblStaELdeg
+            If dblELmax < dblStaELdeg Then
+                dblELmax = dblStaELdeg
                 dblAzMAX = dblStaAZdeg
 
-                If Mid(BUFX, 13, 1) = ":" Then
-                    buf4 = Mid(BUFX, 12, 4)
-                    buf4 = "0" & buf4
+                If Mid(strStepText, 13, 1) = ":" Then
+                    strMaxTime = Mid(strStepText, 12, 4)
+                    strMaxTime = "0" & strMaxTime
                 Else
-                    buf4 = Mid(BUFX, 12, 5)
+                    strMaxTime = Mid(strStepText, 12, 5)
                 End If
-                If Mid(BUFX, 12, 1) = "" Then
-                    buf4 = "00:00"
+                If Mid(strStepText, 12, 1) = "" Then
+                    strMaxTime = "00:00"
                 End If
 
-                buf5 = Format(dblStaAZdeg, "0")
+                strMaxAz = Format(dblStaAZdeg, "0")
 
-                l = Len(buf5)
+                l = Len(strMaxAz)
                 If l = 1 Then
-                    buf5 = "  " & buf5
+                    strMaxAz = "  " & strMaxAz
                 ElseIf l = 2 Then
-                    buf5 = " " & buf5
+                    strMaxAz = " " & strMaxAz
                 ElseIf l > 3 Then
-                    buf5 = "***"
+                    strMaxAz = "***"
                 End If
 
                 ' Er is scaled by 0.001 for the 距離(km) column and right-aligned to five places.
-                buf3 = Format(Er * 0.001, "0")
+                strDist = Format(Er * 0.001, "0")
 
-                l = Len(buf3)
+                l = Len(strDist)
                 If l = 1 Then
-                    buf3 = "    " & buf3
+                    strDist = "    " & strDist
                 ElseIf l = 2 Then
-                    buf3 = "   " & buf3
+                    strDist = "   " & strDist
                 ElseIf l = 3 Then
-                    buf3 = "  " & buf3
+                    strDist = "  " & strDist
                 ElseIf l = 4 Then
-                    buf3 = " " & buf3
+                    strDist = " " & strDist
                 ElseIf l > 5 Then
-                    buf3 = "*****"
+                    strDist = "*****"
                 End If
 
 
@@ -784,17 +784,17 @@ Public Class Form8
         Loop
         dblAzLOS = dblStaAZdeg
 
-        If Mid(BUFX, 13, 1) = ":" Then
-            buf2 = Mid(BUFX, 12, 4)
-            buf2 = "0" & buf2
+        If Mid(strStepText, 13, 1) = ":" Then
+            strLosTime = Mid(strStepText, 12, 4)
+            strLosTime = "0" & strLosTime
         Else
-            buf2 = Mid(BUFX, 12, 5)
+            strLosTime = Mid(strStepText, 12, 5)
         End If
-        If Mid(BUFX, 12, 1) = "" Then
-            buf2 = "00:00"
+        If Mid(strStepText, 12, 1) = "" Then
+            strLosTime = "00:00"
         End If
 
-        strMAX = Format(ELmax2, "0")
+        strMAX = Format(dblELmax, "0")
 
         l = Len(strMAX)
         If l = 1 Then
@@ -804,9 +804,9 @@ Public Class Form8
         ' The columns follow the header labels above TextBox1: date, AOS, MAX, LOS, then distance,
         ' azimuth and elevation at maximum, then orbit. The spacing keeps them aligned with those
         ' labels.
-        buf = mon & "  " & ELstr & "  " & buf4 & "  " & buf2 & "   " & buf3 & "   " & buf5 & "    " & strMAX & "    " & strORBIT
+        strLine = strDate & "  " & strAosTime & "  " & strMaxTime & "  " & strLosTime & "   " & strDist & "   " & strMaxAz & "    " & strMAX & "    " & strORBIT
 
-        TextBox1.Text = TextBox1.Text & buf & vbNewLine
+        TextBox1.Text = TextBox1.Text & strLine & vbNewLine
 
         TextBox1.SelectionStart = TextBox1.Text.Length
         TextBox1.ScrollToCaret()
@@ -1004,8 +1004,8 @@ Public Class Form8
         ' Val gives 0 for an empty or non-numeric reply. More than three such ticks (Timer1 runs
         ' every 500 ms) show the error and disable the monitor group.
         If Val(buf) = 0.0 Then
-            intJ = intJ + 1
-            If intJ > 3 Then
+            intERRcount = intERRcount + 1
+            If intERRcount > 3 Then
                 Label16.Text = "RS-232C Err8"
                 Label24.Text = ""
                 GroupBox3.Enabled = False
