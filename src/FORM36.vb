@@ -5,11 +5,11 @@ Public Class Form36
 
     Private Sub Form36_Load(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim cls1 As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
         '**************************************
         '***      INIファイル読み込み  　  ****
         '**************************************
-        strRtype = cls1.GetIniString("FUN232RT", "RTYPE", Nothing)
+        strRtype = ini.GetIniString("FUN232RT", "RTYPE", Nothing)
         ' An RTYPE other than 0 or 1 leaves neither button checked.
         If strRtype = "0" Then
             RadioButton1.Checked = True
@@ -25,7 +25,7 @@ Public Class Form36
     '============================================
     Private Sub Button1_Click(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles Button1.Click
-        Dim cls23 As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
         ' If no button is checked, an empty RTYPE is written.
         Dim strX As String = ""
         If RadioButton1.Checked = True Then
@@ -35,10 +35,10 @@ Public Class Form36
             strX = "1"
         End If
 
-        cls23.SetIniString("FUN232RT", "RTYPE", strX)
+        ini.SetIniString("FUN232RT", "RTYPE", strX)
 
         ' Reads the value back so the shared strRtype matches what the file holds.
-        strRtype = cls23.GetIniString("FUN232RT", "RTYPE", Nothing)
+        strRtype = ini.GetIniString("FUN232RT", "RTYPE", Nothing)
         Me.Close()
     End Sub
 

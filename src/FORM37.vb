@@ -13,7 +13,7 @@ Public Class Form37
     ''' down to -1), about 3.3 s at 300 ms.
     ''' </summary>
     Dim intERRcount As Integer = 10
-    Dim str1 As String
+    Dim strC2reply As String
     Dim strC2_AZ As String
     Dim strC2_EL As String
     '============================
@@ -21,23 +21,23 @@ Public Class Form37
     '============================
     Private Sub Form37_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Dim cls1 As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
 
         '**************************************
         '***      INIファイル読み込み  　  ****
         '**************************************
 
-        strCOMno = cls1.GetIniString("CS232SET", "CS232PRT", Nothing)
+        strCOMno = ini.GetIniString("CS232SET", "CS232PRT", Nothing)
         ' Val gives 0 for a missing or non-numeric entry, so these CInt calls get 0 instead of
         ' throwing.
-        intBAURATE = CInt(Val(cls1.GetIniString("CS232SET", "CS232BAU", Nothing)))
-        intDATA = CInt(Val(cls1.GetIniString("CS232SET", "CS232DAT", Nothing)))
-        strPARITY = cls1.GetIniString("CS232SET", "CS232PARITY", Nothing)
-        intSTOP = CInt(Val(cls1.GetIniString("CS232SET", "CS232STP", Nothing)))
+        intBAURATE = CInt(Val(ini.GetIniString("CS232SET", "CS232BAU", Nothing)))
+        intDATA = CInt(Val(ini.GetIniString("CS232SET", "CS232DAT", Nothing)))
+        strPARITY = ini.GetIniString("CS232SET", "CS232PARITY", Nothing)
+        intSTOP = CInt(Val(ini.GetIniString("CS232SET", "CS232STP", Nothing)))
 
-        strRtype = cls1.GetIniString("FUN232RT", "RTYPE", Nothing)
-        intVDET_AZ = CInt(Val(cls1.GetIniString("VDET", "AZ", Nothing)))
-        intVDET_EL = CInt(Val(cls1.GetIniString("VDET", "EL", Nothing)))
+        strRtype = ini.GetIniString("FUN232RT", "RTYPE", Nothing)
+        intVDET_AZ = CInt(Val(ini.GetIniString("VDET", "AZ", Nothing)))
+        intVDET_EL = CInt(Val(ini.GetIniString("VDET", "EL", Nothing)))
 
         ' strRtype = "0" ; 360度 北中心表示  strRtype = "1" ; 360度 南中心表示
         ' strRtype = "2" ; 450度モード
@@ -127,16 +127,16 @@ Public Class Form37
     Private Sub Timer1_Tick(ByVal sender As Object, _
     ByVal e As System.EventArgs) Handles Timer1.Tick
         obj.Send("C2" + vbCr)
-        obj.Read(str1)
+        obj.Read(strC2reply)
         ''           AZ=000 　  EL=000 　　(CR)
-        If Mid(str1, 1, 3) = "AZ=" Then
-            strC2_AZ = Mid(str1, 4, 3)
-            strC2_EL = Mid(str1, 10, 3)
-            If Mid(str1, 8, 3) = "EL=" Then
-                strC2_EL = Mid(str1, 11, 3)
+        If Mid(strC2reply, 1, 3) = "AZ=" Then
+            strC2_AZ = Mid(strC2reply, 4, 3)
+            strC2_EL = Mid(strC2reply, 10, 3)
+            If Mid(strC2reply, 8, 3) = "EL=" Then
+                strC2_EL = Mid(strC2reply, 11, 3)
             End If
-            If Mid(str1, 9, 3) = "EL=" Then
-                strC2_EL = Mid(str1, 12, 3)
+            If Mid(strC2reply, 9, 3) = "EL=" Then
+                strC2_EL = Mid(strC2reply, 12, 3)
             End If
 
             Dim intAZ As Integer
@@ -173,7 +173,7 @@ Public Class Form37
             Label4.Text = ""
         End If
 
-        If str1 = "" Then
+        If strC2reply = "" Then
             intERRcount = intERRcount - 1
             If intERRcount < 0 Then
                 Label5.Text = "RS-232C Err25"
@@ -183,7 +183,7 @@ Public Class Form37
             intERRcount = 10
         End If
         ' Cleared so the next tick's empty check sees only the new read.
-        str1 = ""
+        strC2reply = ""
 
     End Sub
     '============================================

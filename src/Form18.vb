@@ -127,17 +127,17 @@ Public Class Form18
 
     End Sub
 
-    Dim str1 As String
+    Dim strReply As String
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        obj.Read(str1)  'READ
+        obj.Read(strReply)  'READ
 
-        If Mid(str1, 1, 2) = "AZ" Then Label1.Text = Mid(str1, 1, 27)
+        If Mid(strReply, 1, 2) = "AZ" Then Label1.Text = Mid(strReply, 1, 27)
 
         ' The count starts at 10 and goes back to 10 after a good read. At the 500 ms interval,
         ' the error shows after 11 misses in a row, about 5.5 seconds.
-        If Mid(str1, 1, 2) <> "AZ" Then
+        If Mid(strReply, 1, 2) <> "AZ" Then
             intERRcount = intERRcount - 1
             If intERRcount < 0 Then
                 Label7.Text = "RS-232C Err18"

@@ -21,18 +21,18 @@ Public Class Form19
     ''' shows after 11 failed reads in a row, about 5.5 s.
     ''' </summary>
     Dim intERRcount As Integer = 10                       '転送エラー計数用
-    Dim str1 As String
+    Dim strReply As String
 
     Private Sub Form19_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim GetIni As New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
+        Dim ini As New IniFile(System.Windows.Forms.Application.StartupPath & "\GARTAFEN.INI")
         Dim PARITY As Integer
         Dim STP As Integer
 
-        strCOMno = GetIni.GetIniString("CS232SET", "CS232PRT", Nothing)
-        intBAURATE = Val(GetIni.GetIniString("CS232SET", "CS232BAU", Nothing))
-        intDATA = Val(GetIni.GetIniString("CS232SET", "CS232DAT", Nothing))
-        strPARITY = GetIni.GetIniString("CS232SET", "CS232PARITY", Nothing)
-        intSTOP = Val(GetIni.GetIniString("CS232SET", "CS232STP", Nothing))
+        strCOMno = ini.GetIniString("CS232SET", "CS232PRT", Nothing)
+        intBAURATE = Val(ini.GetIniString("CS232SET", "CS232BAU", Nothing))
+        intDATA = Val(ini.GetIniString("CS232SET", "CS232DAT", Nothing))
+        strPARITY = ini.GetIniString("CS232SET", "CS232PARITY", Nothing)
+        intSTOP = Val(ini.GetIniString("CS232SET", "CS232STP", Nothing))
 
         ' Comparisons are case-sensitive, and other parity text leaves PARITY at 0, the same as
         ' "none"; a stop-bit value other than 1 or 2 leaves STP at 0.
@@ -129,14 +129,14 @@ Public Class Form19
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        obj.Read(str1)
+        obj.Read(strReply)
 
         ' Only replies starting with "+" update the display, cut to their first 10 characters.
-        If Mid(str1, 1, 1) = "+" Then
-            Label1.Text = Mid(str1, 1, 10)
+        If Mid(strReply, 1, 1) = "+" Then
+            Label1.Text = Mid(strReply, 1, 10)
         End If
         ' A reply that parses to zero counts as a failed read, just like no reply.
-        If str1 = "" Or Val(str1) = 0 Then                          '通信エラーになったとき
+        If strReply = "" Or Val(strReply) = 0 Then                  '通信エラーになったとき
             intERRcount -= 1
             If intERRcount < 0 Then
                 Label5.Text = "RS-232C Err19"

@@ -7,19 +7,19 @@ Public Class Form25
     ''' it goes below zero, which takes 11 empty ticks in a row, about 3.3 s at 300 ms.
     ''' </summary>
     Dim intERRcount As Integer = 10
-    Dim str1, strC2_AZ, strC2_EL As String
+    Dim strC2reply, strC2_AZ, strC2_EL As String
 
     Private Sub Form25_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim instf As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
-        strCOMno = instf.GetIniString("CS232SET", "CS232PRT")
-        intBAURATE = Val(instf.GetIniString("CS232SET", "CS232BAU"))
-        intDATA = Val(instf.GetIniString("CS232SET", "CS232DAT"))
-        strPARITY = instf.GetIniString("CS232SET", "CS232PARITY")
-        intSTOP = Val(instf.GetIniString("CS232SET", "CS232STP"))
-        strRtype = instf.GetIniString("FUN232RT", "RTYPE")
-        intVDET_AZ = Val(instf.GetIniString("VDET", "AZ"))
-        intVDET_EL = Val(instf.GetIniString("VDET", "EL"))
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        strCOMno = ini.GetIniString("CS232SET", "CS232PRT")
+        intBAURATE = Val(ini.GetIniString("CS232SET", "CS232BAU"))
+        intDATA = Val(ini.GetIniString("CS232SET", "CS232DAT"))
+        strPARITY = ini.GetIniString("CS232SET", "CS232PARITY")
+        intSTOP = Val(ini.GetIniString("CS232SET", "CS232STP"))
+        strRtype = ini.GetIniString("FUN232RT", "RTYPE")
+        intVDET_AZ = Val(ini.GetIniString("VDET", "AZ"))
+        intVDET_EL = Val(ini.GetIniString("VDET", "EL"))
 
         Dim intpar As Integer
 
@@ -101,25 +101,25 @@ Public Class Form25
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         '「タイマーイベント」
         obj.Send("C2" & vbCr)
-        Dim inti As Integer
-        Dim intj As Integer
-        obj.Read(str1)
+        Dim intAZ As Integer
+        Dim intEL As Integer
+        obj.Read(strC2reply)
         ' AZ= is expected at column 5 with three digits after it. Elevation is read at column 14
         ' when EL= sits at column 11, otherwise at 16. For example, "045" becomes 45, then " 45",
         ' so the three-digit width stays aligned.
-        If Mid(str1, 5, 3) = "AZ=" Then
-            strC2_AZ = Mid(str1, 8, 3)
-            strC2_EL = Mid(str1, 16, 3)
-            If Mid(str1, 11, 3) = "EL=" Then
-                strC2_EL = Mid(str1, 14, 3)
+        If Mid(strC2reply, 5, 3) = "AZ=" Then
+            strC2_AZ = Mid(strC2reply, 8, 3)
+            strC2_EL = Mid(strC2reply, 16, 3)
+            If Mid(strC2reply, 11, 3) = "EL=" Then
+                strC2_EL = Mid(strC2reply, 14, 3)
             End If
 
             ' Val gives 0 for an empty or non-numeric piece of a short reply instead of throwing.
-            inti = CType(Val(strC2_AZ), Integer)
-            intj = CType(Val(strC2_EL), Integer)
+            intAZ = CType(Val(strC2_AZ), Integer)
+            intEL = CType(Val(strC2_EL), Integer)
 
-            strC2_AZ = CType(inti, String)
-            strC2_EL = CType(intj, String)
+            strC2_AZ = CType(intAZ, String)
+            strC2_EL = CType(intEL, String)
 
             If Len(strC2_AZ) = 1 Then
                 strC2_AZ = "  " + strC2_AZ
@@ -144,7 +144,7 @@ Public Class Form25
 
         ' Only an empty reply counts as a failure. Any non-empty reply resets the count, even one
         ' that could not be parsed.
-        If str1 = "" Then
+        If strC2reply = "" Then
             intERRcount = intERRcount - 1
             If intERRcount < 0 Then
                 Label5.Text = "RS-232C Err25"
@@ -154,7 +154,7 @@ Public Class Form25
             intERRcount = 10
         End If
 
-        str1 = ""
+        strC2reply = ""
 
     End Sub
 

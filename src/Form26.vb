@@ -5,19 +5,19 @@ Public Class Form26
     Public Opener As Form
     Dim frmForm1 As Form1
     Dim intERRcount As Integer = 10
-    Dim str1 As String
+    Dim strReply As String
 
     Private Sub Form26_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim ia As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
-        strCOMno = ia.GetIniString("CS232SET", "CS232PRT")
-        intBAURATE = Val(ia.GetIniString("CS232SET", "CS232BAU"))
-        intDATA = Val(ia.GetIniString("CS232SET", "CS232DAT"))
-        strPARITY = ia.GetIniString("CS232SET", "CS232PARITY")
-        intSTOP = Val(ia.GetIniString("CS232SET", "CS232STP"))
-        strRtype = ia.GetIniString("FUN232RT", "RTYPE")
-        intVDET_AZ = Val(ia.GetIniString("VDET", "AZ"))
-        intVDET_EL = Val(ia.GetIniString("VDET", "EL"))
+        Dim ini As New IniFile(Application.StartupPath & "\GARTAFEN.INI")
+        strCOMno = ini.GetIniString("CS232SET", "CS232PRT")
+        intBAURATE = Val(ini.GetIniString("CS232SET", "CS232BAU"))
+        intDATA = Val(ini.GetIniString("CS232SET", "CS232DAT"))
+        strPARITY = ini.GetIniString("CS232SET", "CS232PARITY")
+        intSTOP = Val(ini.GetIniString("CS232SET", "CS232STP"))
+        strRtype = ini.GetIniString("FUN232RT", "RTYPE")
+        intVDET_AZ = Val(ini.GetIniString("VDET", "AZ"))
+        intVDET_EL = Val(ini.GetIniString("VDET", "EL"))
 
         Dim prty As Integer
         ' An unrecognised parity string leaves prty at 0.
@@ -103,12 +103,12 @@ Public Class Form26
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        obj.Read(str1)
+        obj.Read(strReply)
 
         ' Mid is 1-based, so the text from character 8 is shown only when characters 8 and 9 of
         ' the reading are AZ.
-        If Mid(str1, 8, 2) = "AZ" Then Label1.Text = Mid(str1, 8, 19)
-        If str1 = "" Then
+        If Mid(strReply, 8, 2) = "AZ" Then Label1.Text = Mid(strReply, 8, 19)
+        If strReply = "" Then
             intERRcount -= 1
             ' At 300 ms a tick, eleven empty reads in a row (about 3.3 seconds) drive the count
             ' below zero and show the error.
@@ -117,7 +117,7 @@ Public Class Form26
             Label7.Text = ""
             intERRcount = 10
         End If
-        str1 = ""
+        strReply = ""
 
     End Sub
 

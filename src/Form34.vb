@@ -3,9 +3,9 @@ Public Class Form34
     Public Opener As System.Windows.Forms.Form
     Dim frmForm1 As Form1
     Dim intERRcount As Integer = 10
-    Dim str1 As String
-    Dim str2 As String
-    Dim str3 As String
+    Dim strCmdAZ As String
+    Dim strCmdEL As String
+    Dim strC2reply As String
     Dim strC2_AZ As String
     Dim strC2_EL As String
     Private Sub Form34_Load(
@@ -189,21 +189,21 @@ Public Class Form34
         On Error Resume Next
 
         obj.Send("C2" & vbCr)
-        obj.Read(str3)
+        obj.Read(strC2reply)
 
         ' The EL= field may sit at position 7, 8 or 9 depending on spacing, e.g. "AZ=123  EL=045"
         ' gives EL "045" from position 12.
-        If Mid(str3, 1, 3) = "AZ=" Then
+        If Mid(strC2reply, 1, 3) = "AZ=" Then
 
-            strC2_AZ = Mid(str3, 4, 3)
-            strC2_EL = Mid(str3, 10, 3)
+            strC2_AZ = Mid(strC2reply, 4, 3)
+            strC2_EL = Mid(strC2reply, 10, 3)
 
-            If (Mid(str3, 8, 3) = "EL=") Then
-                strC2_EL = Mid(str3, 11, 3)
+            If (Mid(strC2reply, 8, 3) = "EL=") Then
+                strC2_EL = Mid(strC2reply, 11, 3)
             End If
 
-            If (Mid(str3, 9, 3) = "EL=") Then
-                strC2_EL = Mid(str3, 12, 3)
+            If (Mid(strC2reply, 9, 3) = "EL=") Then
+                strC2_EL = Mid(strC2reply, 12, 3)
             End If
 
             Dim intAZ As Integer
@@ -253,7 +253,7 @@ Public Class Form34
 
         ' Each poll with no reply counts down from 10; the error shows after 11 empty polls in a
         ' row (about 3.3 s at 300 ms) and clears on the next reply.
-        If str3 = "" Then
+        If strC2reply = "" Then
             intERRcount -= 1
             If intERRcount < 0 Then Label7.Text = "RS-232C Err24"
         Else
@@ -262,50 +262,50 @@ Public Class Form34
         End If
         ' Cleared so a poll where Read fills nothing counts as empty instead of reusing this
         ' reply.
-        str3 = ""
+        strC2reply = ""
     End Sub
 
     Private Sub Wcom()
         frmForm1 = Opener
 
         If RadioButton1.Checked = True Then
-            str1 = Format(frmForm1.dblStaAZdeg_0 + intADJaz, "0")
-            str2 = Format(frmForm1.dblStaELdeg_0 + intADJel, "0")
+            strCmdAZ = Format(frmForm1.dblStaAZdeg_0 + intADJaz, "0")
+            strCmdEL = Format(frmForm1.dblStaELdeg_0 + intADJel, "0")
             ' Below the horizon the elevation is sent as 000, while the azimuth keeps following
             ' the target.
-            If frmForm1.dblStaELdeg_0 < 0 Then str2 = "000"
+            If frmForm1.dblStaELdeg_0 < 0 Then strCmdEL = "000"
         End If
 
         If RadioButton2.Checked = True Then
-            str1 = Format((dblMoonAZrad * dblDeg) + intADJaz, "0")
-            str2 = Format((dblMoonELrad * dblDeg) + intADJel, "0")
-            If dblMoonELrad * dblDeg < 0 Then str2 = "000"
+            strCmdAZ = Format((dblMoonAZrad * dblDeg) + intADJaz, "0")
+            strCmdEL = Format((dblMoonELrad * dblDeg) + intADJel, "0")
+            If dblMoonELrad * dblDeg < 0 Then strCmdEL = "000"
         End If
 
         If RadioButton3.Checked = True Then
-            str1 = Format((dblSunAZrad * dblDeg) + intADJaz, "0")
-            str2 = Format((dblSunELrad * dblDeg) + intADJel, "0")
-            If dblSunELrad * dblDeg < 0 Then str2 = "000"
+            strCmdAZ = Format((dblSunAZrad * dblDeg) + intADJaz, "0")
+            strCmdEL = Format((dblSunELrad * dblDeg) + intADJel, "0")
+            If dblSunELrad * dblDeg < 0 Then strCmdEL = "000"
         End If
 
         ' A negative adjustment can take the azimuth below 0, which goes round (-3 becomes 357),
         ' and the elevation below the horizon, which is sent as 000.
-        If Mid(str1, 1, 1) = "-" Then str1 = Format(Val(str1) + 360, "0")
-        If Mid(str2, 1, 1) = "-" Then str2 = "000"
+        If Mid(strCmdAZ, 1, 1) = "-" Then strCmdAZ = Format(Val(strCmdAZ) + 360, "0")
+        If Mid(strCmdEL, 1, 1) = "-" Then strCmdEL = "000"
 
         ' Pads to three digits, e.g. 7 becomes "007"; a value longer than three characters skips
         ' this update and sends nothing.
-        If Len(str1) = 1 Then
-            str1 = "00" & str1
+        If Len(strCmdAZ) = 1 Then
+            strCmdAZ = "00" & strCmdAZ
         Else
-            If Len(str1) = 2 Then str1 = "0" & str1
-            If Len(str1) > 3 Then Exit Sub
+            If Len(strCmdAZ) = 2 Then strCmdAZ = "0" & strCmdAZ
+            If Len(strCmdAZ) > 3 Then Exit Sub
         End If
-        If Len(str2) = 1 Then
-            str2 = "00" & str2
+        If Len(strCmdEL) = 1 Then
+            strCmdEL = "00" & strCmdEL
         Else
-            If Len(str2) = 2 Then str2 = "0" & str2
-            If Len(str2) > 3 Then Exit Sub
+            If Len(strCmdEL) = 2 Then strCmdEL = "0" & strCmdEL
+            If Len(strCmdEL) > 3 Then Exit Sub
         End If
 
         ' Horizontal+elevation sends "Waaa eee" plus CR, horizontal-only sends "Maaa" plus CR; Nop
@@ -313,11 +313,11 @@ Public Class Form34
         If RadioButton4.Checked = True Then
             obj.Send("W")
             Nop()
-            obj.Send(str1)
+            obj.Send(strCmdAZ)
             Nop()
             obj.Send(" ")
             Nop()
-            obj.Send(str2)
+            obj.Send(strCmdEL)
             Nop()
             obj.Send(vbCr)
         End If
@@ -325,7 +325,7 @@ Public Class Form34
         If RadioButton5.Checked = True Then
             obj.Send("M")
             Nop()
-            obj.Send(str1)
+            obj.Send(strCmdAZ)
             Nop()
             obj.Send(vbCr)
         End If
