@@ -76,9 +76,9 @@ Partial Public Class Form13
     Dim _pttActive As Boolean
 
     ''' <summary>
-    ''' Moves the fine offset of the TRX role (RadioButton1 checked) or else the RX role by (0 -
-    ''' intTmin), subtracting it. The step is undone when the sum of band base and offsets drops to
-    ''' band base minus (0 - intTmin) or lower.
+    ''' Moves the fine offset of the TRX role (RadioButton1 checked) or else the RX role by
+    ''' (-intTmin), subtracting it. The step is undone when the sum of band base and offsets drops to
+    ''' band base minus (-intTmin) or lower.
     ''' </summary>
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' Only the local for the selected band gets assigned; the other three stay 0.
@@ -87,62 +87,62 @@ Partial Public Class Form13
         Dim freq2 As Integer
         Dim freq3 As Integer
         If RadioButton1.Checked = True Then
-            If intTRXband = 5000000 Then
-                TrxKhz0 = TrxKhz0 - (0 - intTmin)
+            If intTRXband = Base50MHz Then
+                TrxKhz0 = TrxKhz0 - (-intTmin)
                 freq0 = intTRXband + TrxMhz0 + TrxKhz0
             End If
-            If intTRXband = 14400000 Then
-                TrxKhz1 = TrxKhz1 - (0 - intTmin)
+            If intTRXband = Base144MHz Then
+                TrxKhz1 = TrxKhz1 - (-intTmin)
                 freq1 = intTRXband + TrxMhz1 + TrxKhz1
             End If
-            If intTRXband = 43000000 Then
-                TrxKhz2 = TrxKhz2 - (0 - intTmin)
+            If intTRXband = Base430MHz Then
+                TrxKhz2 = TrxKhz2 - (-intTmin)
                 freq2 = intTRXband + TrxMhz2 + TrxKhz2
             End If
-            If intTRXband = 126000000 Then
-                TrxKhz3 = TrxKhz3 - (0 - intTmin)
+            If intTRXband = Base1200MHz Then
+                TrxKhz3 = TrxKhz3 - (-intTmin)
                 freq3 = intTRXband + TrxMhz3 + TrxKhz3
             End If
             ' Each limit line also tests the band. An unselected band's freq local is still 0,
             ' which would pass the <= test and add a step to that band's offset without one having
             ' been taken.
-            If intTRXband = 5000000 And freq0 <= 5000000 - (0 - intTmin) Then TrxKhz0 = TrxKhz0 + (0 - intTmin)
-            If intTRXband = 14400000 And freq1 <= 14400000 - (0 - intTmin) Then TrxKhz1 = TrxKhz1 + (0 - intTmin)
-            If intTRXband = 43000000 And freq2 <= 43000000 - (0 - intTmin) Then TrxKhz2 = TrxKhz2 + (0 - intTmin)
-            If intTRXband = 126000000 And freq3 <= 126000000 - (0 - intTmin) Then TrxKhz3 = TrxKhz3 + (0 - intTmin)
+            If intTRXband = Base50MHz And freq0 <= Base50MHz - (-intTmin) Then TrxKhz0 = TrxKhz0 + (-intTmin)
+            If intTRXband = Base144MHz And freq1 <= Base144MHz - (-intTmin) Then TrxKhz1 = TrxKhz1 + (-intTmin)
+            If intTRXband = Base430MHz And freq2 <= Base430MHz - (-intTmin) Then TrxKhz2 = TrxKhz2 + (-intTmin)
+            If intTRXband = Base1200MHz And freq3 <= Base1200MHz - (-intTmin) Then TrxKhz3 = TrxKhz3 + (-intTmin)
             ' The stored frequency is rebuilt from the kept offsets plus intTB2_trx0..3. That term
             ' is not part of the limit test above, so the stored value can lie outside the checked
             ' range.
-            If intTRXband = 5000000 Then _trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
-            If intTRXband = 14400000 Then _trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
-            If intTRXband = 43000000 Then _trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
-            If intTRXband = 126000000 Then _trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
+            If intTRXband = Base50MHz Then _trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
+            If intTRXband = Base144MHz Then _trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
+            If intTRXband = Base430MHz Then _trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
+            If intTRXband = Base1200MHz Then _trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
         End If
         If RadioButton1.Checked = False Then
-            If intRXband = 5000000 Then
-                RxKhz0 = RxKhz0 - (0 - intTmin)
+            If intRXband = Base50MHz Then
+                RxKhz0 = RxKhz0 - (-intTmin)
                 freq0 = intRXband + RxMhz0 + RxKhz0
             End If
-            If intRXband = 14400000 Then
-                RxKhz1 = RxKhz1 - (0 - intTmin)
+            If intRXband = Base144MHz Then
+                RxKhz1 = RxKhz1 - (-intTmin)
                 freq1 = intRXband + RxMhz1 + RxKhz1
             End If
-            If intRXband = 43000000 Then
-                RxKhz2 = RxKhz2 - (0 - intTmin)
+            If intRXband = Base430MHz Then
+                RxKhz2 = RxKhz2 - (-intTmin)
                 freq2 = intRXband + RxMhz2 + RxKhz2
             End If
-            If intRXband = 126000000 Then
-                RxKhz3 = RxKhz3 - (0 - intTmin)
+            If intRXband = Base1200MHz Then
+                RxKhz3 = RxKhz3 - (-intTmin)
                 freq3 = intRXband + RxMhz3 + RxKhz3
             End If
-            If intRXband = 5000000 And freq0 <= 5000000 - (0 - intTmin) Then RxKhz0 = RxKhz0 + (0 - intTmin)
-            If intRXband = 14400000 And freq1 <= 14400000 - (0 - intTmin) Then RxKhz1 = RxKhz1 + (0 - intTmin)
-            If intRXband = 43000000 And freq2 <= 43000000 - (0 - intTmin) Then RxKhz2 = RxKhz2 + (0 - intTmin)
-            If intRXband = 126000000 And freq3 <= 126000000 - (0 - intTmin) Then RxKhz3 = RxKhz3 + (0 - intTmin)
-            If intRXband = 5000000 Then _rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
-            If intRXband = 14400000 Then _rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
-            If intRXband = 43000000 Then _rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
-            If intRXband = 126000000 Then _rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
+            If intRXband = Base50MHz And freq0 <= Base50MHz - (-intTmin) Then RxKhz0 = RxKhz0 + (-intTmin)
+            If intRXband = Base144MHz And freq1 <= Base144MHz - (-intTmin) Then RxKhz1 = RxKhz1 + (-intTmin)
+            If intRXband = Base430MHz And freq2 <= Base430MHz - (-intTmin) Then RxKhz2 = RxKhz2 + (-intTmin)
+            If intRXband = Base1200MHz And freq3 <= Base1200MHz - (-intTmin) Then RxKhz3 = RxKhz3 + (-intTmin)
+            If intRXband = Base50MHz Then _rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
+            If intRXband = Base144MHz Then _rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
+            If intRXband = Base430MHz Then _rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
+            If intRXband = Base1200MHz Then _rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
         End If
         FREQ_DISP()
         FREQ_SET_CMD()
@@ -161,59 +161,59 @@ Partial Public Class Form13
         Dim freq2 As Integer
         Dim freq3 As Integer
         If RadioButton1.Checked = True Then
-            If intTRXband = 5000000 Then
+            If intTRXband = Base50MHz Then
                 TrxMhz0 = TrxMhz0 + 100000
                 freq0 = intTRXband + TrxMhz0 + TrxKhz0
             End If
-            If intTRXband = 14400000 Then
+            If intTRXband = Base144MHz Then
                 TrxMhz1 = TrxMhz1 + 100000
                 freq1 = intTRXband + TrxMhz1 + TrxKhz1
             End If
-            If intTRXband = 43000000 Then
+            If intTRXband = Base430MHz Then
                 TrxMhz2 = TrxMhz2 + 100000
                 freq2 = intTRXband + TrxMhz2 + TrxKhz2
             End If
-            If intTRXband = 126000000 Then
+            If intTRXband = Base1200MHz Then
                 TrxMhz3 = TrxMhz3 + 100000
                 freq3 = intTRXband + TrxMhz3 + TrxKhz3
             End If
             ' Example: band 14400000, TrxMhz1 = 100000, TrxKhz1 = 0. The press makes TrxMhz1
             ' 200000 and freq1 14600000, which meets the limit, so TrxMhz1 returns to 100000.
             ' Since the test is >=, the limit value itself is never kept.
-            If intTRXband = 5000000 And freq0 >= 5400000 Then TrxMhz0 = TrxMhz0 - 100000
-            If intTRXband = 14400000 And freq1 >= 14600000 Then TrxMhz1 = TrxMhz1 - 100000
-            If intTRXband = 43000000 And freq2 >= 44000000 Then TrxMhz2 = TrxMhz2 - 100000
-            If intTRXband = 126000000 And freq3 >= 130000000 Then TrxMhz3 = TrxMhz3 - 100000
-            If intTRXband = 5000000 Then _trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
-            If intTRXband = 14400000 Then _trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
-            If intTRXband = 43000000 Then _trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
-            If intTRXband = 126000000 Then _trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
+            If intTRXband = Base50MHz And freq0 >= 5400000 Then TrxMhz0 = TrxMhz0 - 100000
+            If intTRXband = Base144MHz And freq1 >= 14600000 Then TrxMhz1 = TrxMhz1 - 100000
+            If intTRXband = Base430MHz And freq2 >= 44000000 Then TrxMhz2 = TrxMhz2 - 100000
+            If intTRXband = Base1200MHz And freq3 >= 130000000 Then TrxMhz3 = TrxMhz3 - 100000
+            If intTRXband = Base50MHz Then _trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
+            If intTRXband = Base144MHz Then _trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
+            If intTRXband = Base430MHz Then _trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
+            If intTRXband = Base1200MHz Then _trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
         End If
         If RadioButton1.Checked = False Then
-            If intRXband = 5000000 Then
+            If intRXband = Base50MHz Then
                 RxMhz0 = RxMhz0 + 100000
                 freq0 = intRXband + RxMhz0 + RxKhz0
             End If
-            If intRXband = 14400000 Then
+            If intRXband = Base144MHz Then
                 RxMhz1 = RxMhz1 + 100000
                 freq1 = intRXband + RxMhz1 + RxKhz1
             End If
-            If intRXband = 43000000 Then
+            If intRXband = Base430MHz Then
                 RxMhz2 = RxMhz2 + 100000
                 freq2 = intRXband + RxMhz2 + RxKhz2
             End If
-            If intRXband = 126000000 Then
+            If intRXband = Base1200MHz Then
                 RxMhz3 = RxMhz3 + 100000
                 freq3 = intRXband + RxMhz3 + RxKhz3
             End If
-            If intRXband = 5000000 And freq0 >= 5400000 Then RxMhz0 = RxMhz0 - 100000
-            If intRXband = 14400000 And freq1 >= 14600000 Then RxMhz1 = RxMhz1 - 100000
-            If intRXband = 43000000 And freq2 >= 44000000 Then RxMhz2 = RxMhz2 - 100000
-            If intRXband = 126000000 And freq3 >= 130000000 Then RxMhz3 = RxMhz3 - 100000
-            If intRXband = 5000000 Then _rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
-            If intRXband = 14400000 Then _rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
-            If intRXband = 43000000 Then _rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
-            If intRXband = 126000000 Then _rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
+            If intRXband = Base50MHz And freq0 >= 5400000 Then RxMhz0 = RxMhz0 - 100000
+            If intRXband = Base144MHz And freq1 >= 14600000 Then RxMhz1 = RxMhz1 - 100000
+            If intRXband = Base430MHz And freq2 >= 44000000 Then RxMhz2 = RxMhz2 - 100000
+            If intRXband = Base1200MHz And freq3 >= 130000000 Then RxMhz3 = RxMhz3 - 100000
+            If intRXband = Base50MHz Then _rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
+            If intRXband = Base144MHz Then _rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
+            If intRXband = Base430MHz Then _rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
+            If intRXband = Base1200MHz Then _rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
         End If
         FREQ_DISP()
         FREQ_SET_CMD()
@@ -222,7 +222,7 @@ Partial Public Class Form13
 
     ''' <summary>
     ''' Coarse step for TRX/RX in the other direction. It subtracts 100000 from the Mhz offset and
-    ''' takes it back when the sum falls to band base minus (0 - intTmin) or lower.
+    ''' takes it back when the sum falls to band base minus (-intTmin) or lower.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click '100 kHz(+)
         Dim freq0 As Integer
@@ -230,56 +230,56 @@ Partial Public Class Form13
         Dim freq2 As Integer
         Dim freq3 As Integer
         If RadioButton1.Checked = True Then
-            If intTRXband = 5000000 Then
+            If intTRXband = Base50MHz Then
                 TrxMhz0 = TrxMhz0 - 100000
                 freq0 = intTRXband + TrxMhz0 + TrxKhz0
             End If
-            If intTRXband = 14400000 Then
+            If intTRXband = Base144MHz Then
                 TrxMhz1 = TrxMhz1 - 100000
                 freq1 = intTRXband + TrxMhz1 + TrxKhz1
             End If
-            If intTRXband = 43000000 Then
+            If intTRXband = Base430MHz Then
                 TrxMhz2 = TrxMhz2 - 100000
                 freq2 = intTRXband + TrxMhz2 + TrxKhz2
             End If
-            If intTRXband = 126000000 Then
+            If intTRXband = Base1200MHz Then
                 TrxMhz3 = TrxMhz3 - 100000
                 freq3 = intTRXband + TrxMhz3 + TrxKhz3
             End If
-            If intTRXband = 5000000 And freq0 <= 5000000 - (0 - intTmin) Then TrxMhz0 = TrxMhz0 + 100000
-            If intTRXband = 14400000 And freq1 <= 14400000 - (0 - intTmin) Then TrxMhz1 = TrxMhz1 + 100000
-            If intTRXband = 43000000 And freq2 <= 43000000 - (0 - intTmin) Then TrxMhz2 = TrxMhz2 + 100000
-            If intTRXband = 126000000 And freq3 <= 126000000 - (0 - intTmin) Then TrxMhz3 = TrxMhz3 + 100000
-            If intTRXband = 5000000 Then _trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
-            If intTRXband = 14400000 Then _trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
-            If intTRXband = 43000000 Then _trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
-            If intTRXband = 126000000 Then _trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
+            If intTRXband = Base50MHz And freq0 <= Base50MHz - (-intTmin) Then TrxMhz0 = TrxMhz0 + 100000
+            If intTRXband = Base144MHz And freq1 <= Base144MHz - (-intTmin) Then TrxMhz1 = TrxMhz1 + 100000
+            If intTRXband = Base430MHz And freq2 <= Base430MHz - (-intTmin) Then TrxMhz2 = TrxMhz2 + 100000
+            If intTRXband = Base1200MHz And freq3 <= Base1200MHz - (-intTmin) Then TrxMhz3 = TrxMhz3 + 100000
+            If intTRXband = Base50MHz Then _trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
+            If intTRXband = Base144MHz Then _trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
+            If intTRXband = Base430MHz Then _trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
+            If intTRXband = Base1200MHz Then _trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
         End If
         If RadioButton1.Checked = False Then
-            If intRXband = 5000000 Then
+            If intRXband = Base50MHz Then
                 RxMhz0 = RxMhz0 - 100000
                 freq0 = intRXband + RxMhz0 + RxKhz0
             End If
-            If intRXband = 14400000 Then
+            If intRXband = Base144MHz Then
                 RxMhz1 = RxMhz1 - 100000
                 freq1 = intRXband + RxMhz1 + RxKhz1
             End If
-            If intRXband = 43000000 Then
+            If intRXband = Base430MHz Then
                 RxMhz2 = RxMhz2 - 100000
                 freq2 = intRXband + RxMhz2 + RxKhz2
             End If
-            If intRXband = 126000000 Then
+            If intRXband = Base1200MHz Then
                 RxMhz3 = RxMhz3 - 100000
                 freq3 = intRXband + RxMhz3 + RxKhz3
             End If
-            If intRXband = 5000000 And freq0 <= 5000000 - (0 - intTmin) Then RxMhz0 = RxMhz0 + 100000
-            If intRXband = 14400000 And freq1 <= 14400000 - (0 - intTmin) Then RxMhz1 = RxMhz1 + 100000
-            If intRXband = 43000000 And freq2 <= 43000000 - (0 - intTmin) Then RxMhz2 = RxMhz2 + 100000
-            If intRXband = 126000000 And freq3 <= 126000000 - (0 - intTmin) Then RxMhz3 = RxMhz3 + 100000
-            If intRXband = 5000000 Then _rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
-            If intRXband = 14400000 Then _rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
-            If intRXband = 43000000 Then _rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
-            If intRXband = 126000000 Then _rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
+            If intRXband = Base50MHz And freq0 <= Base50MHz - (-intTmin) Then RxMhz0 = RxMhz0 + 100000
+            If intRXband = Base144MHz And freq1 <= Base144MHz - (-intTmin) Then RxMhz1 = RxMhz1 + 100000
+            If intRXband = Base430MHz And freq2 <= Base430MHz - (-intTmin) Then RxMhz2 = RxMhz2 + 100000
+            If intRXband = Base1200MHz And freq3 <= Base1200MHz - (-intTmin) Then RxMhz3 = RxMhz3 + 100000
+            If intRXband = Base50MHz Then _rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
+            If intRXband = Base144MHz Then _rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
+            If intRXband = Base430MHz Then _rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
+            If intRXband = Base1200MHz Then _rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
         End If
         FREQ_DISP()
         FREQ_SET_CMD()
@@ -287,39 +287,39 @@ Partial Public Class Form13
     End Sub
 
     ''' <summary>
-    ''' TX fine step. It adds (0 - intTmin) to the TX Khz offset of the selected band and reverts it
+    ''' TX fine step. It adds (-intTmin) to the TX Khz offset of the selected band and reverts it
     ''' when the sum meets the band's upper limit. The TX role always uses the intTB1_tx terms and
     ''' returns focus to TrackBar1.
     ''' </summary>
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim freq0 As Integer
-        If intTXband = 5000000 Then
-            TxKhz0 = TxKhz0 + (0 - intTmin)
+        If intTXband = Base50MHz Then
+            TxKhz0 = TxKhz0 + (-intTmin)
             freq0 = intTXband + TxMhz0 + TxKhz0
         End If
         Dim freq1 As Integer
-        If intTXband = 14400000 Then
-            TxKhz1 = TxKhz1 + (0 - intTmin)
+        If intTXband = Base144MHz Then
+            TxKhz1 = TxKhz1 + (-intTmin)
             freq1 = intTXband + TxMhz1 + TxKhz1
         End If
         Dim freq2 As Integer
-        If intTXband = 43000000 Then
-            TxKhz2 = TxKhz2 + (0 - intTmin)
+        If intTXband = Base430MHz Then
+            TxKhz2 = TxKhz2 + (-intTmin)
             freq2 = intTXband + TxMhz2 + TxKhz2
         End If
         Dim freq3 As Integer
-        If intTXband = 126000000 Then
-            TxKhz3 = TxKhz3 + (0 - intTmin)
+        If intTXband = Base1200MHz Then
+            TxKhz3 = TxKhz3 + (-intTmin)
             freq3 = intTXband + TxMhz3 + TxKhz3
         End If
-        If intTXband = 5000000 And freq0 >= 5400000 Then TxKhz0 = TxKhz0 - (0 - intTmin)
-        If intTXband = 14400000 And freq1 >= 14600000 Then TxKhz1 = TxKhz1 - (0 - intTmin)
-        If intTXband = 43000000 And freq2 >= 44000000 Then TxKhz2 = TxKhz2 - (0 - intTmin)
-        If intTXband = 126000000 And freq3 >= 130000000 Then TxKhz3 = TxKhz3 - (0 - intTmin)
-        If intTXband = 5000000 Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
-        If intTXband = 14400000 Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
-        If intTXband = 43000000 Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
-        If intTXband = 126000000 Then _txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
+        If intTXband = Base50MHz And freq0 >= 5400000 Then TxKhz0 = TxKhz0 - (-intTmin)
+        If intTXband = Base144MHz And freq1 >= 14600000 Then TxKhz1 = TxKhz1 - (-intTmin)
+        If intTXband = Base430MHz And freq2 >= 44000000 Then TxKhz2 = TxKhz2 - (-intTmin)
+        If intTXband = Base1200MHz And freq3 >= 130000000 Then TxKhz3 = TxKhz3 - (-intTmin)
+        If intTXband = Base50MHz Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
+        If intTXband = Base144MHz Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
+        If intTXband = Base430MHz Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
+        If intTXband = Base1200MHz Then _txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
         FREQ_DISP()
         FREQ_SET_CMD()
         TrackBar1.Focus()
@@ -327,37 +327,37 @@ Partial Public Class Form13
 
     ''' <summary>
     ''' TX fine step in the subtracting direction. It is reverted when the sum falls to band base
-    ''' minus (0 - intTmin) or lower.
+    ''' minus (-intTmin) or lower.
     ''' </summary>
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click 'kHz(+)
         Dim freq0 As Integer
-        If intTXband = 5000000 Then
-            TxKhz0 = TxKhz0 - (0 - intTmin)
+        If intTXband = Base50MHz Then
+            TxKhz0 = TxKhz0 - (-intTmin)
             freq0 = intTXband + TxMhz0 + TxKhz0
         End If
         Dim freq1 As Integer
-        If intTXband = 14400000 Then
-            TxKhz1 = TxKhz1 - (0 - intTmin)
+        If intTXband = Base144MHz Then
+            TxKhz1 = TxKhz1 - (-intTmin)
             freq1 = intTXband + TxMhz1 + TxKhz1
         End If
         Dim freq2 As Integer
-        If intTXband = 43000000 Then
-            TxKhz2 = TxKhz2 - (0 - intTmin)
+        If intTXband = Base430MHz Then
+            TxKhz2 = TxKhz2 - (-intTmin)
             freq2 = intTXband + TxMhz2 + TxKhz2
         End If
         Dim freq3 As Integer
-        If intTXband = 126000000 Then
-            TxKhz3 = TxKhz3 - (0 - intTmin)
+        If intTXband = Base1200MHz Then
+            TxKhz3 = TxKhz3 - (-intTmin)
             freq3 = intTXband + TxMhz3 + TxKhz3
         End If
-        If intTXband = 5000000 And freq0 <= 5000000 - (0 - intTmin) Then TxKhz0 = TxKhz0 + (0 - intTmin)
-        If intTXband = 14400000 And freq1 <= 14400000 - (0 - intTmin) Then TxKhz1 = TxKhz1 + (0 - intTmin)
-        If intTXband = 43000000 And freq2 <= 43000000 - (0 - intTmin) Then TxKhz2 = TxKhz2 + (0 - intTmin)
-        If intTXband = 126000000 And freq3 <= 126000000 - (0 - intTmin) Then TxKhz3 = TxKhz3 + (0 - intTmin)
-        If intTXband = 5000000 Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
-        If intTXband = 14400000 Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
-        If intTXband = 43000000 Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
-        If intTXband = 126000000 Then _txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
+        If intTXband = Base50MHz And freq0 <= Base50MHz - (-intTmin) Then TxKhz0 = TxKhz0 + (-intTmin)
+        If intTXband = Base144MHz And freq1 <= Base144MHz - (-intTmin) Then TxKhz1 = TxKhz1 + (-intTmin)
+        If intTXband = Base430MHz And freq2 <= Base430MHz - (-intTmin) Then TxKhz2 = TxKhz2 + (-intTmin)
+        If intTXband = Base1200MHz And freq3 <= Base1200MHz - (-intTmin) Then TxKhz3 = TxKhz3 + (-intTmin)
+        If intTXband = Base50MHz Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
+        If intTXband = Base144MHz Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
+        If intTXband = Base430MHz Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
+        If intTXband = Base1200MHz Then _txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
         FREQ_DISP()
         FREQ_SET_CMD()
         TrackBar1.Focus()
@@ -369,33 +369,33 @@ Partial Public Class Form13
     ''' </summary>
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click '100 kHz(-)
         Dim freq0 As Integer
-        If intTXband = 5000000 Then
+        If intTXband = Base50MHz Then
             TxKhz0 = TxKhz0 + 100000
             freq0 = intTXband + TxMhz0 + TxKhz0
         End If
         Dim freq1 As Integer
-        If intTXband = 14400000 Then
+        If intTXband = Base144MHz Then
             TxKhz1 = TxKhz1 + 100000
             freq1 = intTXband + TxMhz1 + TxKhz1
         End If
         Dim freq2 As Integer
-        If intTXband = 43000000 Then
+        If intTXband = Base430MHz Then
             TxKhz2 = TxKhz2 + 100000
             freq2 = intTXband + TxMhz2 + TxKhz2
         End If
         Dim freq3 As Integer
-        If intTXband = 126000000 Then
+        If intTXband = Base1200MHz Then
             TxKhz3 = TxKhz3 + 100000
             freq3 = intTXband + TxMhz3 + TxKhz3
         End If
-        If intTXband = 5000000 And freq0 >= 5400000 Then TxKhz0 = TxKhz0 - 100000
-        If intTXband = 14400000 And freq1 >= 14600000 Then TxKhz1 = TxKhz1 - 100000
-        If intTXband = 43000000 And freq2 >= 44000000 Then TxKhz2 = TxKhz2 - 100000
-        If intTXband = 126000000 And freq3 >= 130000000 Then TxKhz3 = TxKhz3 - 100000
-        If intTXband = 5000000 Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
-        If intTXband = 14400000 Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
-        If intTXband = 43000000 Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
-        If intTXband = 126000000 Then _txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
+        If intTXband = Base50MHz And freq0 >= 5400000 Then TxKhz0 = TxKhz0 - 100000
+        If intTXband = Base144MHz And freq1 >= 14600000 Then TxKhz1 = TxKhz1 - 100000
+        If intTXband = Base430MHz And freq2 >= 44000000 Then TxKhz2 = TxKhz2 - 100000
+        If intTXband = Base1200MHz And freq3 >= 130000000 Then TxKhz3 = TxKhz3 - 100000
+        If intTXband = Base50MHz Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
+        If intTXband = Base144MHz Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
+        If intTXband = Base430MHz Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
+        If intTXband = Base1200MHz Then _txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
         FREQ_DISP()
         FREQ_SET_CMD()
         TrackBar1.Focus()
@@ -407,33 +407,33 @@ Partial Public Class Form13
     ''' </summary>
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click '100 kHz(+)
         Dim freq0 As Integer
-        If intTXband = 5000000 Then
+        If intTXband = Base50MHz Then
             TxKhz0 = TxKhz0 - 100000
             freq0 = intTXband + TxMhz0 + TxKhz0
         End If
         Dim freq1 As Integer
-        If intTXband = 14400000 Then
+        If intTXband = Base144MHz Then
             TxKhz1 = TxKhz1 - 100000
             freq1 = intTXband + TxMhz1 + TxKhz1
         End If
         Dim freq2 As Integer
-        If intTXband = 43000000 Then
+        If intTXband = Base430MHz Then
             TxKhz2 = TxKhz2 - 100000
             freq2 = intTXband + TxMhz2 + TxKhz2
         End If
         Dim freq3 As Integer
-        If intTXband = 126000000 Then
+        If intTXband = Base1200MHz Then
             TxKhz3 = TxKhz3 - 100000
             freq3 = intTXband + TxMhz3 + TxKhz3
         End If
-        If intTXband = 5000000 And freq0 <= 5000000 - (0 - intTmin) Then TxKhz0 = TxKhz0 + 100000
-        If intTXband = 14400000 And freq1 <= 14400000 - (0 - intTmin) Then TxKhz1 = TxKhz1 + 100000
-        If intTXband = 43000000 And freq2 <= 43000000 - (0 - intTmin) Then TxKhz2 = TxKhz2 + 100000
-        If intTXband = 126000000 And freq3 <= 126000000 - (0 - intTmin) Then TxKhz3 = TxKhz3 + 100000
-        If intTXband = 5000000 Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
-        If intTXband = 14400000 Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
-        If intTXband = 43000000 Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
-        If intTXband = 126000000 Then _txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
+        If intTXband = Base50MHz And freq0 <= Base50MHz - (-intTmin) Then TxKhz0 = TxKhz0 + 100000
+        If intTXband = Base144MHz And freq1 <= Base144MHz - (-intTmin) Then TxKhz1 = TxKhz1 + 100000
+        If intTXband = Base430MHz And freq2 <= Base430MHz - (-intTmin) Then TxKhz2 = TxKhz2 + 100000
+        If intTXband = Base1200MHz And freq3 <= Base1200MHz - (-intTmin) Then TxKhz3 = TxKhz3 + 100000
+        If intTXband = Base50MHz Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
+        If intTXband = Base144MHz Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
+        If intTXband = Base430MHz Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
+        If intTXband = Base1200MHz Then _txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
         FREQ_DISP()
         FREQ_SET_CMD()
         TrackBar1.Focus()
@@ -449,23 +449,23 @@ Partial Public Class Form13
             intBAND_trx = intBAND_trx + 1
             If intBAND_trx > 3 Then intBAND_trx = 0
             If intBAND_trx = 0 Then  'TRX
-                intTRXband = 5000000
+                intTRXband = Base50MHz
             End If
             If intBAND_trx = 1 Then
-                intTRXband = 14400000
+                intTRXband = Base144MHz
             End If
             If intBAND_trx = 2 Then
-                intTRXband = 43000000
+                intTRXband = Base430MHz
             End If
             If intBAND_trx = 3 Then
-                intTRXband = 126000000
+                intTRXband = Base1200MHz
             End If
             ' Rebuilding from the kept offsets returns this band to where it was last left, not to
             ' its base.
-            If intTRXband = 5000000 Then _trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
-            If intTRXband = 14400000 Then _trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
-            If intTRXband = 43000000 Then _trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
-            If intTRXband = 126000000 Then _trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
+            If intTRXband = Base50MHz Then _trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
+            If intTRXband = Base144MHz Then _trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
+            If intTRXband = Base430MHz Then _trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
+            If intTRXband = Base1200MHz Then _trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
             FREQ_DISP()
             FREQ_SET_CMD()
             SAT_OFF_MODE_DISP()
@@ -485,21 +485,21 @@ Partial Public Class Form13
             If intBAND_rx > 3 Then intBAND_rx = 0
 
             If intBAND_rx = 0 Then 'RX
-                intRXband = 5000000
+                intRXband = Base50MHz
             End If
             If intBAND_rx = 1 Then
-                intRXband = 14400000
+                intRXband = Base144MHz
             End If
             If intBAND_rx = 2 Then
-                intRXband = 43000000
+                intRXband = Base430MHz
             End If
             If intBAND_rx = 3 Then
-                intRXband = 126000000
+                intRXband = Base1200MHz
             End If
-            If intRXband = 5000000 Then _rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
-            If intRXband = 14400000 Then _rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
-            If intRXband = 43000000 Then _rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
-            If intRXband = 126000000 Then _rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
+            If intRXband = Base50MHz Then _rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
+            If intRXband = Base144MHz Then _rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
+            If intRXband = Base430MHz Then _rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
+            If intRXband = Base1200MHz Then _rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
             FREQ_DISP()
             FREQ_SET_CMD()
             SAT_RX_MODE_DISP()
@@ -515,21 +515,21 @@ Partial Public Class Form13
             If intBAND_tx > 3 Then intBAND_tx = 0
 
             If intBAND_tx = 0 Then  'TX
-                intTXband = 5000000
+                intTXband = Base50MHz
             End If
             If intBAND_tx = 1 Then
-                intTXband = 14400000
+                intTXband = Base144MHz
             End If
             If intBAND_tx = 2 Then
-                intTXband = 43000000
+                intTXband = Base430MHz
             End If
             If intBAND_tx = 3 Then
-                intTXband = 126000000
+                intTXband = Base1200MHz
             End If
-            If intTXband = 5000000 Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
-            If intTXband = 14400000 Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
-            If intTXband = 43000000 Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
-            If intTXband = 126000000 Then _txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
+            If intTXband = Base50MHz Then _txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
+            If intTXband = Base144MHz Then _txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
+            If intTXband = Base430MHz Then _txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
+            If intTXband = Base1200MHz Then _txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
             FREQ_DISP()
             FREQ_SET_CMD()
             SAT_TX_MODE_DISP()

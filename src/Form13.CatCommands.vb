@@ -19,26 +19,26 @@ Partial Public Class Form13
     ''' </summary>
     Private Sub FREQ_DISP()
         If RadioButton1.Checked = True Then
-            If (intTRXband = 5000000) Then
+            If (intTRXband = Base50MHz) Then
                 ' Slicing assumes a 7-digit value, so 5012345 shows as 50.123.45. A value with
                 ' another digit count puts the dots in the wrong places.
                 Label11.Text = Mid(CStr(_trxFrequency0), 1, 2) & "." & Mid(CStr(_trxFrequency0), 3, 3) & "." & Mid(CStr(_trxFrequency0), 6, 2)
                 Label11.Update()
             End If
 
-            If (intTRXband = 14400000) Then
+            If (intTRXband = Base144MHz) Then
                 ' The 8-digit bands (this one and 43000000) slice 3-3-2, so 14512345 shows as
                 ' 145.123.45.
                 Label11.Text = Mid(CStr(_trxFrequency1), 1, 3) & "." & Mid(CStr(_trxFrequency1), 4, 3) & "." & Mid(CStr(_trxFrequency1), 7, 2)
                 Label11.Update()
             End If
 
-            If (intTRXband = 43000000) Then
+            If (intTRXband = Base430MHz) Then
                 Label11.Text = Mid(CStr(_trxFrequency2), 1, 3) & "." & Mid(CStr(_trxFrequency2), 4, 3) & "." & Mid(CStr(_trxFrequency2), 7, 2)
                 Label11.Update()
             End If
 
-            If (intTRXband = 126000000) Then
+            If (intTRXband = Base1200MHz) Then
                 ' 9-digit values slice 4-3-2, so 126012345 shows as 1260.123.45.
                 Label11.Text = Mid(CStr(_trxFrequency3), 1, 4) & "." & Mid(CStr(_trxFrequency3), 5, 3) & "." & Mid(CStr(_trxFrequency3), 8, 2)
                 Label11.Update()
@@ -47,43 +47,43 @@ Partial Public Class Form13
 
         If RadioButton1.Checked = False Then
             ' If the band matches none of the four values, the label keeps its old text.
-            If (intRXband = 5000000) Then
+            If (intRXband = Base50MHz) Then
                 Label11.Text = Mid(CStr(_rxFrequency0), 1, 2) & "." & Mid(CStr(_rxFrequency0), 3, 3) & "." & Mid(CStr(_rxFrequency0), 6, 2)
                 Label11.Update()
             End If
 
-            If (intRXband = 14400000) Then
+            If (intRXband = Base144MHz) Then
                 Label11.Text = Mid(CStr(_rxFrequency1), 1, 3) & "." & Mid(CStr(_rxFrequency1), 4, 3) & "." & Mid(CStr(_rxFrequency1), 7, 2)
                 Label11.Update()
             End If
 
-            If (intRXband = 43000000) Then
+            If (intRXband = Base430MHz) Then
                 Label11.Text = Mid(CStr(_rxFrequency2), 1, 3) & "." & Mid(CStr(_rxFrequency2), 4, 3) & "." & Mid(CStr(_rxFrequency2), 7, 2)
                 Label11.Update()
             End If
 
-            If (intRXband = 126000000) Then
+            If (intRXband = Base1200MHz) Then
                 Label11.Text = Mid(CStr(_rxFrequency3), 1, 4) & "." & Mid(CStr(_rxFrequency3), 5, 3) & "." & Mid(CStr(_rxFrequency3), 8, 2)
                 Label11.Update()
 
             End If
 
-            If (intTXband = 5000000) Then
+            If (intTXband = Base50MHz) Then
                 Label3.Text = Mid(CStr(_txFrequency0), 1, 2) & "." & Mid(CStr(_txFrequency0), 3, 3) & "." & Mid(CStr(_txFrequency0), 6, 2)
                 Label3.Update()
             End If
 
-            If (intTXband = 14400000) Then
+            If (intTXband = Base144MHz) Then
                 Label3.Text = Mid(CStr(_txFrequency1), 1, 3) & "." & Mid(CStr(_txFrequency1), 4, 3) & "." & Mid(CStr(_txFrequency1), 7, 2)
                 Label3.Update()
             End If
 
-            If (intTXband = 43000000) Then
+            If (intTXband = Base430MHz) Then
                 Label3.Text = Mid(CStr(_txFrequency2), 1, 3) & "." & Mid(CStr(_txFrequency2), 4, 3) & "." & Mid(CStr(_txFrequency2), 7, 2)
                 Label3.Update()
             End If
 
-            If (intTXband = 126000000) Then
+            If (intTXband = Base1200MHz) Then
                 Label3.Text = Mid(CStr(_txFrequency3), 1, 4) & "." & Mid(CStr(_txFrequency3), 5, 3) & "." & Mid(CStr(_txFrequency3), 8, 2)
                 Label3.Update()
             End If
@@ -106,7 +106,7 @@ Partial Public Class Form13
                 Label7.Text = Mid(CStr(int_s), 1, 2) & "." & _
                              Mid(CStr(int_s), 3, 2) & "MHz"
             End If
-            If (intTRXband = 14400000) Then
+            If (intTRXband = Base144MHz) Then
                 TrackBar2.Value = -intTB2_trx1
                 int_s = _trxFrequency1 - intTB2_trx1 + (-intTmin)
                 int_o = _trxFrequency1 - intTB2_trx1
@@ -126,7 +126,7 @@ Partial Public Class Form13
                              Mid(CStr(int_s), 4, 2) & "MHz"
             End If
 
-            If (intTRXband = 126000000) Then
+            If (intTRXband = Base1200MHz) Then
                 TrackBar2.Value = -intTB2_trx3
                 int_s = _trxFrequency3 - intTB2_trx3 + (-intTmin)
                 int_o = _trxFrequency3 - intTB2_trx3
@@ -138,7 +138,7 @@ Partial Public Class Form13
         End If
 
         If RadioButton1.Checked = False Then
-            If (intRXband = 5000000) Then
+            If (intRXband = Base50MHz) Then
                 TrackBar2.Value = -intTB2_rx0
                 int_s = _rxFrequency0 - intTB2_rx0 + (-intTmin)
                 int_o = _rxFrequency0 - intTB2_rx0
@@ -148,7 +148,7 @@ Partial Public Class Form13
                           Mid(CStr(int_s), 3, 2) & "MHz"
             End If
 
-            If (intRXband = 14400000) Then
+            If (intRXband = Base144MHz) Then
                 TrackBar2.Value = -intTB2_rx1
                 int_s = _rxFrequency1 - intTB2_rx1 + (-intTmin)
                 int_o = _rxFrequency1 - intTB2_rx1
@@ -159,7 +159,7 @@ Partial Public Class Form13
 
             End If
 
-            If (intRXband = 43000000) Then
+            If (intRXband = Base430MHz) Then
                 TrackBar2.Value = -intTB2_rx2
                 int_s = _rxFrequency2 - intTB2_rx2 + (-intTmin)
                 int_o = _rxFrequency2 - intTB2_rx2
@@ -169,7 +169,7 @@ Partial Public Class Form13
                               Mid(CStr(int_s), 4, 2) & "MHz"
             End If
 
-            If (intRXband = 126000000) Then
+            If (intRXband = Base1200MHz) Then
                 TrackBar2.Value = -intTB2_rx3
                 int_s = _rxFrequency3 - intTB2_rx3 + (-intTmin)
                 int_o = _rxFrequency3 - intTB2_rx3
@@ -181,7 +181,7 @@ Partial Public Class Form13
 
             ' TX uses TrackBar1 with Label6 and Label4, while RX uses TrackBar2 with Label9 and
             ' Label7, so both offsets show at once in split mode.
-            If (intTXband = 5000000) Then
+            If (intTXband = Base50MHz) Then
                 TrackBar1.Value = -intTB1_tx0
                 int_s = _txFrequency0 - intTB1_tx0 + (-intTmin)
                 int_o = _txFrequency0 - intTB1_tx0
@@ -192,7 +192,7 @@ Partial Public Class Form13
 
             End If
 
-            If (intTXband = 14400000) Then
+            If (intTXband = Base144MHz) Then
                 TrackBar1.Value = -intTB1_tx1
                 int_s = _txFrequency1 - intTB1_tx1 + (-intTmin)
                 int_o = _txFrequency1 - intTB1_tx1
@@ -202,7 +202,7 @@ Partial Public Class Form13
                              Mid(CStr(int_s), 4, 2) & "MHz"
             End If
 
-            If (intTXband = 43000000) Then
+            If (intTXband = Base430MHz) Then
                 TrackBar1.Value = -intTB1_tx2
                 int_s = _txFrequency2 - intTB1_tx2 + (-intTmin)
                 int_o = _txFrequency2 - intTB1_tx2
@@ -212,7 +212,7 @@ Partial Public Class Form13
                               Mid(CStr(int_s), 4, 2) & "MHz"
             End If
 
-            If (intTXband = 126000000) Then
+            If (intTXband = Base1200MHz) Then
                 TrackBar1.Value = -intTB1_tx3
                 int_s = _txFrequency3 - intTB1_tx3 + (-intTmin)
                 int_o = _txFrequency3 - intTB1_tx3

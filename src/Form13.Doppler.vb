@@ -427,49 +427,49 @@ Partial Public Class Form13
                     ' So 0.0137 becomes 0.01 and adds 1 to the offset, and 0.0157 rounds to 0.02
                     ' and adds 2.
                     intTB2_rx0 = intTB2_rx0 + Format(dblDopDiff_RX10hz, "0.00") * 100
-                    j = 0 - intTB2_rx0
+                    j = -intTB2_rx0
 
                     If j > intTmax Then
                         intTB2_rx0 = intTmax
                     End If
 
                     If j < intTmin Then
-                        intTB2_rx0 = 0 - intTmin
+                        intTB2_rx0 = -intTmin
                     End If
 
                     ' All four bands get the same step, so the correction stays in place if the
                     ' band changes. The step was sized from the current band's frequency only.
                     intTB2_rx1 = intTB2_rx1 + Format(dblDopDiff_RX10hz, "0.00") * 100
-                    j = 0 - intTB2_rx1
+                    j = -intTB2_rx1
 
                     If j > intTmax Then
                         intTB2_rx1 = intTmax
                     End If
 
                     If j < intTmin Then
-                        intTB2_rx1 = 0 - intTmin
+                        intTB2_rx1 = -intTmin
                     End If
 
                     intTB2_rx2 = intTB2_rx2 + Format(dblDopDiff_RX10hz, "0.00") * 100
-                    j = 0 - intTB2_rx2
+                    j = -intTB2_rx2
 
                     If j > intTmax Then
                         intTB2_rx2 = intTmax
                     End If
 
                     If j < intTmin Then
-                        intTB2_rx2 = 0 - intTmin
+                        intTB2_rx2 = -intTmin
                     End If
 
                     intTB2_rx3 = intTB2_rx3 + Format(dblDopDiff_RX10hz, "0.00") * 100
-                    j = 0 - intTB2_rx3
+                    j = -intTB2_rx3
 
                     If j > intTmax Then
                         intTB2_rx3 = intTmax
                     End If
 
                     If j < intTmin Then
-                        intTB2_rx3 = 0 - intTmin
+                        intTB2_rx3 = -intTmin
                     End If
 
                     _rxFrequency0 = Base50MHz + RxMhz0 + RxKhz0 + intTB2_rx0
@@ -498,47 +498,47 @@ Partial Public Class Form13
                 If Math.Abs(dblDopDiff_TX10hz * 1000) > 10 Then
 
                     intTB1_tx0 = intTB1_tx0 + Format(dblDopDiff_TX10hz, "0.00") * 100
-                    i = 0 - intTB1_tx0
+                    i = -intTB1_tx0
 
                     If i > intTmax Then
                         intTB1_tx0 = intTmax
                     End If
 
                     If i < intTmin Then
-                        intTB1_tx0 = 0 - intTmin
+                        intTB1_tx0 = -intTmin
                     End If
 
                     intTB1_tx1 = intTB1_tx1 + Format(dblDopDiff_TX10hz, "0.00") * 100
-                    i = 0 - intTB1_tx1
+                    i = -intTB1_tx1
 
                     If i > intTmax Then
                         intTB1_tx1 = intTmax
                     End If
 
                     If i < intTmin Then
-                        intTB1_tx1 = 0 - intTmin
+                        intTB1_tx1 = -intTmin
                     End If
 
                     intTB1_tx2 = intTB1_tx2 + Format(dblDopDiff_TX10hz, "0.00") * 100
-                    i = 0 - intTB1_tx2
+                    i = -intTB1_tx2
 
                     If i > intTmax Then
                         intTB1_tx2 = intTmax
                     End If
 
                     If i < intTmin Then
-                        intTB1_tx2 = 0 - intTmin
+                        intTB1_tx2 = -intTmin
                     End If
 
                     intTB1_tx3 = intTB1_tx3 + Format(dblDopDiff_TX10hz, "0.00") * 100
-                    i = 0 - intTB1_tx3
+                    i = -intTB1_tx3
 
                     If i > intTmax Then
                         intTB1_tx3 = intTmax
                     End If
 
                     If i < intTmin Then
-                        intTB1_tx3 = 0 - intTmin
+                        intTB1_tx3 = -intTmin
                     End If
 
                     _txFrequency0 = Base50MHz + TxMhz0 + TxKhz0 + intTB1_tx0
@@ -581,47 +581,47 @@ Partial Public Class Form13
                 If Math.Abs(dblDopDiff_TX10hz * 1000) > 10 Then
 
                     intTB1_tx0 = intTB1_tx0 + Format(dblDopDiff_TX10hz, "0.00") * 100
-                    i = 0 - intTB1_tx0
+                    i = -intTB1_tx0
 
                     If i > intTmax Then
                         intTB1_tx0 = intTmax
                     End If
 
                     If i < intTmin Then
-                        intTB1_tx0 = 0 - intTmin
+                        intTB1_tx0 = -intTmin
                     End If
 
                     intTB1_tx1 = intTB1_tx1 + Format(dblDopDiff_TX10hz, "0.00") * 100
-                    i = 0 - intTB1_tx1
+                    i = -intTB1_tx1
 
                     If i > intTmax Then
                         intTB1_tx1 = intTmax
                     End If
 
                     If i < intTmin Then
-                        intTB1_tx1 = 0 - intTmin
+                        intTB1_tx1 = -intTmin
                     End If
 
                     intTB1_tx2 = intTB1_tx2 + Format(dblDopDiff_TX10hz, "0.00") * 100
-                    i = 0 - intTB1_tx2
+                    i = -intTB1_tx2
 
                     If i > intTmax Then
                         intTB1_tx2 = intTmax
                     End If
 
                     If i < intTmin Then
-                        intTB1_tx2 = 0 - intTmin
+                        intTB1_tx2 = -intTmin
                     End If
 
                     intTB1_tx3 = intTB1_tx3 + Format(dblDopDiff_TX10hz, "0.00") * 100
-                    i = 0 - intTB1_tx3
+                    i = -intTB1_tx3
 
                     If i > intTmax Then
                         intTB1_tx3 = intTmax
                     End If
 
                     If i < intTmin Then
-                        intTB1_tx3 = 0 - intTmin
+                        intTB1_tx3 = -intTmin
                     End If
 
                     _txFrequency0 = Base50MHz + TxMhz0 + TxKhz0 + intTB1_tx0
@@ -663,47 +663,47 @@ Partial Public Class Form13
 
                 If Math.Abs(dblDopDiff_RX10hz * 1000) > 10 Then
                     intTB2_rx0 = intTB2_rx0 + Format(dblDopDiff_RX10hz, "0.00") * 100
-                    j = 0 - intTB2_rx0
+                    j = -intTB2_rx0
 
                     If j > intTmax Then
                         intTB2_rx0 = intTmax
                     End If
 
                     If j < intTmin Then
-                        intTB2_rx0 = 0 - intTmin
+                        intTB2_rx0 = -intTmin
                     End If
 
                     intTB2_rx1 = intTB2_rx1 + Format(dblDopDiff_RX10hz, "0.00") * 100
-                    j = 0 - intTB2_rx1
+                    j = -intTB2_rx1
 
                     If j > intTmax Then
                         intTB2_rx1 = intTmax
                     End If
 
                     If j < intTmin Then
-                        intTB2_rx1 = 0 - intTmin
+                        intTB2_rx1 = -intTmin
                     End If
 
                     intTB2_rx2 = intTB2_rx2 + Format(dblDopDiff_RX10hz, "0.00") * 100
-                    j = 0 - intTB2_rx2
+                    j = -intTB2_rx2
 
                     If j > intTmax Then
                         intTB2_rx2 = intTmax
                     End If
 
                     If j < intTmin Then
-                        intTB2_rx2 = 0 - intTmin
+                        intTB2_rx2 = -intTmin
                     End If
 
                     intTB2_rx3 = intTB2_rx3 + Format(dblDopDiff_RX10hz, "0.00") * 100
-                    j = 0 - intTB2_rx3
+                    j = -intTB2_rx3
 
                     If j > intTmax Then
                         intTB2_rx3 = intTmax
                     End If
 
                     If j < intTmin Then
-                        intTB2_rx3 = 0 - intTmin
+                        intTB2_rx3 = -intTmin
                     End If
 
 

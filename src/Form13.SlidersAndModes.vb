@@ -37,19 +37,19 @@ Partial Public Class Form13
 			' MHz part + kHz part - slider. Example: base 5000000 with parts 1000000 and 200000
 			' and TrackBar2 at -50 gives 6200050. Only the band equal to intRXband changes, and
 			' the others keep their last offset.
-			If intRXband = 5000000 Then
+			If intRXband = Base50MHz Then
 				intTB2_rx0 = -Val(TrackBar2.Value)
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
-			If intRXband = 14400000 Then
+			If intRXband = Base144MHz Then
 				intTB2_rx1 = -Val(TrackBar2.Value)
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
-			If intRXband = 43000000 Then
+			If intRXband = Base430MHz Then
 				intTB2_rx2 = -Val(TrackBar2.Value)
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
-			If intRXband = 126000000 Then
+			If intRXband = Base1200MHz Then
 				intTB2_rx3 = -Val(TrackBar2.Value)
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
@@ -59,19 +59,19 @@ Partial Public Class Form13
 			' clamp above only covers that when the range includes intTmin..0.
 			TrackBar1.Value = intTstep
 			
-			If intTXband = 5000000 Then
+			If intTXband = Base50MHz Then
 				intTB1_tx0 = -Val(TrackBar1.Value)
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
-			If intTXband = 14400000 Then
+			If intTXband = Base144MHz Then
 				intTB1_tx1 = -Val(TrackBar1.Value)
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
-			If intTXband = 43000000 Then
+			If intTXband = Base430MHz Then
 				intTB1_tx2 = -Val(TrackBar1.Value)
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
-			If intTXband = 126000000 Then
+			If intTXband = Base1200MHz Then
 				intTB1_tx3 = -Val(TrackBar1.Value)
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
@@ -94,38 +94,38 @@ Partial Public Class Form13
 				intTstep = -(-intTmin)
 			End If
 			
-			If intRXband = 5000000 Then
+			If intRXband = Base50MHz Then
 				intTB2_rx0 = -Val(TrackBar2.Value)
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
-			If intRXband = 14400000 Then
+			If intRXband = Base144MHz Then
 				intTB2_rx1 = -Val(TrackBar2.Value)
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
-			If intRXband = 43000000 Then
+			If intRXband = Base430MHz Then
 				intTB2_rx2 = -Val(TrackBar2.Value)
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
-			If intRXband = 126000000 Then
+			If intRXband = Base1200MHz Then
 				intTB2_rx3 = -Val(TrackBar2.Value)
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
 			
 			TrackBar1.Value = intTstep
 			
-			If intTXband = 5000000 Then
+			If intTXband = Base50MHz Then
 				intTB1_tx0 = -Val(TrackBar1.Value)
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
-			If intTXband = 14400000 Then
+			If intTXband = Base144MHz Then
 				intTB1_tx1 = -Val(TrackBar1.Value)
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
-			If intTXband = 43000000 Then
+			If intTXband = Base430MHz Then
 				intTB1_tx2 = -Val(TrackBar1.Value)
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
-			If intTXband = 126000000 Then
+			If intTXband = Base1200MHz Then
 				intTB1_tx3 = -Val(TrackBar1.Value)
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
@@ -133,19 +133,19 @@ Partial Public Class Form13
 		
 		If RadioButton1.Checked = True Then
 			
-			If intTRXband = 5000000 Then
+			If intTRXband = Base50MHz Then
 				intTB2_trx0 = -Val(TrackBar2.Value)
 				_trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
 			End If
-			If intTRXband = 14400000 Then
+			If intTRXband = Base144MHz Then
 				intTB2_trx1 = -Val(TrackBar2.Value)
 				_trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
 			End If
-			If intTRXband = 43000000 Then
+			If intTRXband = Base430MHz Then
 				intTB2_trx2 = -Val(TrackBar2.Value)
 				_trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
 			End If
-			If intTRXband = 126000000 Then
+			If intTRXband = Base1200MHz Then
 				intTB2_trx3 = -Val(TrackBar2.Value)
 				_trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
 			End If
@@ -156,19 +156,19 @@ Partial Public Class Form13
 		' this gives the same result again.
 		If RadioButton2.Checked = True Then
 			
-			If intRXband = 5000000 Then
+			If intRXband = Base50MHz Then
 				intTB2_rx0 = -Val(TrackBar2.Value)
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
-			If intRXband = 14400000 Then
+			If intRXband = Base144MHz Then
 				intTB2_rx1 = -Val(TrackBar2.Value)
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
-			If intRXband = 43000000 Then
+			If intRXband = Base430MHz Then
 				intTB2_rx2 = -Val(TrackBar2.Value)
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
-			If intRXband = 126000000 Then
+			If intRXband = Base1200MHz Then
 				intTB2_rx3 = -Val(TrackBar2.Value)
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
@@ -177,19 +177,19 @@ Partial Public Class Form13
 		' TX is recomputed from TrackBar1, which this handler moves only in the tracking branches.
 		If RadioButton3.Checked = True Then
 			
-			If intTXband = 5000000 Then
+			If intTXband = Base50MHz Then
 				intTB1_tx0 = -Val(TrackBar1.Value)
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
-			If intTXband = 14400000 Then
+			If intTXband = Base144MHz Then
 				intTB1_tx1 = -Val(TrackBar1.Value)
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
-			If intTXband = 43000000 Then
+			If intTXband = Base430MHz Then
 				intTB1_tx2 = -Val(TrackBar1.Value)
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
-			If intTXband = 126000000 Then
+			If intTXband = Base1200MHz Then
 				intTB1_tx3 = -Val(TrackBar1.Value)
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
@@ -216,38 +216,38 @@ Partial Public Class Form13
 				intTstep = -(-intTmin)
 			End If
 			
-			If intTXband = 5000000 Then
+			If intTXband = Base50MHz Then
 				intTB1_tx0 = -Val(TrackBar1.Value)
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
-			If intTXband = 14400000 Then
+			If intTXband = Base144MHz Then
 				intTB1_tx1 = -Val(TrackBar1.Value)
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
-			If intTXband = 43000000 Then
+			If intTXband = Base430MHz Then
 				intTB1_tx2 = -Val(TrackBar1.Value)
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
-			If intTXband = 126000000 Then
+			If intTXband = Base1200MHz Then
 				intTB1_tx3 = -Val(TrackBar1.Value)
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
 			
 			TrackBar2.Value = intTstep
 			
-			If intRXband = 5000000 Then
+			If intRXband = Base50MHz Then
 				intTB2_rx0 = -Val(TrackBar2.Value)
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
-			If intRXband = 14400000 Then
+			If intRXband = Base144MHz Then
 				intTB2_rx1 = -Val(TrackBar2.Value)
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
-			If intRXband = 43000000 Then
+			If intRXband = Base430MHz Then
 				intTB2_rx2 = -Val(TrackBar2.Value)
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
-			If intRXband = 126000000 Then
+			If intRXband = Base1200MHz Then
 				intTB2_rx3 = -Val(TrackBar2.Value)
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
@@ -268,38 +268,38 @@ Partial Public Class Form13
 				intTstep = -(-intTmin)
 			End If
 			
-			If intTXband = 5000000 Then
+			If intTXband = Base50MHz Then
 				intTB1_tx0 = -Val(TrackBar1.Value)
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
-			If intTXband = 14400000 Then
+			If intTXband = Base144MHz Then
 				intTB1_tx1 = -Val(TrackBar1.Value)
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
-			If intTXband = 43000000 Then
+			If intTXband = Base430MHz Then
 				intTB1_tx2 = -Val(TrackBar1.Value)
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
-			If intTXband = 126000000 Then
+			If intTXband = Base1200MHz Then
 				intTB1_tx3 = -Val(TrackBar1.Value)
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
 			
 			TrackBar2.Value = intTstep
 			
-			If intRXband = 5000000 Then
+			If intRXband = Base50MHz Then
 				intTB2_rx0 = -Val(TrackBar2.Value)
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
-			If intRXband = 14400000 Then
+			If intRXband = Base144MHz Then
 				intTB2_rx1 = -Val(TrackBar2.Value)
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
-			If intRXband = 43000000 Then
+			If intRXband = Base430MHz Then
 				intTB2_rx2 = -Val(TrackBar2.Value)
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
-			If intRXband = 126000000 Then
+			If intRXband = Base1200MHz Then
 				intTB2_rx3 = -Val(TrackBar2.Value)
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
@@ -307,19 +307,19 @@ Partial Public Class Form13
 		
 		If RadioButton2.Checked = True Then
 			
-			If intRXband = 5000000 Then
+			If intRXband = Base50MHz Then
 				intTB2_rx0 = -Val(TrackBar2.Value)
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
-			If intRXband = 14400000 Then
+			If intRXband = Base144MHz Then
 				intTB2_rx1 = -Val(TrackBar2.Value)
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
-			If intRXband = 43000000 Then
+			If intRXband = Base430MHz Then
 				intTB2_rx2 = -Val(TrackBar2.Value)
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
-			If intRXband = 126000000 Then
+			If intRXband = Base1200MHz Then
 				intTB2_rx3 = -Val(TrackBar2.Value)
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
@@ -327,19 +327,19 @@ Partial Public Class Form13
 		
 		If RadioButton3.Checked = True Then
 			
-			If intTXband = 5000000 Then
+			If intTXband = Base50MHz Then
 				intTB1_tx0 = -Val(TrackBar1.Value)
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
-			If intTXband = 14400000 Then
+			If intTXband = Base144MHz Then
 				intTB1_tx1 = -Val(TrackBar1.Value)
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
-			If intTXband = 43000000 Then
+			If intTXband = Base430MHz Then
 				intTB1_tx2 = -Val(TrackBar1.Value)
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
-			If intTXband = 126000000 Then
+			If intTXband = Base1200MHz Then
 				intTB1_tx3 = -Val(TrackBar1.Value)
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If

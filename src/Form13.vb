@@ -427,22 +427,22 @@ Partial Public Class Form13
 		Dim temp1, temp2, temp3, temp4 As Integer
 		
 		If RadioButton1.Checked = True Then
-			If intTRXband = 5000000 Then
+			If intTRXband = Base50MHz Then
 				' Each press adds -intTmin to the kHz part. A negative scroll minimum such as -50
 				' therefore steps up by 50. Only the band that matches intTRXband changes, and the
 				' others keep their values.
 				TrxKhz0 = TrxKhz0 + (-intTmin)
 				temp1 = intTRXband + TrxMhz0 + TrxKhz0
 			End If
-			If intTRXband = 14400000 Then
+			If intTRXband = Base144MHz Then
 				TrxKhz1 = TrxKhz1 + (-intTmin)
 				temp2 = intTRXband + TrxMhz1 + TrxKhz1
 			End If
-			If intTRXband = 43000000 Then
+			If intTRXband = Base430MHz Then
 				TrxKhz2 = TrxKhz2 + (-intTmin)
 				temp3 = intTRXband + TrxMhz2 + TrxKhz2
 			End If
-			If intTRXband = 126000000 Then
+			If intTRXband = Base1200MHz Then
 				TrxKhz3 = TrxKhz3 + (-intTmin)
 				temp4 = intTRXband + TrxMhz3 + TrxKhz3
 			End If
@@ -450,64 +450,64 @@ Partial Public Class Form13
 			' The step is undone when the new value reaches the band's upper limit. For example,
 			' with intTRXband 14400000 and a limit of 14600000, any TrxMhz1 + TrxKhz1 total of
 			' 200000 or more is rolled back. The trackbar offset is not part of this test.
-			If intTRXband = 5000000 And temp1 >= 5400000 Then
+			If intTRXband = Base50MHz And temp1 >= 5400000 Then
 				TrxKhz0 = TrxKhz0 - (-intTmin)
 			End If
-			If intTRXband = 14400000 And temp2 >= 14600000 Then
+			If intTRXband = Base144MHz And temp2 >= 14600000 Then
 				TrxKhz1 = TrxKhz1 - (-intTmin)
 			End If
-			If intTRXband = 43000000 And temp3 >= 44000000 Then
+			If intTRXband = Base430MHz And temp3 >= 44000000 Then
 				TrxKhz2 = TrxKhz2 - (-intTmin)
 			End If
-			If intTRXband = 126000000 And temp4 >= 130000000 Then
+			If intTRXband = Base1200MHz And temp4 >= 130000000 Then
 				TrxKhz3 = TrxKhz3 - (-intTmin)
 			End If
 			
 			' The frequency is rebuilt from intTRXband rather than from the Base constants, so
 			' both must hold the same value for a band.
-			If intTRXband = 5000000 Then _trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
-			If intTRXband = 14400000 Then _trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
-			If intTRXband = 43000000 Then _trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
-			If intTRXband = 126000000 Then _trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
+			If intTRXband = Base50MHz Then _trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
+			If intTRXband = Base144MHz Then _trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
+			If intTRXband = Base430MHz Then _trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
+			If intTRXband = Base1200MHz Then _trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
 		End If
 		
 		' Without RadioButton1 checked, the RX band is stepped instead of the TRX band, using the
 		' same limits.
 		If RadioButton1.Checked = False Then
-			If intRXband = 5000000 Then
+			If intRXband = Base50MHz Then
 				RxKhz0 = RxKhz0 + (-intTmin)
 				temp1 = intRXband + RxMhz0 + RxKhz0
 			End If
-			If intRXband = 14400000 Then
+			If intRXband = Base144MHz Then
 				RxKhz1 = RxKhz1 + (-intTmin)
 				temp2 = intRXband + RxMhz1 + RxKhz1
 			End If
-			If intRXband = 43000000 Then
+			If intRXband = Base430MHz Then
 				RxKhz2 = RxKhz2 + (-intTmin)
 				temp3 = intRXband + RxMhz2 + RxKhz2
 			End If
-			If intRXband = 126000000 Then
+			If intRXband = Base1200MHz Then
 				RxKhz3 = RxKhz3 + (-intTmin)
 				temp4 = intRXband + RxMhz3 + RxKhz3
 			End If
 			
-			If intRXband = 5000000 And temp1 >= 5400000 Then
+			If intRXband = Base50MHz And temp1 >= 5400000 Then
 				RxKhz0 = RxKhz0 - (-intTmin)
 			End If
-			If intRXband = 14400000 And temp2 >= 14600000 Then
+			If intRXband = Base144MHz And temp2 >= 14600000 Then
 				RxKhz1 = RxKhz1 - (-intTmin)
 			End If
-			If intRXband = 43000000 And temp3 >= 44000000 Then
+			If intRXband = Base430MHz And temp3 >= 44000000 Then
 				RxKhz2 = RxKhz2 - (-intTmin)
 			End If
-			If intRXband = 126000000 And temp4 >= 130000000 Then
+			If intRXband = Base1200MHz And temp4 >= 130000000 Then
 				RxKhz3 = RxKhz3 - (-intTmin)
 			End If
 			
-			If intRXband = 5000000 Then _rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
-			If intRXband = 14400000 Then _rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
-			If intRXband = 43000000 Then _rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
-			If intRXband = 126000000 Then _rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
+			If intRXband = Base50MHz Then _rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
+			If intRXband = Base144MHz Then _rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
+			If intRXband = Base430MHz Then _rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
+			If intRXband = Base1200MHz Then _rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 		End If
 		
 		FREQ_DISP()
