@@ -30,33 +30,33 @@ Partial Public Class Form13
             ' The 50 MHz value has seven digits. The first byte is fixed at 5, and digits 2-3, 4-5
             ' and 6-7 follow, so 5012345 gives 5, "01", "23", "45".
             a1 = 5
-            Dim obj1 As New FrequencyCode(Mid(_trxFrequency0, 2, 2)) : a2 = obj1.GetFrequency()
-            Dim obj3 As New FrequencyCode(Mid(_trxFrequency0, 4, 2)) : a3 = obj3.GetFrequency()
-            Dim obj4 As New FrequencyCode(Mid(_trxFrequency0, 6, 2)) : a4 = obj4.GetFrequency()
+            a2 = New FrequencyCode(Mid(_trxFrequency0, 2, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_trxFrequency0, 4, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_trxFrequency0, 6, 2)).GetFrequency()
         End If
         If intTRXband = Base144MHz Then
             ' Mid works on the Integer's decimal text. The eight-digit value splits into four
             ' pairs, so 14512345 gives "14", "51", "23", "45".
-            Dim obj5 As New FrequencyCode(Mid(_trxFrequency1, 1, 2)) : a1 = obj5.GetFrequency()
-            Dim obj7 As New FrequencyCode(Mid(_trxFrequency1, 3, 2)) : a2 = obj7.GetFrequency()
-            Dim obj8 As New FrequencyCode(Mid(_trxFrequency1, 5, 2)) : a3 = obj8.GetFrequency()
-            Dim obj9 As New FrequencyCode(Mid(_trxFrequency1, 7, 2)) : a4 = obj9.GetFrequency()
+            a1 = New FrequencyCode(Mid(_trxFrequency1, 1, 2)).GetFrequency()
+            a2 = New FrequencyCode(Mid(_trxFrequency1, 3, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_trxFrequency1, 5, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_trxFrequency1, 7, 2)).GetFrequency()
         End If
 
         If intTRXband = Base430MHz Then
-            Dim obj10 As New FrequencyCode(Mid(_trxFrequency2, 1, 2)) : a1 = obj10.GetFrequency()
-            Dim obj11 As New FrequencyCode(Mid(_trxFrequency2, 3, 2)) : a2 = obj11.GetFrequency()
-            Dim obj12 As New FrequencyCode(Mid(_trxFrequency2, 5, 2)) : a3 = obj12.GetFrequency()
-            Dim obj13 As New FrequencyCode(Mid(_trxFrequency2, 7, 2)) : a4 = obj13.GetFrequency()
+            a1 = New FrequencyCode(Mid(_trxFrequency2, 1, 2)).GetFrequency()
+            a2 = New FrequencyCode(Mid(_trxFrequency2, 3, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_trxFrequency2, 5, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_trxFrequency2, 7, 2)).GetFrequency()
         End If
 
         If intTRXband = Base1200MHz Then
             ' This value has nine digits, so the first group takes three: 126012345 gives "126",
             ' "01", "23", "45".
-            Dim obj14 As New FrequencyCode(Mid(_trxFrequency3, 1, 3)) : a1 = obj14.GetFrequency()
-            Dim obj15 As New FrequencyCode(Mid(_trxFrequency3, 4, 2)) : a2 = obj15.GetFrequency()
-            Dim obj16 As New FrequencyCode(Mid(_trxFrequency3, 6, 2)) : a3 = obj16.GetFrequency()
-            Dim obj17 As New FrequencyCode(Mid(_trxFrequency3, 8, 2)) : a4 = obj17.GetFrequency()
+            a1 = New FrequencyCode(Mid(_trxFrequency3, 1, 3)).GetFrequency()
+            a2 = New FrequencyCode(Mid(_trxFrequency3, 4, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_trxFrequency3, 6, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_trxFrequency3, 8, 2)).GetFrequency()
         End If
 
         'IF_OUT
@@ -86,29 +86,29 @@ Partial Public Class Form13
 
         If intRXband = Base50MHz Then
             a1 = 5
-            Dim obj1 As New FrequencyCode(Mid(_rxFrequency0, 2, 2)) : a2 = obj1.GetFrequency()
-            Dim obj3 As New FrequencyCode(Mid(_rxFrequency0, 4, 2)) : a3 = obj3.GetFrequency()
-            Dim obj4 As New FrequencyCode(Mid(_rxFrequency0, 6, 2)) : a4 = obj4.GetFrequency()
+            a2 = New FrequencyCode(Mid(_rxFrequency0, 2, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_rxFrequency0, 4, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_rxFrequency0, 6, 2)).GetFrequency()
         End If
         If intRXband = Base144MHz Then
-            Dim obj5 As New FrequencyCode(Mid(_rxFrequency1, 1, 2)) : a1 = obj5.GetFrequency()
-            Dim obj7 As New FrequencyCode(Mid(_rxFrequency1, 3, 2)) : a2 = obj7.GetFrequency()
-            Dim obj8 As New FrequencyCode(Mid(_rxFrequency1, 5, 2)) : a3 = obj8.GetFrequency()
-            Dim obj9 As New FrequencyCode(Mid(_rxFrequency1, 7, 2)) : a4 = obj9.GetFrequency()
+            a1 = New FrequencyCode(Mid(_rxFrequency1, 1, 2)).GetFrequency()
+            a2 = New FrequencyCode(Mid(_rxFrequency1, 3, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_rxFrequency1, 5, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_rxFrequency1, 7, 2)).GetFrequency()
         End If
 
         If intRXband = Base430MHz Then
-            Dim obj10 As New FrequencyCode(Mid(_rxFrequency2, 1, 2)) : a1 = obj10.GetFrequency()
-            Dim obj11 As New FrequencyCode(Mid(_rxFrequency2, 3, 2)) : a2 = obj11.GetFrequency()
-            Dim obj12 As New FrequencyCode(Mid(_rxFrequency2, 5, 2)) : a3 = obj12.GetFrequency()
-            Dim obj13 As New FrequencyCode(Mid(_rxFrequency2, 7, 2)) : a4 = obj13.GetFrequency()
+            a1 = New FrequencyCode(Mid(_rxFrequency2, 1, 2)).GetFrequency()
+            a2 = New FrequencyCode(Mid(_rxFrequency2, 3, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_rxFrequency2, 5, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_rxFrequency2, 7, 2)).GetFrequency()
         End If
 
         If intRXband = Base1200MHz Then
-            Dim obj14 As New FrequencyCode(Mid(_rxFrequency3, 1, 3)) : a1 = obj14.GetFrequency()
-            Dim obj15 As New FrequencyCode(Mid(_rxFrequency3, 4, 2)) : a2 = obj15.GetFrequency()
-            Dim obj16 As New FrequencyCode(Mid(_rxFrequency3, 6, 2)) : a3 = obj16.GetFrequency()
-            Dim obj17 As New FrequencyCode(Mid(_rxFrequency3, 8, 2)) : a4 = obj17.GetFrequency()
+            a1 = New FrequencyCode(Mid(_rxFrequency3, 1, 3)).GetFrequency()
+            a2 = New FrequencyCode(Mid(_rxFrequency3, 4, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_rxFrequency3, 6, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_rxFrequency3, 8, 2)).GetFrequency()
         End If
 
         'IF_OUT
@@ -136,29 +136,29 @@ Partial Public Class Form13
 
         If intTXband = Base50MHz Then
             a1 = 5
-            Dim obj1 As New FrequencyCode(Mid(_txFrequency0, 2, 2)) : a2 = obj1.GetFrequency()
-            Dim obj3 As New FrequencyCode(Mid(_txFrequency0, 4, 2)) : a3 = obj3.GetFrequency()
-            Dim obj4 As New FrequencyCode(Mid(_txFrequency0, 6, 2)) : a4 = obj4.GetFrequency()
+            a2 = New FrequencyCode(Mid(_txFrequency0, 2, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_txFrequency0, 4, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_txFrequency0, 6, 2)).GetFrequency()
         End If
         If intTXband = Base144MHz Then
-            Dim obj5 As New FrequencyCode(Mid(_txFrequency1, 1, 2)) : a1 = obj5.GetFrequency()
-            Dim obj7 As New FrequencyCode(Mid(_txFrequency1, 3, 2)) : a2 = obj7.GetFrequency()
-            Dim obj8 As New FrequencyCode(Mid(_txFrequency1, 5, 2)) : a3 = obj8.GetFrequency()
-            Dim obj9 As New FrequencyCode(Mid(_txFrequency1, 7, 2)) : a4 = obj9.GetFrequency()
+            a1 = New FrequencyCode(Mid(_txFrequency1, 1, 2)).GetFrequency()
+            a2 = New FrequencyCode(Mid(_txFrequency1, 3, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_txFrequency1, 5, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_txFrequency1, 7, 2)).GetFrequency()
         End If
 
         If intTXband = Base430MHz Then
-            Dim obj10 As New FrequencyCode(Mid(_txFrequency2, 1, 2)) : a1 = obj10.GetFrequency()
-            Dim obj11 As New FrequencyCode(Mid(_txFrequency2, 3, 2)) : a2 = obj11.GetFrequency()
-            Dim obj12 As New FrequencyCode(Mid(_txFrequency2, 5, 2)) : a3 = obj12.GetFrequency()
-            Dim obj13 As New FrequencyCode(Mid(_txFrequency2, 7, 2)) : a4 = obj13.GetFrequency()
+            a1 = New FrequencyCode(Mid(_txFrequency2, 1, 2)).GetFrequency()
+            a2 = New FrequencyCode(Mid(_txFrequency2, 3, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_txFrequency2, 5, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_txFrequency2, 7, 2)).GetFrequency()
         End If
 
         If intTXband = Base1200MHz Then
-            Dim obj14 As New FrequencyCode(Mid(_txFrequency3, 1, 3)) : a1 = obj14.GetFrequency()
-            Dim obj15 As New FrequencyCode(Mid(_txFrequency3, 4, 2)) : a2 = obj15.GetFrequency()
-            Dim obj16 As New FrequencyCode(Mid(_txFrequency3, 6, 2)) : a3 = obj16.GetFrequency()
-            Dim obj17 As New FrequencyCode(Mid(_txFrequency3, 8, 2)) : a4 = obj17.GetFrequency()
+            a1 = New FrequencyCode(Mid(_txFrequency3, 1, 3)).GetFrequency()
+            a2 = New FrequencyCode(Mid(_txFrequency3, 4, 2)).GetFrequency()
+            a3 = New FrequencyCode(Mid(_txFrequency3, 6, 2)).GetFrequency()
+            a4 = New FrequencyCode(Mid(_txFrequency3, 8, 2)).GetFrequency()
         End If
 
         'IF_OUT

@@ -19,7 +19,7 @@ Partial Public Class Form13
 			' Tracking mode: TrackBar1 follows TrackBar2 and keeps the offset intTrack1 -
 			' intTrack2 taken when RX mode was entered. Example: intTrack1 = -100, intTrack2 =
 			' -300 and TrackBar2 at -250 give a TrackBar1 step of -250 + 200 = -50.
-			intTstep = Val(TrackBar2.Value) + (-intTrack2 - (-intTrack1))
+			intTstep = TrackBar2.Value + (-intTrack2 - (-intTrack1))
 			' The step is held within intTmin..0, since -(-intTmin) is just intTmin. Any excess is
 			' taken back from TrackBar2, so both sliders stop together at the limit. With the
 			' numbers above and TrackBar2 at -150, the step is 50, so TrackBar2 returns to -200
@@ -38,19 +38,19 @@ Partial Public Class Form13
 			' and TrackBar2 at -50 gives 6200050. Only the band equal to intRXband changes, and
 			' the others keep their last offset.
 			If intRXband = Base50MHz Then
-				intTB2_rx0 = -Val(TrackBar2.Value)
+				intTB2_rx0 = -TrackBar2.Value
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
 			If intRXband = Base144MHz Then
-				intTB2_rx1 = -Val(TrackBar2.Value)
+				intTB2_rx1 = -TrackBar2.Value
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
 			If intRXband = Base430MHz Then
-				intTB2_rx2 = -Val(TrackBar2.Value)
+				intTB2_rx2 = -TrackBar2.Value
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
 			If intRXband = Base1200MHz Then
-				intTB2_rx3 = -Val(TrackBar2.Value)
+				intTB2_rx3 = -TrackBar2.Value
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
 			
@@ -60,19 +60,19 @@ Partial Public Class Form13
 			TrackBar1.Value = intTstep
 			
 			If intTXband = Base50MHz Then
-				intTB1_tx0 = -Val(TrackBar1.Value)
+				intTB1_tx0 = -TrackBar1.Value
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
 			If intTXband = Base144MHz Then
-				intTB1_tx1 = -Val(TrackBar1.Value)
+				intTB1_tx1 = -TrackBar1.Value
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
 			If intTXband = Base430MHz Then
-				intTB1_tx2 = -Val(TrackBar1.Value)
+				intTB1_tx2 = -TrackBar1.Value
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
 			If intTXband = Base1200MHz Then
-				intTB1_tx3 = -Val(TrackBar1.Value)
+				intTB1_tx3 = -TrackBar1.Value
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
 		End If
@@ -95,38 +95,38 @@ Partial Public Class Form13
 			End If
 			
 			If intRXband = Base50MHz Then
-				intTB2_rx0 = -Val(TrackBar2.Value)
+				intTB2_rx0 = -TrackBar2.Value
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
 			If intRXband = Base144MHz Then
-				intTB2_rx1 = -Val(TrackBar2.Value)
+				intTB2_rx1 = -TrackBar2.Value
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
 			If intRXband = Base430MHz Then
-				intTB2_rx2 = -Val(TrackBar2.Value)
+				intTB2_rx2 = -TrackBar2.Value
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
 			If intRXband = Base1200MHz Then
-				intTB2_rx3 = -Val(TrackBar2.Value)
+				intTB2_rx3 = -TrackBar2.Value
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
 			
 			TrackBar1.Value = intTstep
 			
 			If intTXband = Base50MHz Then
-				intTB1_tx0 = -Val(TrackBar1.Value)
+				intTB1_tx0 = -TrackBar1.Value
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
 			If intTXband = Base144MHz Then
-				intTB1_tx1 = -Val(TrackBar1.Value)
+				intTB1_tx1 = -TrackBar1.Value
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
 			If intTXband = Base430MHz Then
-				intTB1_tx2 = -Val(TrackBar1.Value)
+				intTB1_tx2 = -TrackBar1.Value
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
 			If intTXband = Base1200MHz Then
-				intTB1_tx3 = -Val(TrackBar1.Value)
+				intTB1_tx3 = -TrackBar1.Value
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
 		End If
@@ -134,19 +134,19 @@ Partial Public Class Form13
 		If RadioButton1.Checked = True Then
 			
 			If intTRXband = Base50MHz Then
-				intTB2_trx0 = -Val(TrackBar2.Value)
+				intTB2_trx0 = -TrackBar2.Value
 				_trxFrequency0 = intTRXband + TrxMhz0 + TrxKhz0 + intTB2_trx0
 			End If
 			If intTRXband = Base144MHz Then
-				intTB2_trx1 = -Val(TrackBar2.Value)
+				intTB2_trx1 = -TrackBar2.Value
 				_trxFrequency1 = intTRXband + TrxMhz1 + TrxKhz1 + intTB2_trx1
 			End If
 			If intTRXband = Base430MHz Then
-				intTB2_trx2 = -Val(TrackBar2.Value)
+				intTB2_trx2 = -TrackBar2.Value
 				_trxFrequency2 = intTRXband + TrxMhz2 + TrxKhz2 + intTB2_trx2
 			End If
 			If intTRXband = Base1200MHz Then
-				intTB2_trx3 = -Val(TrackBar2.Value)
+				intTB2_trx3 = -TrackBar2.Value
 				_trxFrequency3 = intTRXband + TrxMhz3 + TrxKhz3 + intTB2_trx3
 			End If
 			
@@ -157,19 +157,19 @@ Partial Public Class Form13
 		If RadioButton2.Checked = True Then
 			
 			If intRXband = Base50MHz Then
-				intTB2_rx0 = -Val(TrackBar2.Value)
+				intTB2_rx0 = -TrackBar2.Value
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
 			If intRXband = Base144MHz Then
-				intTB2_rx1 = -Val(TrackBar2.Value)
+				intTB2_rx1 = -TrackBar2.Value
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
 			If intRXband = Base430MHz Then
-				intTB2_rx2 = -Val(TrackBar2.Value)
+				intTB2_rx2 = -TrackBar2.Value
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
 			If intRXband = Base1200MHz Then
-				intTB2_rx3 = -Val(TrackBar2.Value)
+				intTB2_rx3 = -TrackBar2.Value
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
 		End If
@@ -178,19 +178,19 @@ Partial Public Class Form13
 		If RadioButton3.Checked = True Then
 			
 			If intTXband = Base50MHz Then
-				intTB1_tx0 = -Val(TrackBar1.Value)
+				intTB1_tx0 = -TrackBar1.Value
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
 			If intTXband = Base144MHz Then
-				intTB1_tx1 = -Val(TrackBar1.Value)
+				intTB1_tx1 = -TrackBar1.Value
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
 			If intTXband = Base430MHz Then
-				intTB1_tx2 = -Val(TrackBar1.Value)
+				intTB1_tx2 = -TrackBar1.Value
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
 			If intTXband = Base1200MHz Then
-				intTB1_tx3 = -Val(TrackBar1.Value)
+				intTB1_tx3 = -TrackBar1.Value
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
 		End If
@@ -217,38 +217,38 @@ Partial Public Class Form13
 			End If
 			
 			If intTXband = Base50MHz Then
-				intTB1_tx0 = -Val(TrackBar1.Value)
+				intTB1_tx0 = -TrackBar1.Value
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
 			If intTXband = Base144MHz Then
-				intTB1_tx1 = -Val(TrackBar1.Value)
+				intTB1_tx1 = -TrackBar1.Value
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
 			If intTXband = Base430MHz Then
-				intTB1_tx2 = -Val(TrackBar1.Value)
+				intTB1_tx2 = -TrackBar1.Value
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
 			If intTXband = Base1200MHz Then
-				intTB1_tx3 = -Val(TrackBar1.Value)
+				intTB1_tx3 = -TrackBar1.Value
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
 			
 			TrackBar2.Value = intTstep
 			
 			If intRXband = Base50MHz Then
-				intTB2_rx0 = -Val(TrackBar2.Value)
+				intTB2_rx0 = -TrackBar2.Value
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
 			If intRXband = Base144MHz Then
-				intTB2_rx1 = -Val(TrackBar2.Value)
+				intTB2_rx1 = -TrackBar2.Value
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
 			If intRXband = Base430MHz Then
-				intTB2_rx2 = -Val(TrackBar2.Value)
+				intTB2_rx2 = -TrackBar2.Value
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
 			If intRXband = Base1200MHz Then
-				intTB2_rx3 = -Val(TrackBar2.Value)
+				intTB2_rx3 = -TrackBar2.Value
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
 			
@@ -269,38 +269,38 @@ Partial Public Class Form13
 			End If
 			
 			If intTXband = Base50MHz Then
-				intTB1_tx0 = -Val(TrackBar1.Value)
+				intTB1_tx0 = -TrackBar1.Value
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
 			If intTXband = Base144MHz Then
-				intTB1_tx1 = -Val(TrackBar1.Value)
+				intTB1_tx1 = -TrackBar1.Value
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
 			If intTXband = Base430MHz Then
-				intTB1_tx2 = -Val(TrackBar1.Value)
+				intTB1_tx2 = -TrackBar1.Value
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
 			If intTXband = Base1200MHz Then
-				intTB1_tx3 = -Val(TrackBar1.Value)
+				intTB1_tx3 = -TrackBar1.Value
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
 			
 			TrackBar2.Value = intTstep
 			
 			If intRXband = Base50MHz Then
-				intTB2_rx0 = -Val(TrackBar2.Value)
+				intTB2_rx0 = -TrackBar2.Value
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
 			If intRXband = Base144MHz Then
-				intTB2_rx1 = -Val(TrackBar2.Value)
+				intTB2_rx1 = -TrackBar2.Value
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
 			If intRXband = Base430MHz Then
-				intTB2_rx2 = -Val(TrackBar2.Value)
+				intTB2_rx2 = -TrackBar2.Value
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
 			If intRXband = Base1200MHz Then
-				intTB2_rx3 = -Val(TrackBar2.Value)
+				intTB2_rx3 = -TrackBar2.Value
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
 		End If
@@ -308,19 +308,19 @@ Partial Public Class Form13
 		If RadioButton2.Checked = True Then
 			
 			If intRXband = Base50MHz Then
-				intTB2_rx0 = -Val(TrackBar2.Value)
+				intTB2_rx0 = -TrackBar2.Value
 				_rxFrequency0 = intRXband + RxMhz0 + RxKhz0 + intTB2_rx0
 			End If
 			If intRXband = Base144MHz Then
-				intTB2_rx1 = -Val(TrackBar2.Value)
+				intTB2_rx1 = -TrackBar2.Value
 				_rxFrequency1 = intRXband + RxMhz1 + RxKhz1 + intTB2_rx1
 			End If
 			If intRXband = Base430MHz Then
-				intTB2_rx2 = -Val(TrackBar2.Value)
+				intTB2_rx2 = -TrackBar2.Value
 				_rxFrequency2 = intRXband + RxMhz2 + RxKhz2 + intTB2_rx2
 			End If
 			If intRXband = Base1200MHz Then
-				intTB2_rx3 = -Val(TrackBar2.Value)
+				intTB2_rx3 = -TrackBar2.Value
 				_rxFrequency3 = intRXband + RxMhz3 + RxKhz3 + intTB2_rx3
 			End If
 		End If
@@ -328,19 +328,19 @@ Partial Public Class Form13
 		If RadioButton3.Checked = True Then
 			
 			If intTXband = Base50MHz Then
-				intTB1_tx0 = -Val(TrackBar1.Value)
+				intTB1_tx0 = -TrackBar1.Value
 				_txFrequency0 = intTXband + TxMhz0 + TxKhz0 + intTB1_tx0
 			End If
 			If intTXband = Base144MHz Then
-				intTB1_tx1 = -Val(TrackBar1.Value)
+				intTB1_tx1 = -TrackBar1.Value
 				_txFrequency1 = intTXband + TxMhz1 + TxKhz1 + intTB1_tx1
 			End If
 			If intTXband = Base430MHz Then
-				intTB1_tx2 = -Val(TrackBar1.Value)
+				intTB1_tx2 = -TrackBar1.Value
 				_txFrequency2 = intTXband + TxMhz2 + TxKhz2 + intTB1_tx2
 			End If
 			If intTXband = Base1200MHz Then
-				intTB1_tx3 = -Val(TrackBar1.Value)
+				intTB1_tx3 = -TrackBar1.Value
 				_txFrequency3 = intTXband + TxMhz3 + TxKhz3 + intTB1_tx3
 			End If
 		End If

@@ -36,7 +36,7 @@ Partial Public Class Form13
 		
 		' A failed connection only shows a message. Loading continues and later commands go to an
 		' unopened link.
-		If obj.Connect((strCOMno_1), (intBAURATE_1), (intDATA_1), intPARITY, intSTOP) = False Then MsgBox("RS-232C Err100")
+		If obj.Connect(strCOMno_1, intBAURATE_1, intDATA_1, intPARITY, intSTOP) = False Then MsgBox("RS-232C Err100")
 		
 		intInterval1 = Val(cINI.GetIniString("FT736CAT", "INTVAL1", Nothing))
 		intInterval2 = Val(cINI.GetIniString("FT736CAT", "INTVAL2", Nothing))
