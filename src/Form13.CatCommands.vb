@@ -235,21 +235,21 @@ Partial Public Class Form13
         End If
         'SAT on Tracking mode
         If RadioButton2.Checked = True Then
-            SendRxFrequencyOn()
+            SAT_RX_F_SETcmd()
 
-            SendTxFrequencyOn()
+            SAT_TX_F_SETcmd()
         End If
         'SAT on Normal mode
         If RadioButton3.Checked = True Then
-            SendRxFrequencyOn()
+            SAT_RX_F_SETcmd()
 
-            SendTxFrequencyOn()
+            SAT_TX_F_SETcmd()
         End If
         'SAT on Reverse mode
         If RadioButton4.Checked Or RadioButton5.Checked Then
-            SendRxFrequencyOn()
+            SAT_RX_F_SETcmd()
 
-            SendTxFrequencyOn()
+            SAT_TX_F_SETcmd()
         End If
 
     End Sub
@@ -259,7 +259,7 @@ Partial Public Class Form13
     ''' a Nop1 pause. With intInterval1 = 50, one command blocks the calling thread for about 250
     ''' ms.
     ''' </summary>
-    Private Sub SendCatOnCommand()
+    Private Sub CAT_ON()
         obj.Send(Chr(0))
         Nop1()
         obj.Send(Chr(0))
@@ -273,7 +273,7 @@ Partial Public Class Form13
     End Sub
 
     ''' <summary>
-    ''' Differs from SendCatOnCommand only in the last byte.
+    ''' Differs from CAT_ON only in the last byte.
     ''' </summary>
     Private Sub CAT_OFF()
         obj.Send(Chr(0))
@@ -289,7 +289,7 @@ Partial Public Class Form13
     End Sub
 
 
-    Private Sub SendSatOnCommand()
+    Private Sub SAT_ON()
         obj.Send(Chr(0))
         Nop1()
         obj.Send(Chr(0))
@@ -413,7 +413,7 @@ Partial Public Class Form13
         Nop1()
     End Sub
 
-    Private Sub SendSatRxLsbCommand()
+    Private Sub SAT_RX_LSB_SETcmd()
         obj.Send(Chr(0))
         Nop1()
         obj.Send(Chr(0))
@@ -441,7 +441,7 @@ Partial Public Class Form13
     End Sub
 
 
-    Private Sub SendSatRxCwCommand()
+    Private Sub SAT_RX_CW_SETcmd()
         obj.Send(Chr(2))
         Nop1()
         obj.Send(Chr(0))
@@ -455,7 +455,7 @@ Partial Public Class Form13
     End Sub
 
 
-    Private Sub SendSatRxCwNCommand()
+    Private Sub SAT_RX_CW_N_SETcmd()
         obj.Send_I(130)
         Nop1()
         obj.Send(Chr(0))
@@ -468,7 +468,7 @@ Partial Public Class Form13
         Nop1()
     End Sub
 
-    Private Sub SendSatRxFmCommand()
+    Private Sub SAT_RX_FM_SETcmd()
         obj.Send(Chr(8))
         Nop1()
         obj.Send(Chr(0))
@@ -482,7 +482,7 @@ Partial Public Class Form13
     End Sub
 
 
-    Private Sub SendSatRxFmNCommand()
+    Private Sub SAT_RX_FM_N_SETcmd()
         obj.Send_I(136)
         Nop1()
         obj.Send(Chr(0))
@@ -496,7 +496,7 @@ Partial Public Class Form13
     End Sub
 
 
-    Private Sub SendSatTxLsbCommand()
+    Private Sub SAT_TX_LSB_SETcmd()
         obj.Send(Chr(0))
         Nop1()
         obj.Send(Chr(0))
@@ -523,7 +523,7 @@ Partial Public Class Form13
         Nop1()
     End Sub
 
-    Private Sub SendSatTxCwCommand()
+    Private Sub SAT_TX_CW_SETcmd()
         obj.Send(Chr(2))
         Nop1()
         obj.Send(Chr(0))
@@ -536,7 +536,7 @@ Partial Public Class Form13
         Nop1()
     End Sub
 
-    Private Sub SendSatTxCwNCommand()
+    Private Sub SAT_TX_CW_N_SETcmd()
         obj.Send_I(130)
         Nop1()
         obj.Send(Chr(0))
@@ -550,7 +550,7 @@ Partial Public Class Form13
     End Sub
 
 
-    Private Sub SendSatTxFmCommand()
+    Private Sub SAT_TX_FM_SETcmd()
         obj.Send(Chr(8))
         Nop1()
         obj.Send(Chr(0))
@@ -564,7 +564,7 @@ Partial Public Class Form13
     End Sub
 
 
-    Private Sub SendSatTxFmNCommand()
+    Private Sub SAT_TX_FM_N_SETcmd()
         obj.Send_I(136)
         Nop1()
         obj.Send(Chr(0))
@@ -603,12 +603,12 @@ Partial Public Class Form13
         If intBAND_rx = 1 Then intMode = intMODE_rx1
         If intBAND_rx = 2 Then intMode = intMODE_rx2
         If intBAND_rx = 3 Then intMode = intMODE_rx3
-        If intMode = 0 Then SendSatRxLsbCommand()
+        If intMode = 0 Then SAT_RX_LSB_SETcmd()
         If intMode = 1 Then SAT_RX_USB_SETcmd()
-        If intMode = 2 Then SendSatRxCwCommand()
-        If intMode = 3 Then SendSatRxCwNCommand()
-        If intMode = 4 Then SendSatRxFmCommand()
-        If intMode = 5 Then SendSatRxFmNCommand()
+        If intMode = 2 Then SAT_RX_CW_SETcmd()
+        If intMode = 3 Then SAT_RX_CW_N_SETcmd()
+        If intMode = 4 Then SAT_RX_FM_SETcmd()
+        If intMode = 5 Then SAT_RX_FM_N_SETcmd()
     End Sub
 
     ''' <summary>
@@ -620,12 +620,12 @@ Partial Public Class Form13
         If intBAND_tx = 1 Then intMode = intMODE_tx1
         If intBAND_tx = 2 Then intMode = intMODE_tx2
         If intBAND_tx = 3 Then intMode = intMODE_tx3
-        If intMode = 0 Then SendSatTxLsbCommand()
+        If intMode = 0 Then SAT_TX_LSB_SETcmd()
         If intMode = 1 Then SAT_TX_USB_SETcmd()
-        If intMode = 2 Then SendSatTxCwCommand()
-        If intMode = 3 Then SendSatTxCwNCommand()
-        If intMode = 4 Then SendSatTxFmCommand()
-        If intMode = 5 Then SendSatTxFmNCommand()
+        If intMode = 2 Then SAT_TX_CW_SETcmd()
+        If intMode = 3 Then SAT_TX_CW_N_SETcmd()
+        If intMode = 4 Then SAT_TX_FM_SETcmd()
+        If intMode = 5 Then SAT_TX_FM_N_SETcmd()
     End Sub
 
     ''' <summary>

@@ -75,7 +75,7 @@ Partial Public Class Form13
         ' The satellite-on command goes out before the mode commands, and only when CAT is
         ' enabled.
         If _catEnabled = True Then
-            SendSatOnCommand()
+            SAT_ON()
         End If
 
         SAT_TX_MODE_DISP()
@@ -143,7 +143,7 @@ Partial Public Class Form13
     Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
         If RadioButton4.Checked = False Then Exit Sub
         If _catEnabled = True Then
-            SendSatOnCommand()
+            SAT_ON()
         End If
 
         SAT_RX_MODE_DISP()
@@ -215,7 +215,7 @@ Partial Public Class Form13
     Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton5.CheckedChanged
         If RadioButton5.Checked = False Then Exit Sub
         If _catEnabled = True Then
-            SendSatOnCommand()
+            SAT_ON()
         End If
 
 
@@ -344,11 +344,11 @@ Partial Public Class Form13
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        Dim Dopspeed As Integer
+        Dim Hohsei As Integer
         Dim i As Integer
         Dim j As Integer
 
-        Dopspeed = ComboBox5.SelectedIndex
+        Hohsei = ComboBox5.SelectedIndex
 
         ' Each If is separate, so if two band bases are equal the later match wins. With no match
         ' the previous frequency stays; it is 0 before the first match, which gives no shift.
@@ -411,7 +411,7 @@ Partial Public Class Form13
             ' only transmit and index 2 only receive, each from a mix of both changes. Any other
             ' index, including -1 when nothing is selected, applies nothing and leaves the labels
             ' as they were.
-            If Dopspeed = 0 Then
+            If Hohsei = 0 Then
 
                 Label13.Text = Format(RxDoppler, "0.00") + "kHz"
                 Label54.Text = Format(TxDoppler, "0.00") + "kHz"
@@ -558,7 +558,7 @@ Partial Public Class Form13
                 End If
             End If
 
-            If Dopspeed = 1 Then
+            If Hohsei = 1 Then
                 Label13.Text = Format(RxDoppler, "0.00") + "kHz"
                 Label54.Text = Format(TxDoppler, "0.00") + "kHz"
 
@@ -642,7 +642,7 @@ Partial Public Class Form13
                 End If
             End If
 
-            If Dopspeed = 2 Then
+            If Hohsei = 2 Then
 
                 Label13.Text = Format(RxDoppler, "0.00") + "KHz"
                 Label54.Text = Format(TxDoppler, "0.00") + "KHz"
@@ -726,7 +726,7 @@ Partial Public Class Form13
 
         End If
 
-        ' The baseline moves on every tick, even when correction is off or Dopspeed matches no
+        ' The baseline moves on every tick, even when correction is off or Hohsei matches no
         ' branch. Turning correction on therefore applies only the change since the last tick. The
         ' baselines start at 0, so if correction is already on at the first tick the whole shift
         ' is applied at once.

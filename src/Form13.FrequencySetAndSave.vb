@@ -81,7 +81,7 @@ Partial Public Class Form13
     ''' RX counterpart of the TRX sender. It reads intRXband, which SAT_RX_MODE_DISP sets, and the
     ''' _rxFrequency fields.
     ''' </summary>
-    Private Sub SendRxFrequencyOn()
+    Private Sub SAT_RX_F_SETcmd()
         Dim a1, a2, a3, a4 As Byte
 
         If intRXband = Base50MHz Then
@@ -131,7 +131,7 @@ Partial Public Class Form13
     ''' TX counterpart of the TRX sender. It reads intTXband and the _txFrequency fields, with the
     ''' same digit split and byte order.
     ''' </summary>
-    Private Sub SendTxFrequencyOn()
+    Private Sub SAT_TX_F_SETcmd()
         Dim a1, a2, a3, a4 As Byte
 
         If intTXband = Base50MHz Then

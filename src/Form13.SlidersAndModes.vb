@@ -5,9 +5,9 @@ Partial Public Class Form13
 	''' <summary>
 	''' Mode index picked in ComboBox4 (TRX/RX) or ComboBox3 (TX): 0 to 5 are LSB, USB, CW, CW-N, FM, FM-N.
 	''' </summary>
-	Dim _shiftTrx As Integer
-	Dim _shiftRx As Integer
-	Dim _shiftTx As Integer
+	Dim _modeTrx As Integer
+	Dim _modeRx As Integer
+	Dim _modeTx As Integer
 	''' <summary>
 	''' Runs on each user move of TrackBar2. Which frequencies change depends on which mode buttons
 	''' are checked.
@@ -349,15 +349,15 @@ Partial Public Class Form13
 		FREQ_SET_CMD()
 	End Sub
 	Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
-		' Both shifts take the same index. Indexes 0 to 5 select LSB, USB, CW, CW-N, FM and FM-N,
-		' while -1 (no selection) matches no branch, so nothing is sent or stored.
-		_shiftTrx = ComboBox4.SelectedIndex
-		_shiftRx = ComboBox4.SelectedIndex
+		' _modeTrx and _modeRx take the same index. Indexes 0 to 5 select LSB, USB, CW, CW-N, FM
+		' and FM-N, while -1 (no selection) matches no branch, so nothing is sent or stored.
+		_modeTrx = ComboBox4.SelectedIndex
+		_modeRx = ComboBox4.SelectedIndex
 		' With RadioButton1 checked the selector sets the single-transceiver mode, and otherwise
 		' the receive mode. The command is sent even if intTRXband matches none of the four bases,
 		' but then no per-band mode is stored.
 		If RadioButton1.Checked = True Then
-			If _shiftTrx = 0 Then
+			If _modeTrx = 0 Then
 				SAT_OFF_LSB_SETcmd()
 				If intTRXband = Base50MHz Then
 					intMODE_trx0 = 0
@@ -372,7 +372,7 @@ Partial Public Class Form13
 					intMODE_trx3 = 0
 				End If
 			End If
-			If _shiftTrx = 1 Then
+			If _modeTrx = 1 Then
 				SAT_OFF_USB_SETcmd()
 				If intTRXband = Base50MHz Then
 					intMODE_trx0 = 1
@@ -387,7 +387,7 @@ Partial Public Class Form13
 					intMODE_trx3 = 1
 				End If
 			End If
-			If _shiftTrx = 2 Then
+			If _modeTrx = 2 Then
 				SAT_OFF_CW_SETcmd()
 				If intTRXband = Base50MHz Then
 					intMODE_trx0 = 2
@@ -402,7 +402,7 @@ Partial Public Class Form13
 					intMODE_trx3 = 2
 				End If
 			End If
-			If _shiftTrx = 3 Then
+			If _modeTrx = 3 Then
 				SAT_OFF_CW_N_SETcmd()
 				If intTRXband = Base50MHz Then
 					intMODE_trx0 = 3
@@ -417,7 +417,7 @@ Partial Public Class Form13
 					intMODE_trx3 = 3
 				End If
 			End If
-			If _shiftTrx = 4 Then
+			If _modeTrx = 4 Then
 				SAT_OFF_FM_SETcmd()
 				If intTRXband = Base50MHz Then
 					intMODE_trx0 = 4
@@ -432,7 +432,7 @@ Partial Public Class Form13
 					intMODE_trx3 = 4
 				End If
 			End If
-			If _shiftTrx = 5 Then
+			If _modeTrx = 5 Then
 				SAT_OFF_FM_N_SETcmd()
 				If intTRXband = Base50MHz Then
 					intMODE_trx0 = 5
@@ -450,8 +450,8 @@ Partial Public Class Form13
 		End If
 		
 		If RadioButton1.Checked = False Then
-			If _shiftRx = 0 Then
-				SendSatRxLsbCommand()
+			If _modeRx = 0 Then
+				SAT_RX_LSB_SETcmd()
 				If intRXband = Base50MHz Then
 					intMODE_rx0 = 0
 				End If
@@ -465,7 +465,7 @@ Partial Public Class Form13
 					intMODE_rx3 = 0
 				End If
 			End If
-			If _shiftRx = 1 Then
+			If _modeRx = 1 Then
 				SAT_RX_USB_SETcmd()
 				If intRXband = Base50MHz Then
 					intMODE_rx0 = 1
@@ -480,8 +480,8 @@ Partial Public Class Form13
 					intMODE_rx3 = 1
 				End If
 			End If
-			If _shiftRx = 2 Then
-				SendSatRxCwCommand()
+			If _modeRx = 2 Then
+				SAT_RX_CW_SETcmd()
 				If intRXband = Base50MHz Then
 					intMODE_rx0 = 2
 				End If
@@ -495,8 +495,8 @@ Partial Public Class Form13
 					intMODE_rx3 = 2
 				End If
 			End If
-			If _shiftRx = 3 Then
-				SendSatRxCwNCommand()
+			If _modeRx = 3 Then
+				SAT_RX_CW_N_SETcmd()
 				If intRXband = Base50MHz Then
 					intMODE_rx0 = 3
 				End If
@@ -510,8 +510,8 @@ Partial Public Class Form13
 					intMODE_rx3 = 3
 				End If
 			End If
-			If _shiftRx = 4 Then
-				SendSatRxFmCommand()
+			If _modeRx = 4 Then
+				SAT_RX_FM_SETcmd()
 				If intRXband = Base50MHz Then
 					intMODE_rx0 = 4
 				End If
@@ -525,8 +525,8 @@ Partial Public Class Form13
 					intMODE_rx3 = 4
 				End If
 			End If
-			If _shiftRx = 5 Then
-				SendSatRxFmNCommand()
+			If _modeRx = 5 Then
+				SAT_RX_FM_N_SETcmd()
 				If intRXband = Base50MHz Then
 					intMODE_rx0 = 5
 				End If
@@ -549,9 +549,9 @@ Partial Public Class Form13
 		
 		' Transmit mode is set whichever operating mode is checked, using the same index-to-mode
 		' mapping as ComboBox4.
-		_shiftTx = ComboBox3.SelectedIndex
-		If _shiftTx = 0 Then
-			SendSatTxLsbCommand()
+		_modeTx = ComboBox3.SelectedIndex
+		If _modeTx = 0 Then
+			SAT_TX_LSB_SETcmd()
 			If intTXband = Base50MHz Then
 				intMODE_tx0 = 0
 			End If
@@ -565,7 +565,7 @@ Partial Public Class Form13
 				intMODE_tx3 = 0
 			End If
 		End If
-		If _shiftTx = 1 Then
+		If _modeTx = 1 Then
 			SAT_TX_USB_SETcmd()
 			If intTXband = Base50MHz Then
 				intMODE_tx0 = 1
@@ -580,8 +580,8 @@ Partial Public Class Form13
 				intMODE_tx3 = 1
 			End If
 		End If
-		If _shiftTx = 2 Then
-			SendSatTxCwCommand()
+		If _modeTx = 2 Then
+			SAT_TX_CW_SETcmd()
 			If intTXband = Base50MHz Then
 				intMODE_tx0 = 2
 			End If
@@ -595,8 +595,8 @@ Partial Public Class Form13
 				intMODE_tx3 = 2
 			End If
 		End If
-		If _shiftTx = 3 Then
-			SendSatTxCwNCommand()
+		If _modeTx = 3 Then
+			SAT_TX_CW_N_SETcmd()
 			If intTXband = Base50MHz Then
 				intMODE_tx0 = 3
 			End If
@@ -610,8 +610,8 @@ Partial Public Class Form13
 				intMODE_tx3 = 3
 			End If
 		End If
-		If _shiftTx = 4 Then
-			SendSatTxFmCommand()
+		If _modeTx = 4 Then
+			SAT_TX_FM_SETcmd()
 			If intTXband = Base50MHz Then
 				intMODE_tx0 = 4
 			End If
@@ -625,8 +625,8 @@ Partial Public Class Form13
 				intMODE_tx3 = 4
 			End If
 		End If
-		If _shiftTx = 5 Then
-			SendSatTxFmNCommand()
+		If _modeTx = 5 Then
+			SAT_TX_FM_N_SETcmd()
 			If intTXband = Base50MHz Then
 				intMODE_tx0 = 5
 			End If
@@ -718,7 +718,7 @@ Partial Public Class Form13
 		If RadioButton2.Checked = False Then Exit Sub
 
 		' The satellite-on command is sent only when _catEnabled is set.
-		If _catEnabled = True Then SendSatOnCommand()
+		If _catEnabled = True Then SAT_ON()
 		SAT_RX_MODE_DISP()
 		SAT_RX_MODE_CMD()
 		

@@ -213,7 +213,7 @@ Partial Public Class Form13
 			' The button is repainted before the CAT-on command is sent, so the red bold state
 			' shows while the send runs.
 			Button1.Update()
-			SendCatOnCommand()
+			CAT_ON()
 			
 			TrackBar1.Minimum = intTmin
 			TrackBar1.Maximum = intTmax
@@ -422,9 +422,9 @@ Partial Public Class Form13
 	
 	Private Sub Button5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button5.Click
 		
-		' Only the temp for the matching band is assigned. The others stay 0, and the band check
+		' Only the freq local for the matching band is assigned. The others stay 0, and the band check
 		' in each limit test keeps them from counting.
-		Dim temp1, temp2, temp3, temp4 As Integer
+		Dim freq0, freq1, freq2, freq3 As Integer
 		
 		If RadioButton1.Checked = True Then
 			If intTRXband = Base50MHz Then
@@ -432,34 +432,34 @@ Partial Public Class Form13
 				' therefore steps up by 50. Only the band that matches intTRXband changes, and the
 				' others keep their values.
 				TrxKhz0 = TrxKhz0 + (-intTmin)
-				temp1 = intTRXband + TrxMhz0 + TrxKhz0
+				freq0 = intTRXband + TrxMhz0 + TrxKhz0
 			End If
 			If intTRXband = Base144MHz Then
 				TrxKhz1 = TrxKhz1 + (-intTmin)
-				temp2 = intTRXband + TrxMhz1 + TrxKhz1
+				freq1 = intTRXband + TrxMhz1 + TrxKhz1
 			End If
 			If intTRXband = Base430MHz Then
 				TrxKhz2 = TrxKhz2 + (-intTmin)
-				temp3 = intTRXband + TrxMhz2 + TrxKhz2
+				freq2 = intTRXband + TrxMhz2 + TrxKhz2
 			End If
 			If intTRXband = Base1200MHz Then
 				TrxKhz3 = TrxKhz3 + (-intTmin)
-				temp4 = intTRXband + TrxMhz3 + TrxKhz3
+				freq3 = intTRXband + TrxMhz3 + TrxKhz3
 			End If
 			
 			' The step is undone when the new value reaches the band's upper limit. For example,
 			' with intTRXband 14400000 and a limit of 14600000, any TrxMhz1 + TrxKhz1 total of
 			' 200000 or more is rolled back. The trackbar offset is not part of this test.
-			If intTRXband = Base50MHz And temp1 >= 5400000 Then
+			If intTRXband = Base50MHz And freq0 >= 5400000 Then
 				TrxKhz0 = TrxKhz0 - (-intTmin)
 			End If
-			If intTRXband = Base144MHz And temp2 >= 14600000 Then
+			If intTRXband = Base144MHz And freq1 >= 14600000 Then
 				TrxKhz1 = TrxKhz1 - (-intTmin)
 			End If
-			If intTRXband = Base430MHz And temp3 >= 44000000 Then
+			If intTRXband = Base430MHz And freq2 >= 44000000 Then
 				TrxKhz2 = TrxKhz2 - (-intTmin)
 			End If
-			If intTRXband = Base1200MHz And temp4 >= 130000000 Then
+			If intTRXband = Base1200MHz And freq3 >= 130000000 Then
 				TrxKhz3 = TrxKhz3 - (-intTmin)
 			End If
 			
@@ -476,31 +476,31 @@ Partial Public Class Form13
 		If RadioButton1.Checked = False Then
 			If intRXband = Base50MHz Then
 				RxKhz0 = RxKhz0 + (-intTmin)
-				temp1 = intRXband + RxMhz0 + RxKhz0
+				freq0 = intRXband + RxMhz0 + RxKhz0
 			End If
 			If intRXband = Base144MHz Then
 				RxKhz1 = RxKhz1 + (-intTmin)
-				temp2 = intRXband + RxMhz1 + RxKhz1
+				freq1 = intRXband + RxMhz1 + RxKhz1
 			End If
 			If intRXband = Base430MHz Then
 				RxKhz2 = RxKhz2 + (-intTmin)
-				temp3 = intRXband + RxMhz2 + RxKhz2
+				freq2 = intRXband + RxMhz2 + RxKhz2
 			End If
 			If intRXband = Base1200MHz Then
 				RxKhz3 = RxKhz3 + (-intTmin)
-				temp4 = intRXband + RxMhz3 + RxKhz3
+				freq3 = intRXband + RxMhz3 + RxKhz3
 			End If
 			
-			If intRXband = Base50MHz And temp1 >= 5400000 Then
+			If intRXband = Base50MHz And freq0 >= 5400000 Then
 				RxKhz0 = RxKhz0 - (-intTmin)
 			End If
-			If intRXband = Base144MHz And temp2 >= 14600000 Then
+			If intRXband = Base144MHz And freq1 >= 14600000 Then
 				RxKhz1 = RxKhz1 - (-intTmin)
 			End If
-			If intRXband = Base430MHz And temp3 >= 44000000 Then
+			If intRXband = Base430MHz And freq2 >= 44000000 Then
 				RxKhz2 = RxKhz2 - (-intTmin)
 			End If
-			If intRXband = Base1200MHz And temp4 >= 130000000 Then
+			If intRXband = Base1200MHz And freq3 >= 130000000 Then
 				RxKhz3 = RxKhz3 - (-intTmin)
 			End If
 			
