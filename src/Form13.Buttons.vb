@@ -155,7 +155,7 @@ Partial Public Class Form13
     ''' Coarse step for TRX/RX. It adds 100000 to the Mhz offset of the selected band and takes it
     ''' back when the sum reaches that band's upper limit: 5400000, 14600000, 44000000 or 130000000.
     ''' </summary>
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click '100 kHz(-)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click '1 MHz(+)
         Dim freq0 As Integer
         Dim freq1 As Integer
         Dim freq2 As Integer
@@ -224,7 +224,7 @@ Partial Public Class Form13
     ''' Coarse step for TRX/RX in the other direction. It subtracts 100000 from the Mhz offset and
     ''' takes it back when the sum falls to band base minus (-intTmin) or lower.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click '100 kHz(+)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click '1 MHz(-)
         Dim freq0 As Integer
         Dim freq1 As Integer
         Dim freq2 As Integer
@@ -329,7 +329,7 @@ Partial Public Class Form13
     ''' TX fine step in the subtracting direction. It is reverted when the sum falls to band base
     ''' minus (-intTmin) or lower.
     ''' </summary>
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click 'kHz(+)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click 'slider width(-)
         Dim freq0 As Integer
         If intTXband = Base50MHz Then
             TxKhz0 = TxKhz0 - (-intTmin)
@@ -367,7 +367,7 @@ Partial Public Class Form13
     ''' Applies a 100000 step to the TX Khz offset of the selected band, then rebuilds the stored TX
     ''' frequency.
     ''' </summary>
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click '100 kHz(-)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click '1 MHz(+)
         Dim freq0 As Integer
         If intTXband = Base50MHz Then
             TxKhz0 = TxKhz0 + 100000
@@ -405,7 +405,7 @@ Partial Public Class Form13
     ''' Applies a 100000 step, subtracting, to the TX Khz offset of the selected band, then rebuilds
     ''' the stored TX frequency.
     ''' </summary>
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click '100 kHz(+)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click '1 MHz(-)
         Dim freq0 As Integer
         If intTXband = Base50MHz Then
             TxKhz0 = TxKhz0 - 100000
