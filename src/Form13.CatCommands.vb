@@ -1,5 +1,6 @@
 Option Strict Off
 Option Explicit On
+Imports VB = Microsoft.VisualBasic
 Partial Public Class Form13
     Inherits System.Windows.Forms.Form
 

@@ -24,8 +24,9 @@ Partial Public Class Form13
     Private Sub SAT_OFF_TRX_F_SETcmd()
         Dim a1, a2, a3, a4 As Byte
 
-        ' The branches compare intTRXband with the four band bases Base50MHz to Base1200MHz. If
-        ' none matches, a1 to a4 stay 0 and four zero bytes are still sent ahead of the command.
+        ' The branches compare intTRXband with the four band bases Base50MHz, Base144MHz,
+        ' Base430MHz and Base1200MHz. If none matches, a1 to a4 stay 0 and four zero bytes are
+        ' still sent ahead of the command.
         If intTRXband = Base50MHz Then
             ' The 50 MHz value has seven digits. The first byte is fixed at 5, and digits 2-3, 4-5
             ' and 6-7 follow, so 5012345 gives 5, "01", "23", "45".
